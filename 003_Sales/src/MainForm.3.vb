@@ -825,7 +825,7 @@ Partial Public Class MainForm
     '//
     '//
     '//********************************************************************
-    Public Sub ShowMenuWindow(ByVal sender As System.Object, ByVal e As EventArgs) Handles Tool_Eigyo.Click
+    Public Sub ShowMenuWindow(ByVal sender As System.Object, ByVal e As EventArgs) Handles MenuItemThirtyOne.Click
 
         For Each form_Loopc As Form In Me.MdiChildren
 
@@ -859,7 +859,7 @@ Partial Public Class MainForm
     '//
     '//
     '//********************************************************************
-    Public Sub ShowSlipDetails(ByVal sender As System.Object, ByVal e As EventArgs) Handles Tool_Nyuryoku.Click
+    Public Sub ShowSlipDetails(ByVal sender As System.Object, ByVal e As EventArgs) Handles MenuItem24.Click
         For Each form_Loopc As Form In Me.MdiChildren
 
             ' Only one slip-detail window is kept. An open one just gets focus.

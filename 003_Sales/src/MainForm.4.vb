@@ -9,7 +9,7 @@ Partial Public Class MainForm
     '
     '******************************************************************
 
-    Private Sub OpenCustomerDetails(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ShowTokuisakiDetails_MI.Click
+    Private Sub OpenCustomerDetails(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem25.Click
 
         ' Opens the customer details window as a maximized MDI child, or focuses the one already
         ' open.
@@ -57,7 +57,7 @@ Partial Public Class MainForm
     '
     '******************************************************************
 
-    Private Sub OpenItemDetails(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ShowItemDetails_MI.Click
+    Private Sub OpenItemDetails(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem26.Click
 
         Dim fm As ItemDetailsForm
         Dim i As Integer
@@ -94,7 +94,7 @@ Partial Public Class MainForm
     '
     '******************************************************************
 
-    Private Sub OpenReceiptDetails(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NyukinDetail_MI.Click
+    Private Sub OpenReceiptDetails(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem31.Click
 
         ' Same single-instance steps as the customer window, but this form has no
         ' Param_Master_Flag to hide.
@@ -133,7 +133,7 @@ Partial Public Class MainForm
     '
     '******************************************************************
 
-    Private Sub OpenCustomerSalesSummary(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles S01_TokuisakiUriSum_1_MI.Click
+    Private Sub OpenCustomerSalesSummary(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem28.Click
 
         Dim fm As CustomerSalesSumForm
         Dim i As Integer
@@ -169,7 +169,7 @@ Partial Public Class MainForm
     '
     '******************************************************************
 
-    Private Sub OpenDailySalesSummary(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles S11_DayUriSum_1_MI.Click
+    Private Sub OpenDailySalesSummary(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem29.Click
 
         Dim fm As DailySalesSummaryForm
         Dim i As Integer
@@ -206,7 +206,7 @@ Partial Public Class MainForm
     '
     '******************************************************************
 
-    Private Sub OpenDailySlipSalesSummary(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles S12_DayDenpyoUriSum_1_MI.Click
+    Private Sub OpenDailySlipSalesSummary(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem30.Click
 
         Dim fm As DailySlipSalesSummaryForm
         Dim i As Integer
@@ -242,7 +242,7 @@ Partial Public Class MainForm
     '
     '******************************************************************
 
-    Private Sub HandleFunctionKey(ByVal sender As Object, ByVal e As System.EventArgs) Handles ShowDetailsResizeBorderContainer_MI.Click
+    Private Sub HandleFunctionKey(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolButton01.Click
 
         ' With no child open, ActiveMdiChild is Nothing and reading Name throws. Windows not
         ' listed here ignore the key.
@@ -402,7 +402,7 @@ Partial Public Class MainForm
     '
     '******************************************************************
 
-    Private Sub ShowCustomerDetailDialog(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles S01_TokuisakiUriSum_2_MI.Click
+    Private Sub ShowCustomerDetailDialog(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewCustomerMenuItem.Click
 
         Dim i As Integer
         For i = 0 To MdiChildren.Length - 1 Step 1
@@ -430,7 +430,7 @@ Partial Public Class MainForm
     '
     '******************************************************************
 
-    Private Sub ShowCompanyInfo(ByVal sender As Object, ByVal e As System.EventArgs) Handles CompanyDetail_MI.Click
+    Private Sub ShowCompanyInfo(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolButton06.Click
         'ウィンドウオープン
         Dim fm As New CompanyInfoDialog
         ' Nothing in this file assigns _companyName. When it is Nothing, & joins it as an empty
@@ -448,7 +448,7 @@ Partial Public Class MainForm
     '
     '******************************************************************
 
-    Private Sub ShowAboutBox(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SyukkaKey_Soukomaster.Click
+    Private Sub ShowAboutBox(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonOne.Click
 
         ' Shown modally with neither Owner nor MdiParent, so it blocks the main window until
         ' closed.
@@ -466,7 +466,7 @@ Partial Public Class MainForm
     '
     '******************************************************************
 
-    Private Sub RefreshActiveChildTotals(ByVal sender As Object, ByVal e As System.EventArgs) Handles ItemInsert_MI.Click
+    Private Sub RefreshActiveChildTotals(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolButton02.Click
 
         ' Insert command. Only the slip editor and the item set-info window respond, and other
         ' windows ignore it.
@@ -494,7 +494,7 @@ Partial Public Class MainForm
     '
     '******************************************************************
 
-    Private Sub ApplyActiveChildChanges(ByVal sender As Object, ByVal e As System.EventArgs) Handles ItemUpDate_MI.Click
+    Private Sub ApplyActiveChildChanges(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItem39.Click
 
         ' Update command, routed the same way. Other windows ignore it.
         Select Case Me.ActiveMdiChild.Name
@@ -518,7 +518,7 @@ Partial Public Class MainForm
     '
     '******************************************************************
 
-    Private Sub PrintActiveChild(ByVal sender As Object, ByVal e As System.EventArgs) Handles ItemDelete_MI.Click
+    Private Sub PrintActiveChild(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItem40.Click
         ' Calls Delete_Item on the item set-info window or the slip editor. Other windows ignore
         ' the command.
         Select Case Me.ActiveMdiChild.Name
@@ -540,7 +540,7 @@ Partial Public Class MainForm
     '
     '******************************************************************
 
-    Private Sub ExportActiveChild(ByVal sender As Object, ByVal e As System.EventArgs) Handles ItemUpCopy_MI.Click
+    Private Sub ExportActiveChild(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItem41.Click
         ' Calls ItemUpCopy on the item set-info window or the slip editor. Other windows ignore
         ' it.
         Select Case Me.ActiveMdiChild.Name
@@ -562,7 +562,7 @@ Partial Public Class MainForm
     '
     '******************************************************************
 
-    Private Sub ReviseActiveChild(ByVal sender As Object, ByVal e As System.EventArgs) Handles ItemDownCopy_MI.Click
+    Private Sub ReviseActiveChild(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItemThirty.Click
         ' Calls ItemDownCopy on the item set-info window or the slip editor. Other windows ignore
         ' it.
         Select Case Me.ActiveMdiChild.Name
@@ -584,7 +584,7 @@ Partial Public Class MainForm
     '
     '******************************************************************
 
-    Private Sub OpenSelectedSlip(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenDenpyo_MI.Click
+    Private Sub OpenSelectedSlip(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolButton03.Click
 
         Dim DenpyoKbn As Integer = 0
         Dim DenpyoNo As Integer = 0
@@ -784,7 +784,7 @@ Partial Public Class MainForm
     '
     '******************************************************************
 
-    Private Sub EditSelectedEntry(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Order_DenpyoDetails_MI.Click
+    Private Sub EditSelectedEntry(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolButton04.Click
 
         Dim DenpyoKbn As Integer = 0
         Dim DenpyoNo As Integer = 0
@@ -857,7 +857,7 @@ Partial Public Class MainForm
     '　戻値：なし
     '
     '******************************************************************
-    Private Sub NewEstimateSlip(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewCreateRep_MI.Click
+    Private Sub NewEstimateSlip(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem32.Click
 
         Dim Param_Denpyo As Integer = 0
         Dim fm As DeliveryNoteForm

@@ -9,7 +9,7 @@ Partial Public Class MainForm
     ''' <summary>
     ''' Opens a new delivery note editor (type 2, SyoriKubun 1), subject to the cap of five editors.
     ''' </summary>
-    Private Sub NewDeliveryNote(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuNewDeliveryNote.Click
+    Private Sub NewDeliveryNote(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem33.Click
         Dim cnt As Integer = 0
         For Each frmTemp As Form In Me.MdiChildren
             If frmTemp.Name = "frm_20_DenpyoInput" Then
@@ -41,7 +41,7 @@ Partial Public Class MainForm
     ''' <summary>
     ''' Opens a new invoice editor (type 3, SyoriKubun 1), subject to the cap of five editors.
     ''' </summary>
-    Private Sub NewInvoice(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuNewInvoice.Click
+    Private Sub NewInvoice(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem34.Click
         Dim cnt As Integer = 0
         For Each frmTemp As Form In Me.MdiChildren
             If frmTemp.Name = "frm_20_DenpyoInput" Then
@@ -69,7 +69,7 @@ Partial Public Class MainForm
     ''' Copies the selected or currently edited slip into a new estimate editor (type 1). Active
     ''' children other than the slip list and the editor are ignored.
     ''' </summary>
-    Private Sub CopyAsEstimate(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuCopyEstimate.Click
+    Private Sub CopyAsEstimate(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem35.Click
         Dim intDenpyoKbn As Integer = 0
         Dim intDenpyoNo As Integer = 0
 
@@ -166,7 +166,7 @@ Partial Public Class MainForm
     ''' Copies the selected or currently edited slip into a new delivery note editor (type 2). Other
     ''' active children are ignored.
     ''' </summary>
-    Private Sub CopyAsDeliveryNote(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuCopyDeliveryNote.Click
+    Private Sub CopyAsDeliveryNote(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem36.Click
         Dim intDenpyoKbn As Integer = 0
         Dim intDenpyoNo As Integer = 0
 
@@ -255,7 +255,7 @@ Partial Public Class MainForm
     ''' Copies the selected or currently edited slip into a new invoice editor (type 3). Other
     ''' active children are ignored.
     ''' </summary>
-    Private Sub CopyAsInvoice(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuCopyInvoice.Click
+    Private Sub CopyAsInvoice(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem37.Click
         Dim intDenpyoKbn As Integer = 0
         Dim intDenpyoNo As Integer = 0
 
@@ -348,7 +348,7 @@ Partial Public Class MainForm
         End Select
     End Sub
 
-    Private Sub ShowOptionsDialog(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuOptions.Click
+    Private Sub ShowOptionsDialog(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewItemSoloMenuItem.Click
         Dim fm11 As New OptionsDialog
 
         fm11.SettingMode = 1
@@ -361,7 +361,7 @@ Partial Public Class MainForm
     ''' Keeps a single bulk item registration window. An existing one is focused instead of opening
     ''' another.
     ''' </summary>
-    Private Sub OpenItemDetail(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuItemDetailSet.Click
+    Private Sub OpenItemDetail(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewSetMenuItem.Click
         Dim frmTemp As Form
 
         For Each frmTemp In Me.MdiChildren
@@ -384,7 +384,7 @@ Partial Public Class MainForm
     ''' Exits the program only when no child is open and the user answers Yes. Otherwise it closes
     ''' just the active child.
     ''' </summary>
-    Private Sub HandleExitRequest(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnEnd.Click
+    Private Sub HandleExitRequest(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonTwo.Click
         If Me.MdiChildren.Length = 0 Then
             ' End stops the process at once without raising FormClosing on this form or its
             ' children.
@@ -447,7 +447,7 @@ Partial Public Class MainForm
     ''' Prints the slip selected in the list or open in the editor through a modal preview. It stops
     ''' early when no printer is installed or the editor has IsConfirmed set.
     ''' </summary>
-    Private Sub PrintDenpyo(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrint.Click
+    Private Sub PrintDenpyo(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonThree.Click
         'プリンターの数分配列を生成
         Dim cntPrinter As Integer = 0
         ' Printers are counted only to detect the case of none installed. The console output has

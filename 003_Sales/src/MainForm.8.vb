@@ -10,7 +10,7 @@ Partial Public Class MainForm
     ''' printed page number. ResultTable, ReportFileName and FilterDescription must be set before
     ''' printing starts, and they are shared with the item list.
     ''' </summary>
-    Private Sub PrintCustomerListPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles ctr.PrintPage
+    Private Sub PrintCustomerListPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocumentTwo.PrintPage
         Dim pageGraphics As Graphics
         Dim rowIndex As Integer
         Dim lineNo As Integer
@@ -106,7 +106,7 @@ Partial Public Class MainForm
     ''' Only PageNumber2 and the start time are reset here. PageStartIndex and LineCursor must
     ''' already hold the first row and the first page number before Print is called.
     ''' </summary>
-    Private Sub ItemListBeginPrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles cts.BeginPrint
+    Private Sub ItemListBeginPrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles PrintDocumentThree.BeginPrint
         PrintStartTime = Date.Now
         PageNumber2 = 0
     End Sub
@@ -114,7 +114,7 @@ Partial Public Class MainForm
     ''' Prints one page of the item list into the 明細部 table, 50 rows per page. It uses the same
     ''' paging fields as the customer list.
     ''' </summary>
-    Private Sub PrintItemListPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles cts.PrintPage
+    Private Sub PrintItemListPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocumentThree.PrintPage
         Dim pageGraphics As Graphics
         Dim rowIndex As Integer
         Dim lineNo As Integer
@@ -199,7 +199,7 @@ Partial Public Class MainForm
     ''' MdiChildren returns an array, so closing forms while looping is allowed. An exception stops
     ''' the remaining closes without any message.
     ''' </summary>
-    Public Sub CloseAllWindows_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cqt.Click '全ウィン閉じる
+    Public Sub CloseAllWindows_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem05.Click '全ウィン閉じる
         Dim frm As Form
         Try
             For Each frm In Me.MdiChildren
@@ -212,86 +212,86 @@ Partial Public Class MainForm
     ''' These menu handlers pass a new Object and EventArgs, so the called routines never see the
     ''' real menu item as sender.
     ''' </summary>
-    Public Sub MenuNewEstimateSlip_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cun.Click
+    Public Sub MenuNewEstimateSlip_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemSeventeen.Click
         NewEstimateSlip(New Object, New EventArgs)
     End Sub
-    Public Sub MenuNewDeliveryNote_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cuo.Click
+    Public Sub MenuNewDeliveryNote_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemEighteen.Click
         NewDeliveryNote(New Object, New EventArgs)
     End Sub
-    Public Sub MenuNewInvoice_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cup.Click
+    Public Sub MenuNewInvoice_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemNineteen.Click
         NewInvoice(New Object, New EventArgs)
     End Sub
-    Public Sub MenuCustomerDetailDialog_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cur.Click
+    Public Sub MenuCustomerDetailDialog_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemTwenty.Click
         ShowCustomerDetailDialog(New Object, New EventArgs)
     End Sub
-    Public Sub MenuOptions_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cut.Click
+    Public Sub MenuOptions_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemTwentyOne.Click
         ShowOptionsDialog(New Object, New EventArgs)
     End Sub
-    Public Sub MenuItemDetail_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cuu.Click
+    Public Sub MenuItemDetail_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemTwentyTwo.Click
         OpenItemDetail(New Object, New EventArgs)
     End Sub
-    Private Sub MenuFunctionKey_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cui.Click
+    Private Sub MenuFunctionKey_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemFifteen.Click
         HandleFunctionKey(New Object, New EventArgs)
     End Sub
-    Private Sub MenuEditSelectedEntry_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cuj.Click
+    Private Sub MenuEditSelectedEntry_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemSixteen.Click
         EditSelectedEntry(New Object, New EventArgs)
     End Sub
-    Private Sub MenuApplyChanges_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cua.Click
+    Private Sub MenuApplyChanges_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemEight.Click
         ApplyActiveChildChanges(New Object, New EventArgs)
     End Sub
-    Private Sub MenuPrintActiveChild_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cub.Click
+    Private Sub MenuPrintActiveChild_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemNine.Click
         PrintActiveChild(New Object, New EventArgs)
     End Sub
-    Private Sub MenuExportActiveChild_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cuc.Click
+    Private Sub MenuExportActiveChild_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemTen.Click
         ExportActiveChild(New Object, New EventArgs)
     End Sub
-    Private Sub MenuReviseActiveChild_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cvd.Click
+    Private Sub MenuReviseActiveChild_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemTwentyNine.Click
         ReviseActiveChild(New Object, New EventArgs)
     End Sub
-    Private Sub MenuShowMenuWindow_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cvb.Click
+    Private Sub MenuShowMenuWindow_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemTwentyEight.Click
         ShowMenuWindow(New Object, New EventArgs)
     End Sub
-    Public Sub MenuShowSlipDetails_Click(ByVal sender As Object, ByVal e As EventArgs) Handles crq.Click
+    Public Sub MenuShowSlipDetails_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem21.Click
         ShowSlipDetails(New Object, New EventArgs)
     End Sub
-    Public Sub MenuCustomerDetails_Click(ByVal sender As Object, ByVal e As EventArgs) Handles crr.Click
+    Public Sub MenuCustomerDetails_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem22.Click
         OpenCustomerDetails(New Object, New EventArgs)
     End Sub
-    Public Sub MenuItemDetails_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ctv.Click
+    Public Sub MenuItemDetails_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemFour.Click
         OpenItemDetails(New Object, New EventArgs)
     End Sub
-    Public Sub MenuReceiptDetails_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cuh.Click
+    Public Sub MenuReceiptDetails_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemFourteen.Click
         OpenReceiptDetails(New Object, New EventArgs)
     End Sub
-    Public Sub MenuCustomerSalesSummary_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cud.Click
+    Public Sub MenuCustomerSalesSummary_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemEleven.Click
         OpenCustomerSalesSummary(New Object, New EventArgs)
     End Sub
-    Public Sub MenuDailySalesSummary_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cue.Click
+    Public Sub MenuDailySalesSummary_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemTwelve.Click
         OpenDailySalesSummary(New Object, New EventArgs)
     End Sub
-    Public Sub MenuDailySlipSalesSummary_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cuf.Click
+    Public Sub MenuDailySlipSalesSummary_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemThirteen.Click
         OpenDailySlipSalesSummary(New Object, New EventArgs)
     End Sub
-    Private Sub MenuCopyAsEstimate_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cuw.Click
+    Private Sub MenuCopyAsEstimate_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemTwentyFour.Click
         CopyAsEstimate(New Object, New EventArgs)
     End Sub
-    Private Sub MenuCopyAsDeliveryNote_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cux.Click
+    Private Sub MenuCopyAsDeliveryNote_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemTwentyFive.Click
         CopyAsDeliveryNote(New Object, New EventArgs)
     End Sub
-    Private Sub MenuCopyAsInvoice_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cuy.Click
+    Private Sub MenuCopyAsInvoice_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemTwentySix.Click
         CopyAsInvoice(New Object, New EventArgs)
     End Sub
-    Private Sub MenuOpenSelectedSlip_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cva.Click
+    Private Sub MenuOpenSelectedSlip_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemTwentySeven.Click
         OpenSelectedSlip(New Object, New EventArgs)
     End Sub
-    Public Sub MenuAboutBox_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ctt.Click
+    Public Sub MenuAboutBox_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemThree.Click
         ShowAboutBox(New Object, New EventArgs)
     End Sub
-    Public Sub MenuCompanyInfo_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cqv.Click
+    Public Sub MenuCompanyInfo_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem07.Click
         ShowCompanyInfo(New Object, New EventArgs)
     End Sub
     '閉じるボタンの処理
-    Private Sub MenuExit_Click(ByVal sender As Object, ByVal e As EventArgs) Handles crb.Click
+    Private Sub MenuExit_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem10.Click
 
         ' Exit is offered only when no child window is open. Otherwise the click does nothing.
         If Me.MdiChildren.Length = 0 Then
@@ -311,10 +311,10 @@ Partial Public Class MainForm
         Exit Sub
 
     End Sub
-    Private Sub MenuRefresh_Click(ByVal sender As Object, ByVal e As EventArgs) Handles crh.Click	'情報再表示
+    Private Sub MenuRefresh_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem14.Click	'情報再表示
         RefreshActiveChildTotals(New Object, New EventArgs)
     End Sub
-    Private Sub MenuRefreshSlip_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cqz.Click	'伝票情報再表示
+    Private Sub MenuRefreshSlip_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem09.Click	'伝票情報再表示
         ' Dispatch depends on the child form's Name string, so renaming a form changes which
         ' branch runs. Forms not listed here only get the totals refresh.
         Select Case Me.ActiveMdiChild.Name
@@ -327,27 +327,27 @@ Partial Public Class MainForm
         End Select
         RefreshActiveChildTotals(New Object, New EventArgs)
     End Sub
-    Private Sub MenuSystemInfo_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cqs.Click
+    Private Sub MenuSystemInfo_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem04.Click
         Dim dlg As New SystemInfoForm
         dlg.ShowDialog()
     End Sub
-    Private Sub MenuNewDatabase_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cvh.Click
+    Private Sub MenuNewDatabase_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemThirtyTwo.Click
         Dim dlg As New NewDatabaseForm
         dlg.ShowDialog()
     End Sub
-    Public Sub MenuDatabaseSelect_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cvi.Click
+    Public Sub MenuDatabaseSelect_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemThirtyThree.Click
         Dim dlg As New DatabaseSelectForm
         dlg.ShowDialog()
     End Sub
-    Private Sub MenuDatabaseDrop_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cvk.Click
+    Private Sub MenuDatabaseDrop_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemThirtyFour.Click
         Dim dlg As New DatabaseDropForm
         dlg.ShowDialog()
     End Sub
-    Private Sub MenuBalanceList_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cvm.Click	'売掛・買掛残高一覧
+    Private Sub MenuBalanceList_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemThirtySix.Click	'売掛・買掛残高一覧
         Dim dlg As New frm_S21_UrikakeZandaka
         dlg.ShowDialog()
     End Sub
-    Private Sub MenuImportCustomers_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cvp.Click	'テキストデータインポート
+    Private Sub MenuImportCustomers_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemThirtyEight.Click, MenuItemOne.Click	'テキストデータインポート
         ' ImportKind 1 is customers, 2 is single items and 3 is item sets, matching the window
         ' titles.
         Dim importForm As DataImportForm
@@ -376,7 +376,7 @@ Partial Public Class MainForm
         importForm.WindowState = FormWindowState.Maximized
 
     End Sub
-    Private Sub MenuImportItems_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cvo.Click 'テキストデータインポート
+    Private Sub MenuImportItems_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemThirtySeven.Click, MenuItemTwo.Click 'テキストデータインポート
         Dim importForm As DataImportForm
         Dim child As Form
 
@@ -399,7 +399,7 @@ Partial Public Class MainForm
         importForm.WindowState = FormWindowState.Maximized
 
     End Sub
-    Private Sub MenuImportItemSets_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cvs.Click
+    Private Sub MenuImportItemSets_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ImportSetMenuItem.Click
         Dim importForm As DataImportForm
         Dim child As Form
 
@@ -422,14 +422,14 @@ Partial Public Class MainForm
         importForm.WindowState = FormWindowState.Maximized
 
     End Sub
-    Private Sub MenuHelpTop_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cvt.Click
+    Private Sub MenuHelpTop_Click(ByVal sender As Object, ByVal e As EventArgs) Handles HelpMenuItem.Click
         Help.ShowHelp(Me, ContextHelp.HelpNamespace, "Top.html")
 
     End Sub
 #End Region
 
 #Region "編集処理"
-    Private Sub MenuCopy_Click(ByVal sender As Object, ByVal e As EventArgs) Handles crl.Click	'コピー
+    Private Sub MenuCopy_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem17.Click	'コピー
         If Not Me.ActiveMdiChild Is Nothing Then
             Dim activeCtl As Control
             activeCtl = Me.ActiveMdiChild.ActiveControl
@@ -460,7 +460,7 @@ Partial Public Class MainForm
         End If
 
     End Sub
-    Private Sub MenuPaste_Click(ByVal sender As Object, ByVal e As EventArgs) Handles crm.Click     '貼付
+    Private Sub MenuPaste_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem18.Click     '貼付
         If Not Me.ActiveMdiChild Is Nothing Then
             Dim activeCtl As Control
             activeCtl = Me.ActiveMdiChild.ActiveControl
@@ -494,7 +494,7 @@ Partial Public Class MainForm
             End Select
         End If
     End Sub
-    Private Sub MenuCut_Click(ByVal sender As Object, ByVal e As EventArgs) Handles crk.Click	'切取
+    Private Sub MenuCut_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem16.Click	'切取
         If Not Me.ActiveMdiChild Is Nothing Then
             Dim activeCtl As Control
             activeCtl = Me.ActiveMdiChild.ActiveControl
@@ -526,7 +526,7 @@ Partial Public Class MainForm
 #End Region
 
 #Region "Web, Help"
-    Private Sub MenuZenkakuHankaku_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cwa.Click '全角半角変換
+    Private Sub MenuZenkakuHankaku_Click(ByVal sender As Object, ByVal e As EventArgs) Handles LicenseKeyMenuItem.Click '全角半角変換
         Dim dlg As New frm_11_ChangeHankakuZenkaku
         dlg.ShowDialog()
     End Sub

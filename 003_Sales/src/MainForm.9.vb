@@ -26,7 +26,7 @@ Partial Public Class MainForm
 #End Region
 
 #Region "バージョン情報メニュー"
-    Private Sub OpenHomepage(ByVal sender As Object, ByVal e As System.EventArgs) Handles cwb.Click
+    Private Sub OpenHomepage(ByVal sender As Object, ByVal e As System.EventArgs) Handles HomePageMenuItem.Click
         System.Diagnostics.Process.Start("http://www.homepage.example/")
     End Sub
 #End Region
