@@ -470,6 +470,35 @@ Partial Public Class MainForm
     End Sub
 #End Region
 
+#Region "関数名 : CreateNewDataFile "
+    ''' <summary>
+    ''' Makes the next free DataNNNN.mdb in the Database folder from the template
+    ''' Default\Data0001.mdb, writes it to Config.ini as the data file in use and reconnects.
+    ''' </summary>
+    Public Sub CreateNewDataFile(ByVal sender As Object, ByVal e As EventArgs)
+        Dim folder As String = Path.Combine(Application.StartupPath, "Database")
+        Dim no As Integer = 1
+        Do While File.Exists(Path.Combine(folder, "Data" & Format(no, "0000") & ".mdb"))
+            no += 1
+        Loop
+        Dim fileName As String = "Data" & Format(no, "0000") & ".mdb"
+        File.Copy(Path.Combine(Application.StartupPath, "Default", "Data0001.mdb"), Path.Combine(folder, fileName))
+        DataHelpers.WritePrivateProfileString("DB_Connection", "DataSource", Path.Combine(folder, fileName), _configFilePath)
+        DataHelpers.WritePrivateProfileString("DB_Connection", "DefaultDB", fileName, _configFilePath)
+        _companyName = Format(no, "0000")
+        _defaultDbName = fileName
+        Call InitializeConnection()
+    End Sub
+
+    ''' <summary>
+    ''' First run: LoadSettings has just made the Database folder, so the first data file is made
+    ''' in it and connected.
+    ''' </summary>
+    Public Sub ShowBasicSettings(ByVal sender As Object, ByVal e As EventArgs)
+        Call CreateNewDataFile(sender, e)
+    End Sub
+#End Region
+
 #Region "関数名 : EncryptText "
     '//********************************************************************
     '//

@@ -23,63 +23,63 @@ Public Class MainMenuForm
         ' Focus goes to the footer panel before MainForm opens the chosen screen. Every menu
         ' button follows this same pattern.
         Me.DetailFooterPanel.Focus()
-        MainForm.Instance.sn_Seikyu_Print(New Object, New System.EventArgs)
+        MainForm.Instance.MenuCustomerSalesSummary_Click(New Object, New System.EventArgs)
     End Sub
     Private Sub DaySalesSummaryButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles DaySalesSummaryButton.Click
         Me.DetailFooterPanel.Focus()
-        MainForm.Instance.UriSum_Day_1_Print(New Object, New System.EventArgs)
+        MainForm.Instance.MenuDailySalesSummary_Click(New Object, New System.EventArgs)
     End Sub
     Private Sub DaySalesDetailButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles DaySalesDetailButton.Click
         Me.DetailFooterPanel.Focus()
-        MainForm.Instance.UriSum_Denpyo_1_Print(New Object, New System.EventArgs)
+        MainForm.Instance.MenuDailySlipSalesSummary_Click(New Object, New System.EventArgs)
     End Sub
     Private Sub DepositButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles DepositButton.Click
         Me.DetailFooterPanel.Focus()
-        MainForm.Instance.Nyukin_Print(New Object, New System.EventArgs)
+        MainForm.Instance.MenuReceiptDetails_Click(New Object, New System.EventArgs)
     End Sub
     Private Sub DbUtilButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles DbUtilButton.Click
         Me.DetailFooterPanel.Focus()
-        MainForm.Instance.tantou(New Object, New System.EventArgs)
+        MainForm.Instance.MenuAboutBox_Click(New Object, New System.EventArgs)
     End Sub
     Private Sub CompanyInfoButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CompanyInfoButton.Click
         Me.DetailFooterPanel.Focus()
-        MainForm.Instance.setup(New Object, New System.EventArgs)
+        MainForm.Instance.MenuCompanyInfo_Click(New Object, New System.EventArgs)
     End Sub
     Private Sub NewQuotationButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles NewQuotationButton.Click
         Me.DetailFooterPanel.Focus()
-        MainForm.Instance.Mitumori(New Object, New System.EventArgs)
+        MainForm.Instance.MenuNewEstimateSlip_Click(New Object, New System.EventArgs)
     End Sub
     Private Sub NewDeliveryButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles NewDeliveryButton.Click
         Me.DetailFooterPanel.Focus()
-        MainForm.Instance.Nouhin(New Object, New System.EventArgs)
+        MainForm.Instance.MenuNewDeliveryNote_Click(New Object, New System.EventArgs)
     End Sub
     Private Sub NewInvoiceButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles NewInvoiceButton.Click
         Me.DetailFooterPanel.Focus()
-        MainForm.Instance.seikyu(New Object, New System.EventArgs)
+        MainForm.Instance.MenuNewInvoice_Click(New Object, New System.EventArgs)
     End Sub
     Private Sub NewItemSetButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewItemSetButton.Click
         Me.DetailFooterPanel.Focus()
-        MainForm.Instance.Sin_Set(New Object, New System.EventArgs)
+        MainForm.Instance.MenuItemDetail_Click(New Object, New System.EventArgs)
     End Sub
     Private Sub NewItemSingleButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewItemSingleButton.Click
         Me.DetailFooterPanel.Focus()
-        MainForm.Instance.Sin_Soro(New Object, New System.EventArgs)
+        MainForm.Instance.MenuOptions_Click(New Object, New System.EventArgs)
     End Sub
     Private Sub NewCustomerButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles NewCustomerButton.Click
         Me.DetailFooterPanel.Focus()
-        MainForm.Instance.Sin_Tokuisaki(New Object, New System.EventArgs)
+        MainForm.Instance.MenuCustomerDetailDialog_Click(New Object, New System.EventArgs)
     End Sub
     Private Sub ViewCustomerButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ViewCustomerButton.Click
         Me.DetailFooterPanel.Focus()
-        MainForm.Instance.Tokuisaki_View(New Object, New System.EventArgs)
+        MainForm.Instance.MenuCustomerDetails_Click(New Object, New System.EventArgs)
     End Sub
     Private Sub ViewDenpyoButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ViewDenpyoButton.Click
         Me.DetailFooterPanel.Focus()
-        MainForm.Instance.Denpyou_View(New Object, New System.EventArgs)
+        MainForm.Instance.MenuShowSlipDetails_Click(New Object, New System.EventArgs)
     End Sub
     Private Sub ViewItemButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ViewItemButton.Click
         Me.DetailFooterPanel.Focus()
-        MainForm.Instance.Item_View(New Object, New System.EventArgs)
+        MainForm.Instance.MenuItemDetails_Click(New Object, New System.EventArgs)
     End Sub
     Private Sub QuitButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles QuitButton.Click
         Me.DetailFooterPanel.Focus()

@@ -390,7 +390,7 @@ Namespace Global.Utilities
             Dim resultSet As New DataSet
 
             If connectionString Is Nothing Then
-                connectionString = My.Forms.MainForm.ConnectionString
+                connectionString = Sales.My.Forms.MainForm.DbConnection
             End If
 
             ' Input Parameter Check
@@ -584,7 +584,7 @@ Namespace Global.Utilities
 
                 command.CommandText = "SELECT * FROM TM_ConnectPC" & _
                                        " WHERE ConnectPC=?"
-                command.Parameters.AddWithValue("@ConnectPC", My.Computer.Name)
+                command.Parameters.AddWithValue("@ConnectPC", Sales.My.Computer.Name)
                 reader = command.ExecuteReader
 
                 If reader.HasRows = True Then
