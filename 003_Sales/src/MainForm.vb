@@ -287,7 +287,7 @@ Partial Public Class MainForm
     ''' BackImage.png stops the main window from being created at all. GDI+ keeps the file locked
     ''' for as long as this Bitmap is alive.
     ''' </summary>
-    Private _backdropImage As Bitmap = New Bitmap(Application.StartupPath & "\BackImage.png")
+    Private _backdropImage As Bitmap = New Bitmap(IO.Path.Combine(Application.StartupPath, "BackImage.png"))
 
     ''' <summary>
     ''' In VB, every field initializer above runs before InitializeComponent. The designer code can
