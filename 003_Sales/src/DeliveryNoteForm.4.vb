@@ -32,9 +32,9 @@ Partial Public Class DeliveryNoteForm
 
         '---------------------------------------------------------------
         '伝票種の「新規作成」「コピー新規」モードの時、伝票番号が重複している時は最大値を付番
-        If Trim(txtOriginalSlipNo.Text) <> Trim(txtSlipNo.Text) Then
+        If Trim(txt_DenpyoNo_OLD.Text) <> Trim(txt_DenpyoNo.Text) Then
             '登録しようとしている伝票番号がすでに存在するか確認する
-            checkSql = "SELECT COUNT(*) FROM TT_伝票H WHERE 伝票種=" & _slipType & " AND 伝票番号=" & CStr(Val(txtSlipNo.Text)) & " "
+            checkSql = "SELECT COUNT(*) FROM TT_伝票H WHERE 伝票種=" & DenpyoKbn & " AND 伝票番号=" & CStr(Val(txt_DenpyoNo.Text)) & " "
             ' This check runs only when the number differs from the one loaded: a new or copied
             ' slip, or a hand-edited number. Even after OK sets a usable number, the save stops
             ' and returns False, so the user has to save again.
@@ -51,10 +51,10 @@ Partial Public Class DeliveryNoteForm
                                    MessageBoxIcon.Error) = Windows.Forms.DialogResult.OK Then
                     ' A blank original number means the slip was never saved, so it takes the next
                     ' free number. Otherwise it goes back to its own saved number.
-                    If Trim(txtOriginalSlipNo.Text) = "" Then
-                        txtSlipNo.Text = GetNextSlipNumber()
+                    If Trim(txt_DenpyoNo_OLD.Text) = "" Then
+                        txt_DenpyoNo.Text = GetNextSlipNumber()
                     Else
-                        txtSlipNo.Text = txtOriginalSlipNo.Text
+                        txt_DenpyoNo.Text = txt_DenpyoNo_OLD.Text
                     End If
                 End If
                 SaveSlip = False
@@ -63,20 +63,20 @@ Partial Public Class DeliveryNoteForm
         End If
 
         '-------------------------------------------------------------------------------
-        Select Case _editMode
-            ' In edit modes 1 and 3 the destination is cleared and amount output reset before
-            ' saving. No destination row is added below, and the header stores an empty
-            ' destination with code 0.
+        Select Case DenpyoKbn
+            ' On an estimate (1) or an invoice (3) the destination is cleared and amount output
+            ' reset before saving. No destination row is added below, and the header stores an
+            ' empty destination with code 0.
             Case 1, 3
-                txtDeliveryCode.Text = ""               '納品先コード
-                txtDeliveryName.Text = ""               '納品先名
-                txtDeliveryHonorific.Text = ""               '納品先敬称
-                cmbAmountOutput.SelectedIndex = 0
+                txt_NouhinsakiCode.Text = ""               '納品先コード
+                txt_NouhinsakiName.Text = ""               '納品先名
+                cmb_Keisyo2.Text = ""               '納品先敬称
+                cmb_Kingaku_Out.SelectedIndex = 0
         End Select
 
         '------------------------------------------------------------------
         '入力データに不足がないかチェックする
-        If txtCustomerName.Text.Trim <> "" Then
+        If txt_TokuisakiName.Text.Trim <> "" Then
             hasData = True
         End If
         If Not hasData Then
@@ -90,15 +90,15 @@ Partial Public Class DeliveryNoteForm
 
         '-----------------------------------------------------------------
         '伝票データを登録する
-        If IsNumeric(txtSlipNo.Text) = True Then
+        If IsNumeric(txt_DenpyoNo.Text) = True Then
             ' CInt rounds a fractional number and throws for values outside the Integer range.
-            slipNo = CInt(txtSlipNo.Text)
+            slipNo = CInt(txt_DenpyoNo.Text)
         Else
             slipNo = GetNextSlipNumber()
         End If
 
         '入力された伝票番号と更新日時をもとにデータを追加する
-        checkSql = "SELECT COUNT(*) FROM TT_伝票H WHERE 伝票種=" & _slipType & " AND 伝票番号=" & CStr(slipNo) & " AND 更新日>#" _
+        checkSql = "SELECT COUNT(*) FROM TT_伝票H WHERE 伝票種=" & DenpyoKbn & " AND 伝票番号=" & CStr(slipNo) & " AND 更新日>#" _
                 & Format(_deliveryDate, "yyyy/MM/dd HH:mm:ss") & "#"
         If (Utilities.DataHelpers.GetLongScalar(_connectionString, checkSql) > 0) Then
             '同一伝票番号の伝票が存在する
@@ -113,9 +113,9 @@ Partial Public Class DeliveryNoteForm
                 ' Choosing OK moves the slip to the next free number and clears the created date.
                 ' The slip is then saved as a new one, with a fresh creation stamp and a NULL
                 ' update stamp, and the newer row is not overwritten.
-                txtSlipNo.Text = GetNextSlipNumber()
-                slipNo = CInt(txtSlipNo.Text)
-                txtCreatedDate.Text = ""
+                txt_DenpyoNo.Text = GetNextSlipNumber()
+                slipNo = CInt(txt_DenpyoNo.Text)
+                txt_AddNewDate.Text = ""
             Else
                 SaveSlip = False
                 Return SaveSlip
@@ -127,7 +127,7 @@ Partial Public Class DeliveryNoteForm
 
         '------------------------------------------------------------------
         '新規得意先データであれば得意先の追加を行う
-        If txtCustomerCode.Text = "" And txtCustomerName.Text <> "" Then
+        If txt_TokuisakiCode.Text = "" And txt_TokuisakiName.Text <> "" Then
             '得意先データの最後を割り振る
             customerSeq = GetNextCustomerSeq()
 
@@ -153,10 +153,10 @@ Partial Public Class DeliveryNoteForm
             sql = sql & "VALUES " & Chr(13) & Chr(10)
             sql = sql & "( " & Chr(13) & Chr(10)
             sql = sql & customerSeq & ", " & Chr(13) & Chr(10)                                           'SEQ
-            sql = sql & "'" & txtCustomerName.Text.Replace("'", "''") & "', " & Chr(13) & Chr(10)            '得意先名
+            sql = sql & "'" & txt_TokuisakiName.Text.Replace("'", "''") & "', " & Chr(13) & Chr(10)            '得意先名
 
             sql = sql & "'', " & Chr(13) & Chr(10)                          '得意先カナ
-            sql = sql & "'" & txtCustomerHonorific.Text.Replace("'", "''") & "', " & Chr(13) & Chr(10)            '得意先敬称
+            sql = sql & "'" & cmb_Keisyo.Text.Replace("'", "''") & "', " & Chr(13) & Chr(10)            '得意先敬称
             sql = sql & "'', " & Chr(13) & Chr(10)                          '得意先代表者名
             sql = sql & "'', " & Chr(13) & Chr(10)                          '得意先郵便番号
             sql = sql & "'', " & Chr(13) & Chr(10)                          '得意先住所1
@@ -182,7 +182,7 @@ Partial Public Class DeliveryNoteForm
             End If
         End If
 
-        If txtDeliveryCode.Text = "" And txtDeliveryName.Text <> "" Then
+        If txt_NouhinsakiCode.Text = "" And txt_NouhinsakiName.Text <> "" Then
             '納品先データの最後を割り振る
             deliverySeq = GetNextCustomerSeq()
 
@@ -209,10 +209,10 @@ Partial Public Class DeliveryNoteForm
             sql = sql & "VALUES " & Chr(13) & Chr(10)
             sql = sql & "( " & Chr(13) & Chr(10)
             sql = sql & deliverySeq & ", " & Chr(13) & Chr(10)                                                  'SEQ
-            sql = sql & "'" & txtDeliveryName.Text.Replace("'", "''") & "', " & Chr(13) & Chr(10)                   '納品先名
+            sql = sql & "'" & txt_NouhinsakiName.Text.Replace("'", "''") & "', " & Chr(13) & Chr(10)                   '納品先名
 
             sql = sql & "'', " & Chr(13) & Chr(10)                      '納品先カナ
-            sql = sql & "'" & txtDeliveryHonorific.Text.Replace("'", "''") & "', " & Chr(13) & Chr(10)                   '納品先敬称
+            sql = sql & "'" & cmb_Keisyo2.Text.Replace("'", "''") & "', " & Chr(13) & Chr(10)                   '納品先敬称
             sql = sql & "'', " & Chr(13) & Chr(10)                      '納品先代表者名
             sql = sql & "'', " & Chr(13) & Chr(10)                      '納品先郵便番号
             sql = sql & "'', " & Chr(13) & Chr(10)                      '納品先住所1
@@ -242,12 +242,12 @@ Partial Public Class DeliveryNoteForm
         'データベースへの登録を行う
         '---------------------------------
 
-        If IsNumeric(txtCustomerCode.Text) Then
+        If IsNumeric(txt_TokuisakiCode.Text) Then
             ' Values outside the Integer range throw on the CInt step.
-            customerSeq = CInt(CLng(txtCustomerCode.Text))
+            customerSeq = CInt(CLng(txt_TokuisakiCode.Text))
         End If
-        If IsNumeric(txtDeliveryCode.Text) Then
-            deliverySeq = CInt(CLng(txtDeliveryCode.Text))
+        If IsNumeric(txt_NouhinsakiCode.Text) Then
+            deliverySeq = CInt(CLng(txt_NouhinsakiCode.Text))
         End If
 
         ' The whole header INSERT is built before the old row is deleted. A conversion error in
@@ -290,24 +290,24 @@ Partial Public Class DeliveryNoteForm
         sql = sql & "更新PC名 " & Chr(13) & Chr(10)
         sql = sql & ") " & Chr(13) & Chr(10)
         sql = sql & "VALUES( " & Chr(13) & Chr(10)
-        sql = sql & _slipType & "," & Chr(13) & Chr(10)                                       '伝票種
+        sql = sql & DenpyoKbn & "," & Chr(13) & Chr(10)                                       '伝票種
         sql = sql & slipNo & "," & Chr(13) & Chr(10)                                       '伝票番号
-        sql = sql & "#" & Format(dtpDate.Value, "yyyy/MM/dd HH:mm:ss") & "#, " & Chr(13) & Chr(10)  '日付
+        sql = sql & "#" & Format(dtp_DenpyoDate.Value, "yyyy/MM/dd HH:mm:ss") & "#, " & Chr(13) & Chr(10)  '日付
         sql = sql & customerSeq & ", " & Chr(13) & Chr(10)                                    '得意先コード
-        sql = sql & "'" & txtCustomerName.Text.Replace("'", "''") & "', " & Chr(13) & Chr(10)       '得意先名
-        sql = sql & "'" & txtCustomerHonorific.Text.Replace("'", "''") & "', " & Chr(13) & Chr(10)       '敬称
+        sql = sql & "'" & txt_TokuisakiName.Text.Replace("'", "''") & "', " & Chr(13) & Chr(10)       '得意先名
+        sql = sql & "'" & cmb_Keisyo.Text.Replace("'", "''") & "', " & Chr(13) & Chr(10)       '敬称
 
         sql = sql & deliverySeq & ", " & Chr(13) & Chr(10)                                    '納品先コード
-        sql = sql & "'" & txtDeliveryName.Text.Replace("'", "''") & "', " & Chr(13) & Chr(10)       '納品先名
-        sql = sql & "'" & txtDeliveryHonorific.Text.Replace("'", "''") & "', " & Chr(13) & Chr(10)       '敬称
+        sql = sql & "'" & txt_NouhinsakiName.Text.Replace("'", "''") & "', " & Chr(13) & Chr(10)       '納品先名
+        sql = sql & "'" & cmb_Keisyo2.Text.Replace("'", "''") & "', " & Chr(13) & Chr(10)       '敬称
 
-        sql = sql & "'" & txtSubject.Text.Replace("'", "''") & "', " & Chr(13) & Chr(10)       '件名
-        sql = sql & "'" & txtDeliveryDeadline.Text.Replace("'", "''") & "', " & Chr(13) & Chr(10)       '受渡期日
-        sql = sql & "'" & txtDeliveryPlace.Text.Replace("'", "''") & "', " & Chr(13) & Chr(10)       '受渡場所
-        sql = sql & "'" & txtTradeTerms.Text.Replace("'", "''") & "',"  & Chr(13) & Chr(10)       '取引方法
-        sql = sql & "'" & txtExpiry.Text.Replace("'", "''") & "', " & Chr(13) & Chr(10)       '有効期限
+        sql = sql & "'" & txt_Title.Text.Replace("'", "''") & "', " & Chr(13) & Chr(10)       '件名
+        sql = sql & "'" & txt_Nouki.Text.Replace("'", "''") & "', " & Chr(13) & Chr(10)       '受渡期日
+        sql = sql & "'" & txt_Place.Text.Replace("'", "''") & "', " & Chr(13) & Chr(10)       '受渡場所
+        sql = sql & "'" & txt_How.Text.Replace("'", "''") & "',"  & Chr(13) & Chr(10)       '取引方法
+        sql = sql & "'" & txt_Kigen.Text.Replace("'", "''") & "', " & Chr(13) & Chr(10)       '有効期限
         '金額出力フラグ
-        Select Case cmbAmountOutput.SelectedIndex
+        Select Case cmb_Kingaku_Out.SelectedIndex
             Case 0
                 sql = sql & "0, " & Chr(13) & Chr(10)
             Case 1
@@ -338,7 +338,7 @@ Partial Public Class DeliveryNoteForm
             sql = sql & "NULL, " & Chr(13) & Chr(10)
         End If
         '入金フラグ
-        Select Case cmbPaymentFlag.SelectedIndex
+        Select Case cmb_Nyukin.SelectedIndex
             Case 0
                 sql = sql & "0, " & Chr(13) & Chr(10)
             Case 1
@@ -353,10 +353,10 @@ Partial Public Class DeliveryNoteForm
         End Select
         sql = sql & Details_List1.Zeiritu & ", " & Chr(13) & Chr(10)               '消費税率
         sql = sql & Details_List1.HowToCalc & ", " & Chr(13) & Chr(10)               '消費税計算方法
-        sql = sql & "'" & txtRemarks1.Text.Replace("'", "''") & "', " & Chr(13) & Chr(10)       '備考1
-        sql = sql & "'" & txtRemarks2.Text.Replace("'", "''") & "', " & Chr(13) & Chr(10)       '備考2
-        sql = sql & "'" & txtRemarks3.Text.Replace("'", "''") & "', " & Chr(13) & Chr(10)       '備考3
-        sql = sql & "'" & txtRemarks4.Text.Replace("'", "''") & "', " & Chr(13) & Chr(10)       '備考4
+        sql = sql & "'" & txt_Bikou1.Text.Replace("'", "''") & "', " & Chr(13) & Chr(10)       '備考1
+        sql = sql & "'" & txt_Bikou2.Text.Replace("'", "''") & "', " & Chr(13) & Chr(10)       '備考2
+        sql = sql & "'" & txt_Bikou3.Text.Replace("'", "''") & "', " & Chr(13) & Chr(10)       '備考3
+        sql = sql & "'" & txt_Bikou4.Text.Replace("'", "''") & "', " & Chr(13) & Chr(10)       '備考4
         ' Needs at least one row in _companySettings.
         sql = sql & _companySettings.Rows(0)("小数点以下桁数") & ", " & Chr(13) & Chr(10)            '小数点以下桁数
 
@@ -368,7 +368,7 @@ Partial Public Class DeliveryNoteForm
         ' No created date means a first save: the added stamp is now and the update stamp stays
         ' NULL. Otherwise the original creation date and PC are kept, and the update stamp is set
         ' to now.
-        If txtCreatedDate.Text = "" Then    '履歴情報がないとき（新規追加）
+        If txt_AddNewDate.Text = "" Then    '履歴情報がないとき（新規追加）
             sql = sql & "#" & Format(updateTime, "yyyy/MM/dd HH:mm:ss") & "#," & Chr(13) & Chr(10)
             sql = sql & "'" & updatePcName & "', " & Chr(13) & Chr(10)
             sql = sql & "NULL, " & Chr(13) & Chr(10)
@@ -376,18 +376,18 @@ Partial Public Class DeliveryNoteForm
         Else
             ' The original creation date is kept, but it is written in the current culture's
             ' default date format, not in the fixed pattern used for the other date literals.
-            sql = sql & "#" & Date.Parse(txtCreatedDate.Text) & "#,"
+            sql = sql & "#" & Date.Parse(txt_AddNewDate.Text) & "#,"
             sql = sql & Chr(13) & Chr(10)
-            sql = sql & "'" & txtCreatedPc.Text.Replace("'", "''") & "', " & Chr(13) & Chr(10)                                       '追加PC名
+            sql = sql & "'" & txt_AddNewPC.Text.Replace("'", "''") & "', " & Chr(13) & Chr(10)                                       '追加PC名
             sql = sql & "#" & Format(System.DateTime.Now, "yyyy/MM/dd HH:mm:ss") & "#," & Chr(13) & Chr(10)   '更新日
             sql = sql & "'" & My.Computer.Name & "' " & Chr(13) & Chr(10)                                  '更新PC名
         End If
         sql = sql & ") " & Chr(13) & Chr(10)
 
         '保存するデータが存在していれば削除する
-        checkSql = "SELECT COUNT(*) FROM TT_伝票H WHERE 伝票種=" & _slipType & " AND 伝票番号=" & CStr(slipNo)
+        checkSql = "SELECT COUNT(*) FROM TT_伝票H WHERE 伝票種=" & DenpyoKbn & " AND 伝票番号=" & CStr(slipNo)
         If (Utilities.DataHelpers.GetLongScalar(_connectionString, checkSql) > 0) Then
-            checkSql = "DELETE FROM TT_伝票H WHERE 伝票種=" & _slipType & " AND 伝票番号=" & CStr(slipNo)
+            checkSql = "DELETE FROM TT_伝票H WHERE 伝票種=" & DenpyoKbn & " AND 伝票番号=" & CStr(slipNo)
             If Utilities.DataHelpers.TryExecuteNonQuery(_connectionString, checkSql) = False Then
                 MessageBox.Show("前回保存データの削除に失敗しました。" & Chr(13) & Chr(10) & "ヘッダ情報", _
                                 "保存時エラー", _
@@ -412,9 +412,9 @@ Partial Public Class DeliveryNoteForm
         'データベースへの登録を行う
         '---------------------------------
         '保存するデータが存在していれば削除する
-        checkSql = "SELECT COUNT(*) FROM TT_伝票M WHERE 伝票種=" & _slipType & " AND 伝票番号=" & CStr(slipNo)
+        checkSql = "SELECT COUNT(*) FROM TT_伝票M WHERE 伝票種=" & DenpyoKbn & " AND 伝票番号=" & CStr(slipNo)
         If (Utilities.DataHelpers.GetLongScalar(_connectionString, checkSql) > 0) Then
-            checkSql = "DELETE FROM TT_伝票M WHERE 伝票種=" & _slipType & " AND 伝票番号=" & CStr(slipNo)
+            checkSql = "DELETE FROM TT_伝票M WHERE 伝票種=" & DenpyoKbn & " AND 伝票番号=" & CStr(slipNo)
             If Utilities.DataHelpers.TryExecuteNonQuery(_connectionString, checkSql) = False Then
                 MessageBox.Show("前回保存データの削除に失敗しました。" & Chr(13) & Chr(10) & "明細情報", _
                                 "保存時エラー", _
@@ -454,7 +454,7 @@ Partial Public Class DeliveryNoteForm
                 sql = sql & ") " & Chr(13) & Chr(10)
                 sql = sql & "VALUES " & Chr(13) & Chr(10)
                 sql = sql & "( " & Chr(13) & Chr(10)
-                sql = sql & _slipType & ", " & Chr(13) & Chr(10)                                                      '伝票種
+                sql = sql & DenpyoKbn & ", " & Chr(13) & Chr(10)                                                      '伝票種
                 sql = sql & slipNo & ", " & Chr(13) & Chr(10)                                                      '伝票番号
                 sql = sql & (rowIndex + 1) & ", " & Chr(13) & Chr(10)                                                        '明細番号
                 '項目番号
@@ -505,7 +505,7 @@ Partial Public Class DeliveryNoteForm
 
 
         '伝票番号最大値の更新
-        Select Case _slipType
+        Select Case DenpyoKbn
             Case 1          '見積書
                 sql = "UPDATE TM_自社 SET 開始伝票番号_見積=" & slipNo + 1 & " WHERE SEQ=1"
             Case 2          '納品書
@@ -523,24 +523,69 @@ Partial Public Class DeliveryNoteForm
         End If
         '------------------------------------------------------------------
         '保存ボタンのクリックが終わった後、再読み込みは行わず現在のデータを更新
-        txtOriginalSlipNo.Text = txtSlipNo.Text
+        txt_DenpyoNo_OLD.Text = txt_DenpyoNo.Text
 
         '更新日
         If Not IsDBNull(updateTime) Then
-            txtUpdatedDate.Text = Format(updateTime, "yyyy/MM/dd HH:mm:ss")
-            txtUpdatedPc.Text = CStr(IIf(IsDBNull(updatePcName), "", updatePcName))
+            txt_UpdateDate.Text = Format(updateTime, "yyyy/MM/dd HH:mm:ss")
+            txt_UpdatePC.Text = CStr(IIf(IsDBNull(updatePcName), "", updatePcName))
 
             ' _deliveryDate becomes the baseline for the next version check. _expiryText holds the
             ' update PC name that the activation handler shows in the status bar.
             _deliveryDate = updateTime
-            _expiryText = txtUpdatedPc.Text
-            MainForm.Instance.StatusLabel02.Text = "更新日:" & txtUpdatedDate.Text & " "
-            If txtUpdatedPc.Text.Trim <> "" Then MainForm.Instance.StatusLabel02.Text = MainForm.Instance.StatusLabel02.Text & "(" & txtUpdatedPc.Text.Trim & ") "
+            _expiryText = txt_UpdatePC.Text
+            MainForm.Instance.StatusLabel02.Text = "更新日:" & txt_UpdateDate.Text & " "
+            If txt_UpdatePC.Text.Trim <> "" Then MainForm.Instance.StatusLabel02.Text = MainForm.Instance.StatusLabel02.Text & "(" & txt_UpdatePC.Text.Trim & ") "
         Else
             MainForm.Instance.StatusLabel02.Text = ""
         End If
         SaveSlip = True
         Return SaveSlip
+    End Function
+
+    ''' <summary>
+    ''' An editor opened on a saved slip (SyoriKubun 2) loads it. A new one that CopyDenpyo has not
+    ''' filled takes the next number, unpaid and with no amounts printed.
+    ''' </summary>
+    Private Sub Form_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        If SyoriKubun = 2 Then
+            LoadSlip()
+        ElseIf txt_DenpyoNo.Text = "" Then
+            txt_DenpyoNo.Text = GetNextSlipNumber()
+            cmb_Kingaku_Out.SelectedIndex = 0
+            cmb_Nyukin.SelectedIndex = 0
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Fills this new editor from the saved slip of the given kind and number. The copy keeps this
+    ''' editor's kind and takes the next number.
+    ''' </summary>
+    Public Sub CopyDenpyo(ByVal kind As Integer, ByVal number As Integer)
+        Dim header As New DataTable
+        Dim details As New DataTable
+        Utilities.DataHelpers.TryFillDataTableWithParameters(header, _connectionString, "SELECT * FROM TT_伝票H WHERE 伝票種=? AND 伝票番号=?", kind, number)
+        Utilities.DataHelpers.TryFillDataTableWithParameters(details, _connectionString, "SELECT * FROM TT_伝票M WHERE 伝票種=? AND 伝票番号=? ORDER BY 明細番号", kind, number)
+        PopulateInvoice(SyoriKubun, header, details)
+    End Sub
+
+    ''' <summary>
+    ''' The next number for this kind: the start number kept in TM_自社, or one past the highest
+    ''' number already in TT_伝票H when that is larger.
+    ''' </summary>
+    Private Function GetNextSlipNumber() As Integer
+        Dim lastSlip As New DataTable
+        Dim startColumn As String = Choose(DenpyoKbn, "開始伝票番号_見積", "開始伝票番号_納品", "開始伝票番号_請求")
+        Utilities.DataHelpers.TryFillDataTableWithParameters(lastSlip, _connectionString, "SELECT MAX(伝票番号) FROM TT_伝票H WHERE 伝票種=?", DenpyoKbn)
+        GetNextSlipNumber = Val(_companySettings.Rows(0)(startColumn).ToString)
+        If Not IsDBNull(lastSlip.Rows(0)(0)) Then GetNextSlipNumber = Math.Max(GetNextSlipNumber, CInt(lastSlip.Rows(0)(0)) + 1)
+    End Function
+
+    ''' <summary>
+    ''' One past the highest customer code in TM_得意先 (1 when it is empty).
+    ''' </summary>
+    Private Function GetNextCustomerSeq() As Integer
+        Return Utilities.DataHelpers.GetLongScalar(_connectionString, "SELECT MAX(SEQ) FROM TM_得意先") + 1
     End Function
 
 #End Region
@@ -551,7 +596,8 @@ Partial Public Class DeliveryNoteForm
     ''' Puts focus back where deactivation recorded it, then sets the main window's buttons and
     ''' status bar for this slip. ToolButton01 is enabled only when grid column 2 was current.
     ''' </summary>
-    Private Sub OnSlipActivated(ByVal sender As Object, ByVal e As System.EventArgs) '表示
+    Private Sub OnSlipActivated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated '表示
+        _defaultInstance = Me
         If Me.ActiveControl IsNot Nothing Then
             If _customerCode = "Details_List1" Then
                 Details_List1.Focus()
@@ -578,7 +624,7 @@ Partial Public Class DeliveryNoteForm
         MainForm.Instance.ToolButton06.Enabled = True
         MainForm.Instance.ButtonOne.Enabled = True
 
-        If _rowCount = 1 Then
+        If SyoriKubun = 1 Then
             MainForm.Instance.DropDownButton03.Enabled = False
             MainForm.Instance.MenuItemTwentyThree.Enabled = False
             MainForm.Instance.ToolButton03.Enabled = False
@@ -597,18 +643,18 @@ Partial Public Class DeliveryNoteForm
         MainForm.Instance.StatusLabel01.Text = _headerText
 
         '作成日時、更新日時を更新する
-        If IsDate(txtCreatedDate.Text) Then
-            MainForm.Instance.StatusLabel03.Text = "作成日:" & Format(Date.Parse(txtCreatedDate.Text), "yyyy/MM/dd HH:mm:ss") & " "
+        If IsDate(txt_AddNewDate.Text) Then
+            MainForm.Instance.StatusLabel03.Text = "作成日:" & Format(Date.Parse(txt_AddNewDate.Text), "yyyy/MM/dd HH:mm:ss") & " "
             If MainForm.Instance.StatusLabel03.Text.Trim <> "" Then MainForm.Instance.StatusLabel03.Text = MainForm.Instance.StatusLabel03.Text & "(" & _addedPcName & ") "
         Else
             MainForm.Instance.StatusLabel03.Text = ""
             MainForm.Instance.StatusLabel02.Text = ""
         End If
-        If IsDate(txtUpdatedDate.Text) Then
-            MainForm.Instance.StatusLabel02.Text = "更新日:" & Format(Date.Parse(txtUpdatedDate.Text), "yyyy/MM/dd HH:mm:ss") & " "
-            ' The PC name shown comes from _expiryText, which is kept equal to txtUpdatedPc after
+        If IsDate(txt_UpdateDate.Text) Then
+            MainForm.Instance.StatusLabel02.Text = "更新日:" & Format(Date.Parse(txt_UpdateDate.Text), "yyyy/MM/dd HH:mm:ss") & " "
+            ' The PC name shown comes from _expiryText, which is kept equal to txt_UpdatePC after
             ' a save.
-            If txtUpdatedPc.Text.Trim <> "" Then MainForm.Instance.StatusLabel02.Text = MainForm.Instance.StatusLabel02.Text & "(" & _expiryText & ") "
+            If txt_UpdatePC.Text.Trim <> "" Then MainForm.Instance.StatusLabel02.Text = MainForm.Instance.StatusLabel02.Text & "(" & _expiryText & ") "
         Else
             MainForm.Instance.StatusLabel02.Text = ""
         End If
@@ -620,7 +666,7 @@ Partial Public Class DeliveryNoteForm
     ''' Records whether the grid had focus, with its current column and row, so activation can
     ''' return the cursor there. With no active control, the previous record is kept.
     ''' </summary>
-    Private Sub OnSlipDeactivated(ByVal sender As Object, ByVal e As System.EventArgs) '非表示
+    Private Sub OnSlipDeactivated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Deactivate '非表示
         If Me.ActiveControl IsNot Nothing Then
 
             '============================記録
@@ -660,6 +706,78 @@ Partial Public Class DeliveryNoteForm
         MainForm.Instance.StatusLabel01.Text = _headerText
         MainForm.Instance.StatusLabel03.Text = ""     '作成日時
         MainForm.Instance.StatusLabel02.Text = ""     '更新日時
+    End Sub
+
+    ''' <summary>
+    ''' Follows the grid's current cell: its guidance goes to the status bar, the line commands are
+    ''' enabled while a cell has focus, and 検索 only in the item code column.
+    ''' </summary>
+    Private Sub Details_List1_ColumnRowChanged(ByVal Column As Integer, ByVal Row As Integer) Handles Details_List1.ColumnRowChanged
+        _headerText = Details_List1.StatusText
+        MainForm.Instance.StatusLabel01.Text = _headerText
+        MainForm.Instance.DropDownButton04.Enabled = Details_List1.ToolLineProcEnabled
+        MainForm.Instance.MenuItemSix.Enabled = Details_List1.ToolLineProcEnabled
+        MainForm.Instance.ToolButton01.Enabled = (Column = 2)
+    End Sub
+
+    ''' <summary>
+    ''' 検索 on the customer code: the customer list opens as a picker.
+    ''' </summary>
+    Public Sub txt_TokuisakiCode_GotFocus()
+        SelectCustomer(txt_TokuisakiCode, txt_TokuisakiName, cmb_Keisyo)
+    End Sub
+
+    ''' <summary>
+    ''' 検索 on the delivery destination code: the customer list opens as a picker.
+    ''' </summary>
+    Public Sub txt_NouhinsakiCode_GotFocus()
+        SelectCustomer(txt_NouhinsakiCode, txt_NouhinsakiName, cmb_Keisyo2)
+    End Sub
+
+    ''' <summary>
+    ''' The customer chosen in the picker fills the code, name and honorific boxes given.
+    ''' </summary>
+    Private Sub SelectCustomer(ByVal codeBox As TextBox, ByVal nameBox As TextBox, ByVal honorificBox As ComboBox)
+        Dim frmCustomer As New CustomerDetailsForm
+        Dim customer As New DataTable
+        frmCustomer.Owner = Me
+        frmCustomer.InitializeForm()
+        frmCustomer.LoadCustomers()
+        frmCustomer.SelectButton.Visible = True
+        SelectedCustomerCode = ""
+        frmCustomer.ShowDialog()
+        frmCustomer.Dispose()
+        If Utilities.DataHelpers.TryFillDataTableWithParameters(customer, _connectionString, "SELECT * FROM TM_得意先 WHERE SEQ=?", Val(SelectedCustomerCode)) Then
+            codeBox.Text = Format(customer.Rows(0)("SEQ"), "000000")
+            nameBox.Text = customer.Rows(0)("得意先名").ToString
+            honorificBox.Text = customer.Rows(0)("敬称").ToString
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' 検索 in the item code column: the item with that code in TM_商品 fills the rest of the line.
+    ''' </summary>
+    Public Sub Details_List1_WheelDown()
+        Dim item As New DataTable
+        Dim row As Integer = Details_List1.CurrentRow
+        If Utilities.DataHelpers.TryFillDataTableWithParameters(item, _connectionString, "SELECT * FROM TM_商品 WHERE 商品コード=?", Val(Details_List1.DetailText(2, row))) Then
+            Details_List1.DetailText(3, row) = item.Rows(0)("商品名").ToString
+            Details_List1.DetailText(5, row) = item.Rows(0)("単位").ToString
+            Details_List1.DetailText(6, row) = Format(item.Rows(0)("単価"), "#,##0")
+            Details_List1.DetailText(8, row) = IIf(item.Rows(0)("課税フラグ") = 1, "非課税", "外税")
+            Details_List1.GetTotalKingaku()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' 削除 in the editor: the slip list opens on this slip, where 削除 deletes it.
+    ''' </summary>
+    Public Sub btn_OpenDetails(ByVal kind As Integer, ByVal number As Integer)
+        MainForm.Instance.ShowSlipDetails(Me, EventArgs.Empty)
+        DenpyoDetailsForm.Current.SlipTypeComboBox.SelectedIndex = kind
+        DenpyoDetailsForm.Current.SlipNoFromTextBox.Text = number
+        DenpyoDetailsForm.Current.SlipNoToTextBox.Text = number
+        DenpyoDetailsForm.Current.OnSearchClick(Me, EventArgs.Empty)
     End Sub
 
 

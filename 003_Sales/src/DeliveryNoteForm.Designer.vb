@@ -185,6 +185,7 @@ Partial Class DeliveryNoteForm
         '
         Me.cmb_Nyukin.Font = New System.Drawing.Font("ＭＳ ゴシック", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.cmb_Nyukin.FormattingEnabled = True
+        Me.cmb_Nyukin.Items.AddRange(New Object() {"未", "済"})
         Me.cmb_Nyukin.ImeMode = System.Windows.Forms.ImeMode.Hiragana
         Me.cmb_Nyukin.Location = New System.Drawing.Point(119, 174)
         Me.cmb_Nyukin.Name = "cmb_Nyukin"
@@ -466,6 +467,7 @@ Partial Class DeliveryNoteForm
         '
         Me.cmb_Kingaku_Out.Font = New System.Drawing.Font("ＭＳ ゴシック", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.cmb_Kingaku_Out.FormattingEnabled = True
+        Me.cmb_Kingaku_Out.Items.AddRange(New Object() {"しない", "する"})
         Me.cmb_Kingaku_Out.ImeMode = System.Windows.Forms.ImeMode.Hiragana
         Me.cmb_Kingaku_Out.Location = New System.Drawing.Point(334, 147)
         Me.cmb_Kingaku_Out.Name = "cmb_Kingaku_Out"
@@ -502,6 +504,7 @@ Partial Class DeliveryNoteForm
         '
         Me.cmb_Keisyo2.Font = New System.Drawing.Font("MS UI Gothic", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.cmb_Keisyo2.FormattingEnabled = True
+        Me.cmb_Keisyo2.Items.AddRange(New Object() {"様", "御中"})
         Me.cmb_Keisyo2.ImeMode = System.Windows.Forms.ImeMode.Hiragana
         Me.cmb_Keisyo2.ItemHeight = 15
         Me.cmb_Keisyo2.Location = New System.Drawing.Point(514, 93)
@@ -593,6 +596,7 @@ Partial Class DeliveryNoteForm
         '
         Me.cmb_Keisyo.Font = New System.Drawing.Font("MS UI Gothic", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.cmb_Keisyo.FormattingEnabled = True
+        Me.cmb_Keisyo.Items.AddRange(New Object() {"様", "御中"})
         Me.cmb_Keisyo.ImeMode = System.Windows.Forms.ImeMode.Hiragana
         Me.cmb_Keisyo.ItemHeight = 15
         Me.cmb_Keisyo.Location = New System.Drawing.Point(515, 66)

@@ -84,9 +84,9 @@ Partial Public Class DeliveryNoteForm
     Public CustomerName As String
     Public Remarks As String
     Private _connectionString As String
-    Private _editMode As Integer
-    Private _rowCount As Integer
-    Private _selectedRow As Integer
+    Public DenpyoKbn As Integer
+    Public SyoriKubun As Integer
+    Public DenpyoNo As Integer
     Private _quantityFormat As String
     Private _categoryText As String
     Private IsEditing As Boolean
@@ -95,10 +95,46 @@ Partial Public Class DeliveryNoteForm
     Private _addedPcName As String
     Private _deliveryDate As Date
     Private _expiryText As String
-    Private _companySettings As DataTable
+    Private _companySettings As New DataTable
     Private _customerCode As String
     Private _amountOutCode As Integer
     Private _focusedRow As Integer
+
+    ''' <summary>
+    ''' The customer list, opened as a picker, writes the chosen code here.
+    ''' </summary>
+    Public SelectedCustomerCode As String = ""
+
+    ''' <summary>
+    ''' The data file is MainForm's, and TM_自社 (row SEQ=1) is read once for the numbering and the
+    ''' decimal places.
+    ''' </summary>
+    Public Sub New()
+
+        ' この呼び出しは、Windows フォーム デザイナで必要です。
+        InitializeComponent()
+
+        _connectionString = MainForm.Instance.DbConnection
+        Utilities.DataHelpers.TryFillDataTable(_companySettings, _connectionString, "SELECT * FROM TM_自社 WHERE SEQ=1")
+    End Sub
+
+    ''' <summary>
+    ''' The editor activated last, which MainForm's 検索 acts on.
+    ''' </summary>
+    Public Shared ReadOnly Property Current() As DeliveryNoteForm
+        Get
+            Return _defaultInstance
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' The number of the slip to load, as the callers put it in the title.
+    ''' </summary>
+    Public ReadOnly Property DenpyoNoText() As String
+        Get
+            Return DenpyoNo.ToString
+        End Get
+    End Property
 
     'フォームがコンポーネントの一覧をクリーンアップするために dispose をオーバーライドします。
     <System.Diagnostics.DebuggerNonUserCode()> _
