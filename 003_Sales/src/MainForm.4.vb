@@ -29,8 +29,8 @@ Partial Public Class MainForm
         'ウィンドウオープン
         fm = New CustomerDetailsForm
         fm.MdiParent = Me	'MDI親設定
-        ' Here Param_Master_Flag is a control with Visible. On DeliveryNoteForm a member of the
-        ' same name takes the values 1 or 2.
+        ' Here Param_Master_Flag is a control with Visible. The slip editor's mode, 1 or 2,
+        ' is DeliveryNoteForm.SyoriKubun.
         fm.Param_Master_Flag.Visible = False
         fm.GridView()
         fm.SetControl()
@@ -473,10 +473,10 @@ Partial Public Class MainForm
         Select Case Me.ActiveMdiChild.Name
 
             Case "frm_20_DenpyoInput"
-                ' Totals are recalculated on the grid before insert_J01_Data runs; keep this
+                ' Totals are recalculated on the grid before SaveSlip runs; keep this
                 ' order.
                 CType(Me.ActiveMdiChild, DeliveryNoteForm).Details_List1.GetTotalKingaku()
-                CType(Me.ActiveMdiChild, DeliveryNoteForm).insert_J01_Data()
+                CType(Me.ActiveMdiChild, DeliveryNoteForm).SaveSlip()
 
 
             Case "frm_M032_ItemDetail_SetInfo"
@@ -504,7 +504,7 @@ Partial Public Class MainForm
                 CType(Me.ActiveMdiChild, ItemDetailSetInfoForm).UpDate_Click()
 
             Case "frm_20_DenpyoInput"
-                CType(Me.ActiveMdiChild, DeliveryNoteForm).Update_Click()
+                CType(Me.ActiveMdiChild, DeliveryNoteForm).Details_List1.LineInsertUp()
 
         End Select
 
@@ -519,15 +519,15 @@ Partial Public Class MainForm
     '******************************************************************
 
     Private Sub PrintActiveChild(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItem40.Click
-        ' Calls Delete_Item on the item set-info window or the slip editor. Other windows ignore
-        ' the command.
+        ' Calls Delete_Item on the item set-info window, or inserts a line below in the slip
+        ' editor. Other windows ignore the command.
         Select Case Me.ActiveMdiChild.Name
 
             Case "frm_M032_ItemDetail_SetInfo"
                 CType(Me.ActiveMdiChild, ItemDetailSetInfoForm).Delete_Item()
 
             Case "frm_20_DenpyoInput"
-                CType(Me.ActiveMdiChild, DeliveryNoteForm).Delete_Item()
+                CType(Me.ActiveMdiChild, DeliveryNoteForm).Details_List1.LineInsertDown()
 
         End Select
     End Sub
@@ -541,15 +541,15 @@ Partial Public Class MainForm
     '******************************************************************
 
     Private Sub ExportActiveChild(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItem41.Click
-        ' Calls ItemUpCopy on the item set-info window or the slip editor. Other windows ignore
-        ' it.
+        ' Calls ItemUpCopy on the item set-info window, or deletes the line in the slip editor.
+        ' Other windows ignore it.
         Select Case Me.ActiveMdiChild.Name
 
             Case "frm_M032_ItemDetail_SetInfo"
                 CType(Me.ActiveMdiChild, ItemDetailSetInfoForm).ItemUpCopy()
 
             Case "frm_20_DenpyoInput"
-                CType(Me.ActiveMdiChild, DeliveryNoteForm).ItemUpCopy()
+                CType(Me.ActiveMdiChild, DeliveryNoteForm).Details_List1.LineDelete()
 
         End Select
     End Sub
@@ -563,15 +563,15 @@ Partial Public Class MainForm
     '******************************************************************
 
     Private Sub ReviseActiveChild(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItemThirty.Click
-        ' Calls ItemDownCopy on the item set-info window or the slip editor. Other windows ignore
-        ' it.
+        ' Calls ItemDownCopy on the item set-info window, or clears the line in the slip editor.
+        ' Other windows ignore it.
         Select Case Me.ActiveMdiChild.Name
 
             Case "frm_M032_ItemDetail_SetInfo"
                 CType(Me.ActiveMdiChild, ItemDetailSetInfoForm).ItemDownCopy()
 
             Case "frm_20_DenpyoInput"
-                CType(Me.ActiveMdiChild, DeliveryNoteForm).ItemDownCopy()
+                CType(Me.ActiveMdiChild, DeliveryNoteForm).Details_List1.LineClear()
 
         End Select
     End Sub
@@ -648,11 +648,11 @@ Partial Public Class MainForm
 
                 'ウィンドウオープン
                 fm = New DeliveryNoteForm
-                ' Param_Master_Flag 2 marks an editor opened on an existing slip, against 1 for a
+                ' SyoriKubun 2 marks an editor opened on an existing slip, against 1 for a
                 ' new one in NewEstimateSlip. Kind, flag and number are all set before the title
                 ' is built and before Show.
                 fm.DenpyoKbn = DenpyoKbn
-                fm.Param_Master_Flag = 2
+                fm.SyoriKubun = 2
                 fm.DenpyoNo = DenpyoNo
 
                 Select Case DenpyoKbn
@@ -717,7 +717,7 @@ Partial Public Class MainForm
                 'ウィンドウオープン
                 fm = New DeliveryNoteForm
                 fm.DenpyoKbn = DenpyoKbn
-                fm.Param_Master_Flag = 2
+                fm.SyoriKubun = 2
                 fm.DenpyoNo = DenpyoNo
                 fm.Text = "請求書 - 編集 - " & fm.DenpyoNoText
                 fm.MdiParent = Me	'MDI親設定
@@ -761,7 +761,7 @@ Partial Public Class MainForm
                 'ウィンドウオープン
                 fm = New DeliveryNoteForm
                 fm.DenpyoKbn = DenpyoKbn
-                fm.Param_Master_Flag = 2
+                fm.SyoriKubun = 2
                 fm.DenpyoNo = DenpyoNo
                 fm.Text = "請求書 - 編集 - " & fm.DenpyoNoText
                 fm.MdiParent = Me	'MDI親設定
@@ -884,11 +884,11 @@ Partial Public Class MainForm
 
         fm = New DeliveryNoteForm
 
-        ' A slip created by this command is always an estimate (kind 1) with Param_Master_Flag 1,
-        ' and it has no slip number.
+        ' A slip created by this command is always an estimate (kind 1) with SyoriKubun 1,
+        ' and the editor gives it the next number.
         fm.Text = "見積書 - 新規作成"
         fm.DenpyoKbn = 1
-        fm.Param_Master_Flag = 1
+        fm.SyoriKubun = 1
 
         fm.MdiParent = Me	'MDI親設定
         fm.Show()

@@ -26,7 +26,7 @@ Partial Public Class MainForm
 
         Dim frm20 As New DeliveryNoteForm
         frm20.Text = "納品書 - 新規作成"
-        frm20.SyorituKubun = 2
+        frm20.DenpyoKbn = 2
         '新規ボタン押下
         frm20.SyoriKubun = 1
         'ﾒﾆｭｰｺﾝﾄﾛｰﾙに制御を戻す
@@ -55,7 +55,7 @@ Partial Public Class MainForm
 
         Dim frm20 As New DeliveryNoteForm
         frm20.Text = "請求書 - 新規作成"
-        frm20.SyorituKubun = 3
+        frm20.DenpyoKbn = 3
         '新規ボタン押下
         frm20.SyoriKubun = 1
         'ﾒﾆｭｰｺﾝﾄﾛｰﾙに制御を戻す
@@ -106,7 +106,7 @@ Partial Public Class MainForm
                 End If
 
                 Dim frm20 As New DeliveryNoteForm
-                frm20.SyorituKubun = 1
+                frm20.DenpyoKbn = 1
                 frm20.SyoriKubun = 1
                 frm20.Text = "見積書 - 新規作成"
 
@@ -141,13 +141,13 @@ Partial Public Class MainForm
                 Dim frm20 As New DeliveryNoteForm
 
                 ' Read the source type and number before frm20 joins the MDI children and is
-                ' shown, because showing it makes it the ActiveMdiChild. SyorituKubun uses the
+                ' shown, because showing it makes it the ActiveMdiChild. DenpyoKbn uses the
                 ' same 1/2/3 scheme as the list branch, so the copy converts the source type into
                 ' the type set on frm20 below.
-                intDenpyoKbn = CType(ActiveMdiChild, DeliveryNoteForm).SyorituKubun
-                intDenpyoNo = CInt(CType(ActiveMdiChild, DeliveryNoteForm).txtDenpyoNo.Text)
+                intDenpyoKbn = CType(ActiveMdiChild, DeliveryNoteForm).DenpyoKbn
+                intDenpyoNo = CInt(CType(ActiveMdiChild, DeliveryNoteForm).txt_DenpyoNo.Text)
                 '2010/03/21 納品から見積に変更 begin
-                frm20.SyorituKubun = 1
+                frm20.DenpyoKbn = 1
                 '2010/03/21 end
                 frm20.SyoriKubun = 1
                 frm20.Text = "見積書 - 新規作成"
@@ -200,7 +200,7 @@ Partial Public Class MainForm
                 End If
 
                 Dim frm20 As New DeliveryNoteForm
-                frm20.SyorituKubun = 2
+                frm20.DenpyoKbn = 2
                 frm20.SyoriKubun = 1
                 frm20.Text = "納品書 - 新規作成"
 
@@ -233,11 +233,11 @@ Partial Public Class MainForm
                 Dim frm20 As New DeliveryNoteForm
 
                 ' Read the source type and number before frm20 is shown and becomes the
-                ' ActiveMdiChild. The source type is passed on, and the new form's SyorituKubun
+                ' ActiveMdiChild. The source type is passed on, and the new form's DenpyoKbn
                 ' decides the target type.
-                intDenpyoKbn = CType(ActiveMdiChild, DeliveryNoteForm).SyorituKubun
-                intDenpyoNo = CInt(CType(ActiveMdiChild, DeliveryNoteForm).txtDenpyoNo.Text)
-                frm20.SyorituKubun = 2
+                intDenpyoKbn = CType(ActiveMdiChild, DeliveryNoteForm).DenpyoKbn
+                intDenpyoNo = CInt(CType(ActiveMdiChild, DeliveryNoteForm).txt_DenpyoNo.Text)
+                frm20.DenpyoKbn = 2
                 frm20.SyoriKubun = 1
                 frm20.Text = "納品書 - 新規作成"
 
@@ -291,7 +291,7 @@ Partial Public Class MainForm
                 Dim frm20 As New DeliveryNoteForm
 
                 '2010/03/21 納品から請求に変更 begin
-                frm20.SyorituKubun = 3
+                frm20.DenpyoKbn = 3
                 '2010/03/21 end
                 frm20.SyoriKubun = 1
                 frm20.Text = "請求書 - 新規作成"
@@ -328,10 +328,10 @@ Partial Public Class MainForm
 
                 ' Read the source type and number before frm20 is shown and becomes the
                 ' ActiveMdiChild. The slip number box must hold a numeric value for CInt.
-                intDenpyoKbn = CType(ActiveMdiChild, DeliveryNoteForm).SyorituKubun
-                intDenpyoNo = CInt(CType(ActiveMdiChild, DeliveryNoteForm).txtDenpyoNo.Text)
+                intDenpyoKbn = CType(ActiveMdiChild, DeliveryNoteForm).DenpyoKbn
+                intDenpyoNo = CInt(CType(ActiveMdiChild, DeliveryNoteForm).txt_DenpyoNo.Text)
                 '2010/03/21 納品から請求に変更 begin
-                frm20.SyorituKubun = 3
+                frm20.DenpyoKbn = 3
                 '2010/03/21 end
                 frm20.SyoriKubun = 1
                 frm20.Text = "請求伝票 - 新規作成"
@@ -500,16 +500,16 @@ Partial Public Class MainForm
 
                 ' An empty slip number leaves the print fields unchanged. A non-empty one must be
                 ' numeric for CInt.
-                If Not CType(ActiveMdiChild, DeliveryNoteForm).txtDenpyoNo.Text = "" Then
+                If Not CType(ActiveMdiChild, DeliveryNoteForm).txt_DenpyoNo.Text = "" Then
                     '見積、納品、請求伝票入力の場合
-                    DocumentType = CType(ActiveMdiChild, DeliveryNoteForm).SyorituKubun
-                    SlipNumber = CInt(CType(ActiveMdiChild, DeliveryNoteForm).txtDenpyoNo.Text)
+                    DocumentType = CType(ActiveMdiChild, DeliveryNoteForm).DenpyoKbn
+                    SlipNumber = CInt(CType(ActiveMdiChild, DeliveryNoteForm).txt_DenpyoNo.Text)
 
                     '明細フォーカスアウト時に発生する処理の実行
                     CType(ActiveMdiChild, DeliveryNoteForm).ActiveControl.Refresh()
                     ' Totals are recalculated before the IsConfirmed check below, so the check
                     ' sees the state after recalculation.
-                    CType(ActiveMdiChild, DeliveryNoteForm).MeisaiControl.GetTotalKingaku()
+                    CType(ActiveMdiChild, DeliveryNoteForm).Details_List1.GetTotalKingaku()
                     If CType(ActiveMdiChild, DeliveryNoteForm).IsConfirmed = True Then
                         strReportNameTemp = "編集中のデータを保存し、再度実行してください。"
                         'メッセージ表示
