@@ -233,110 +233,110 @@ Public Class DenpyoDetailsForm
         ' strMsgArea keeps the prompt for the focused box so Form_Activated and Form_Deactivate
         ' can put it back in the status bar. The matching LostFocus handler clears both.
         SlipTypeComboBox.BackColor = Color.BlanchedAlmond
-        MainForm.MainWindow.StatusLabel01.Text = "検索する伝票の種類を入力してください。"
+        MainForm.Instance.StatusLabel01.Text = "検索する伝票の種類を入力してください。"
         strMsgArea = "検索する伝票の種類を入力してください。"
     End Sub
 
     Private Sub cmb_PaperType_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SlipTypeComboBox.LostFocus
         SlipTypeComboBox.BackColor = Color.White
         strMsgArea = ""
-        MainForm.MainWindow.StatusLabel01.Text = ""
+        MainForm.Instance.StatusLabel01.Text = ""
     End Sub
 
     Private Sub txt_DenNo_From_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SlipNoFromTextBox.GotFocus
         SlipNoFromTextBox.BackColor = Color.BlanchedAlmond
-        MainForm.MainWindow.StatusLabel01.Text = "検索する伝票番号の範囲を入力してください。"
+        MainForm.Instance.StatusLabel01.Text = "検索する伝票番号の範囲を入力してください。"
         strMsgArea = "検索する伝票番号の範囲を入力してください。"
     End Sub
 
     Private Sub txt_DenNo_From_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SlipNoFromTextBox.LostFocus
         SlipNoFromTextBox.BackColor = Color.White
         strMsgArea = ""
-        MainForm.MainWindow.StatusLabel01.Text = ""
+        MainForm.Instance.StatusLabel01.Text = ""
     End Sub
 
     Private Sub txt_DenNo_To_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SlipNoToTextBox.GotFocus
         SlipNoToTextBox.BackColor = Color.BlanchedAlmond
-        MainForm.MainWindow.StatusLabel01.Text = "検索する伝票番号の範囲を入力してください。"
+        MainForm.Instance.StatusLabel01.Text = "検索する伝票番号の範囲を入力してください。"
         strMsgArea = "検索する伝票番号の範囲を入力してください。"
     End Sub
 
     Private Sub txt_DenNo_To_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SlipNoToTextBox.LostFocus
         SlipNoToTextBox.BackColor = Color.White
         strMsgArea = ""
-        MainForm.MainWindow.StatusLabel01.Text = ""
+        MainForm.Instance.StatusLabel01.Text = ""
     End Sub
 
     Private Sub txt_Date_From_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DateFromPicker.GotFocus
         DateFromPicker.BackColor = Color.BlanchedAlmond
-        MainForm.MainWindow.StatusLabel01.Text = "検索する伝票の日付の範囲を入力してください。"
+        MainForm.Instance.StatusLabel01.Text = "検索する伝票の日付の範囲を入力してください。"
         strMsgArea = "検索する伝票の日付の範囲を入力してください。"
     End Sub
 
     Private Sub txt_Date_From_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DateFromPicker.LostFocus
         DateFromPicker.BackColor = Color.White
         strMsgArea = ""
-        MainForm.MainWindow.StatusLabel01.Text = ""
+        MainForm.Instance.StatusLabel01.Text = ""
     End Sub
 
     Private Sub txt_Date_To_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DateToPicker.GotFocus
         DateToPicker.BackColor = Color.BlanchedAlmond
-        MainForm.MainWindow.StatusLabel01.Text = "検索する伝票の日付の範囲を入力してください。"
+        MainForm.Instance.StatusLabel01.Text = "検索する伝票の日付の範囲を入力してください。"
         strMsgArea = "検索する伝票の日付の範囲を入力してください。"
     End Sub
 
     Private Sub txt_Date_To_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DateToPicker.LostFocus
         DateToPicker.BackColor = Color.White
         strMsgArea = ""
-        MainForm.MainWindow.StatusLabel01.Text = ""
+        MainForm.Instance.StatusLabel01.Text = ""
     End Sub
 
     Private Sub txt_TokuisakiCode_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CustomerCodeTextBox.GotFocus
         CustomerCodeTextBox.BackColor = Color.BlanchedAlmond
-        MainForm.MainWindow.StatusLabel01.Text = "検索する伝票の得意先コードを入力してください。半角6文字"
+        MainForm.Instance.StatusLabel01.Text = "検索する伝票の得意先コードを入力してください。半角6文字"
         strMsgArea = "検索する伝票の得意先コードを入力してください。半角6文字"
     End Sub
 
     Private Sub txt_TokuisakiCode_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CustomerCodeTextBox.LostFocus
         CustomerCodeTextBox.BackColor = Color.White
         strMsgArea = ""
-        MainForm.MainWindow.StatusLabel01.Text = ""
+        MainForm.Instance.StatusLabel01.Text = ""
     End Sub
 
     Private Sub txt_TokuisakiName_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CustomerNameTextBox.GotFocus
         CustomerNameTextBox.BackColor = Color.BlanchedAlmond
-        MainForm.MainWindow.StatusLabel01.Text = "検索したい伝票の得意先名に含まれる文字を入力してください。全角20文字（半角40文字）"
+        MainForm.Instance.StatusLabel01.Text = "検索したい伝票の得意先名に含まれる文字を入力してください。全角20文字（半角40文字）"
         strMsgArea = "検索したい伝票の得意先名に含まれる文字を入力してください。全角20文字（半角40文字）"
     End Sub
 
     Private Sub txt_TokuisakiName_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CustomerNameTextBox.LostFocus
         CustomerNameTextBox.BackColor = Color.White
         strMsgArea = ""
-        MainForm.MainWindow.StatusLabel01.Text = ""
+        MainForm.Instance.StatusLabel01.Text = ""
     End Sub
 
     Private Sub txt_Title_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TitleTextBox.GotFocus
         TitleTextBox.BackColor = Color.BlanchedAlmond
-        MainForm.MainWindow.StatusLabel01.Text = "検索したい伝票の件名に含まれる文字を入力してください。全角20文字（半角40文字）"
+        MainForm.Instance.StatusLabel01.Text = "検索したい伝票の件名に含まれる文字を入力してください。全角20文字（半角40文字）"
         strMsgArea = "検索したい伝票の件名に含まれる文字を入力してください。全角20文字（半角40文字）"
     End Sub
 
     Private Sub txt_Title_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TitleTextBox.LostFocus
         TitleTextBox.BackColor = Color.White
         strMsgArea = ""
-        MainForm.MainWindow.StatusLabel01.Text = ""
+        MainForm.Instance.StatusLabel01.Text = ""
     End Sub
 
     Private Sub txt_Bikou_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BikouTextBox.GotFocus
         BikouTextBox.BackColor = Color.BlanchedAlmond
-        MainForm.MainWindow.StatusLabel01.Text = "検索したい伝票の備考に含まれる文字を入力してください。全角40文字（半角80文字）"
+        MainForm.Instance.StatusLabel01.Text = "検索したい伝票の備考に含まれる文字を入力してください。全角40文字（半角80文字）"
         strMsgArea = "検索したい伝票の備考に含まれる文字を入力してください。全角40文字（半角80文字）"
     End Sub
 
     Private Sub txt_Bikou_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BikouTextBox.LostFocus
         BikouTextBox.BackColor = Color.White
         strMsgArea = ""
-        MainForm.MainWindow.StatusLabel01.Text = ""
+        MainForm.Instance.StatusLabel01.Text = ""
     End Sub
 
     Private Sub LV_Tokuisaki_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles CustomerListView.Resize
@@ -639,7 +639,7 @@ Public Class DenpyoDetailsForm
         End If
     End Sub
 
-    Private Sub NumTextBox5_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub NumTextBox5_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles CustomerCodeTextBox.KeyPress
         If (e.KeyChar < "0"c Or "9"c < e.KeyChar) And _
            e.KeyChar <> vbBack And _
            e.KeyChar <> "-" And _
@@ -772,23 +772,23 @@ Public Class DenpyoDetailsForm
         Me.CustomerListView.Items.Add(stlvItemLeft)
 
         If stTokuisaki.Rows.Count > 0 Then
-            MainForm.MainWindow.DropDownButton03.Enabled = True
-            MainForm.MainWindow.ToolButton03.Enabled = True
-            MainForm.MainWindow.ToolButton04.Enabled = True
-            MainForm.MainWindow.ButtonThree.Enabled = True
-            MainForm.MainWindow.MenuItemTwentyThree.Enabled = True
-            MainForm.MainWindow.MenuItemTwentySeven.Enabled = True
-            MainForm.MainWindow.MenuItemSixteen.Enabled = True
-            MainForm.MainWindow.MenuItem09.Enabled = True
+            MainForm.Instance.DropDownButton03.Enabled = True
+            MainForm.Instance.ToolButton03.Enabled = True
+            MainForm.Instance.ToolButton04.Enabled = True
+            MainForm.Instance.ButtonThree.Enabled = True
+            MainForm.Instance.MenuItemTwentyThree.Enabled = True
+            MainForm.Instance.MenuItemTwentySeven.Enabled = True
+            MainForm.Instance.MenuItemSixteen.Enabled = True
+            MainForm.Instance.MenuItem09.Enabled = True
         Else
-            MainForm.MainWindow.DropDownButton03.Enabled = False
-            MainForm.MainWindow.ToolButton03.Enabled = False
-            MainForm.MainWindow.ToolButton04.Enabled = False
-            MainForm.MainWindow.ButtonThree.Enabled = False
-            MainForm.MainWindow.MenuItemTwentyThree.Enabled = False
-            MainForm.MainWindow.MenuItemTwentySeven.Enabled = False
-            MainForm.MainWindow.MenuItemSixteen.Enabled = False
-            MainForm.MainWindow.MenuItem09.Enabled = False
+            MainForm.Instance.DropDownButton03.Enabled = False
+            MainForm.Instance.ToolButton03.Enabled = False
+            MainForm.Instance.ToolButton04.Enabled = False
+            MainForm.Instance.ButtonThree.Enabled = False
+            MainForm.Instance.MenuItemTwentyThree.Enabled = False
+            MainForm.Instance.MenuItemTwentySeven.Enabled = False
+            MainForm.Instance.MenuItemSixteen.Enabled = False
+            MainForm.Instance.MenuItem09.Enabled = False
         End If
 
         ' Application.DoEvents inside the loop lets clicks and repainting happen while the list
@@ -919,63 +919,63 @@ Public Class DenpyoDetailsForm
     End Property
 
     Private Sub Form_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
-        MainForm.MainWindow.DropDownButton01.Enabled = True
-        MainForm.MainWindow.ToolButton01.Enabled = True
-        MainForm.MainWindow.MenuItemFifteen.Enabled = True
-        MainForm.MainWindow.ToolButton02.Enabled = False
-        MainForm.MainWindow.MenuItem14.Enabled = False
-        MainForm.MainWindow.DropDownButton02.Visible = True
-        MainForm.MainWindow.DropDownButton02.Enabled = True
-        MainForm.MainWindow.DropDownButton03.Enabled = True
-        MainForm.MainWindow.MenuItemTwentyThree.Enabled = True
-        MainForm.MainWindow.ToolButton03.Enabled = True
-        MainForm.MainWindow.ToolButton04.Enabled = True
-        MainForm.MainWindow.MenuItemTwentySeven.Enabled = True
-        MainForm.MainWindow.MenuItemSixteen.Enabled = True
-        MainForm.MainWindow.ButtonThree.Visible = True
-        MainForm.MainWindow.ButtonThree.Enabled = True
-        MainForm.MainWindow.ToolButton05.Visible = False
-        MainForm.MainWindow.DropDownButton04.Enabled = False
-        MainForm.MainWindow.MenuItemSix.Enabled = False
-        MainForm.MainWindow.ToolButton06.Enabled = True
-        MainForm.MainWindow.StatusLabel01.Text = strMsgArea
-        MainForm.MainWindow.StatusLabel03.Text = ""
-        MainForm.MainWindow.StatusLabel02.Text = ""
+        MainForm.Instance.DropDownButton01.Enabled = True
+        MainForm.Instance.ToolButton01.Enabled = True
+        MainForm.Instance.MenuItemFifteen.Enabled = True
+        MainForm.Instance.ToolButton02.Enabled = False
+        MainForm.Instance.MenuItem14.Enabled = False
+        MainForm.Instance.DropDownButton02.Visible = True
+        MainForm.Instance.DropDownButton02.Enabled = True
+        MainForm.Instance.DropDownButton03.Enabled = True
+        MainForm.Instance.MenuItemTwentyThree.Enabled = True
+        MainForm.Instance.ToolButton03.Enabled = True
+        MainForm.Instance.ToolButton04.Enabled = True
+        MainForm.Instance.MenuItemTwentySeven.Enabled = True
+        MainForm.Instance.MenuItemSixteen.Enabled = True
+        MainForm.Instance.ButtonThree.Visible = True
+        MainForm.Instance.ButtonThree.Enabled = True
+        MainForm.Instance.ToolButton05.Visible = False
+        MainForm.Instance.DropDownButton04.Enabled = False
+        MainForm.Instance.MenuItemSix.Enabled = False
+        MainForm.Instance.ToolButton06.Enabled = True
+        MainForm.Instance.StatusLabel01.Text = strMsgArea
+        MainForm.Instance.StatusLabel03.Text = ""
+        MainForm.Instance.StatusLabel02.Text = ""
 
         ' The main window's slip actions are enabled only while the detail list has rows.
         If DetailsListView.Items.Count = 0 Then
-            MainForm.MainWindow.DropDownButton03.Enabled = False
-            MainForm.MainWindow.MenuItemTwentyThree.Enabled = False
-            MainForm.MainWindow.ToolButton03.Enabled = False
-            MainForm.MainWindow.ToolButton04.Enabled = False
-            MainForm.MainWindow.MenuItemTwentySeven.Enabled = False
-            MainForm.MainWindow.MenuItemSixteen.Enabled = False
-            MainForm.MainWindow.ButtonThree.Enabled = False
+            MainForm.Instance.DropDownButton03.Enabled = False
+            MainForm.Instance.MenuItemTwentyThree.Enabled = False
+            MainForm.Instance.ToolButton03.Enabled = False
+            MainForm.Instance.ToolButton04.Enabled = False
+            MainForm.Instance.MenuItemTwentySeven.Enabled = False
+            MainForm.Instance.MenuItemSixteen.Enabled = False
+            MainForm.Instance.ButtonThree.Enabled = False
         Else
-            MainForm.MainWindow.DropDownButton03.Enabled = True
-            MainForm.MainWindow.MenuItemTwentyThree.Enabled = True
-            MainForm.MainWindow.ToolButton03.Enabled = True
-            MainForm.MainWindow.ToolButton04.Enabled = True
-            MainForm.MainWindow.MenuItemTwentySeven.Enabled = True
-            MainForm.MainWindow.MenuItemSixteen.Enabled = True
-            MainForm.MainWindow.ButtonThree.Enabled = True
+            MainForm.Instance.DropDownButton03.Enabled = True
+            MainForm.Instance.MenuItemTwentyThree.Enabled = True
+            MainForm.Instance.ToolButton03.Enabled = True
+            MainForm.Instance.ToolButton04.Enabled = True
+            MainForm.Instance.MenuItemTwentySeven.Enabled = True
+            MainForm.Instance.MenuItemSixteen.Enabled = True
+            MainForm.Instance.ButtonThree.Enabled = True
 
             If DetailsListView.SelectedItems Is Nothing Then
-                MainForm.MainWindow.DropDownButton03.Enabled = False
-                MainForm.MainWindow.MenuItemTwentyThree.Enabled = False
-                MainForm.MainWindow.ToolButton03.Enabled = False
-                MainForm.MainWindow.ToolButton04.Enabled = False
-                MainForm.MainWindow.MenuItemTwentySeven.Enabled = False
-                MainForm.MainWindow.MenuItemSixteen.Enabled = False
-                MainForm.MainWindow.ButtonThree.Enabled = False
+                MainForm.Instance.DropDownButton03.Enabled = False
+                MainForm.Instance.MenuItemTwentyThree.Enabled = False
+                MainForm.Instance.ToolButton03.Enabled = False
+                MainForm.Instance.ToolButton04.Enabled = False
+                MainForm.Instance.MenuItemTwentySeven.Enabled = False
+                MainForm.Instance.MenuItemSixteen.Enabled = False
+                MainForm.Instance.ButtonThree.Enabled = False
             Else
-                MainForm.MainWindow.DropDownButton03.Enabled = True
-                MainForm.MainWindow.MenuItemTwentyThree.Enabled = True
-                MainForm.MainWindow.ToolButton03.Enabled = True
-                MainForm.MainWindow.ToolButton04.Enabled = True
-                MainForm.MainWindow.MenuItemTwentySeven.Enabled = True
-                MainForm.MainWindow.MenuItemSixteen.Enabled = True
-                MainForm.MainWindow.ButtonThree.Enabled = True
+                MainForm.Instance.DropDownButton03.Enabled = True
+                MainForm.Instance.MenuItemTwentyThree.Enabled = True
+                MainForm.Instance.ToolButton03.Enabled = True
+                MainForm.Instance.ToolButton04.Enabled = True
+                MainForm.Instance.MenuItemTwentySeven.Enabled = True
+                MainForm.Instance.MenuItemSixteen.Enabled = True
+                MainForm.Instance.ButtonThree.Enabled = True
             End If
         End If
     End Sub
@@ -985,30 +985,30 @@ Public Class DenpyoDetailsForm
     ''' ButtonThree.
     ''' </summary>
     Private Sub Form_Deactivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Deactivate
-        MainForm.MainWindow.DropDownButton01.Enabled = True
-        MainForm.MainWindow.ToolButton01.Enabled = False
-        MainForm.MainWindow.MenuItemFifteen.Enabled = False
-        MainForm.MainWindow.ToolButton02.Enabled = False
-        MainForm.MainWindow.MenuItem14.Enabled = False
-        MainForm.MainWindow.DropDownButton02.Visible = True
-        MainForm.MainWindow.DropDownButton02.Enabled = True
-        MainForm.MainWindow.DropDownButton03.Enabled = False
-        MainForm.MainWindow.MenuItemTwentyThree.Enabled = False
-        MainForm.MainWindow.ToolButton03.Enabled = False
-        MainForm.MainWindow.ToolButton04.Enabled = False
-        MainForm.MainWindow.MenuItemTwentySeven.Enabled = False
-        MainForm.MainWindow.MenuItemSixteen.Enabled = False
-        MainForm.MainWindow.ButtonThree.Visible = False
-        MainForm.MainWindow.ButtonThree.Enabled = False
-        MainForm.MainWindow.ToolButton05.Visible = True
-        MainForm.MainWindow.ToolButton05.Enabled = False
-        MainForm.MainWindow.MenuItem09.Enabled = False
-        MainForm.MainWindow.DropDownButton04.Enabled = False
-        MainForm.MainWindow.MenuItemSix.Enabled = False
-        MainForm.MainWindow.ToolButton06.Enabled = True
-        MainForm.MainWindow.StatusLabel01.Text = strMsgArea
-        MainForm.MainWindow.StatusLabel03.Text = ""
-        MainForm.MainWindow.StatusLabel02.Text = ""
+        MainForm.Instance.DropDownButton01.Enabled = True
+        MainForm.Instance.ToolButton01.Enabled = False
+        MainForm.Instance.MenuItemFifteen.Enabled = False
+        MainForm.Instance.ToolButton02.Enabled = False
+        MainForm.Instance.MenuItem14.Enabled = False
+        MainForm.Instance.DropDownButton02.Visible = True
+        MainForm.Instance.DropDownButton02.Enabled = True
+        MainForm.Instance.DropDownButton03.Enabled = False
+        MainForm.Instance.MenuItemTwentyThree.Enabled = False
+        MainForm.Instance.ToolButton03.Enabled = False
+        MainForm.Instance.ToolButton04.Enabled = False
+        MainForm.Instance.MenuItemTwentySeven.Enabled = False
+        MainForm.Instance.MenuItemSixteen.Enabled = False
+        MainForm.Instance.ButtonThree.Visible = False
+        MainForm.Instance.ButtonThree.Enabled = False
+        MainForm.Instance.ToolButton05.Visible = True
+        MainForm.Instance.ToolButton05.Enabled = False
+        MainForm.Instance.MenuItem09.Enabled = False
+        MainForm.Instance.DropDownButton04.Enabled = False
+        MainForm.Instance.MenuItemSix.Enabled = False
+        MainForm.Instance.ToolButton06.Enabled = True
+        MainForm.Instance.StatusLabel01.Text = strMsgArea
+        MainForm.Instance.StatusLabel03.Text = ""
+        MainForm.Instance.StatusLabel02.Text = ""
     End Sub
 
     '伝票一覧の表示内容をDBより再取得する
@@ -1053,10 +1053,10 @@ Public Class DenpyoDetailsForm
         Me.DetailsListView.BeginUpdate()
         Me.DetailsListView.Items.Clear()
 
-        MainForm.MainWindow.DropDownButton03.Enabled = False
-        MainForm.MainWindow.ToolButton03.Enabled = False
-        MainForm.MainWindow.ToolButton04.Enabled = False
-        MainForm.MainWindow.ButtonThree.Enabled = False
+        MainForm.Instance.DropDownButton03.Enabled = False
+        MainForm.Instance.ToolButton03.Enabled = False
+        MainForm.Instance.ToolButton04.Enabled = False
+        MainForm.Instance.ButtonThree.Enabled = False
 
         ' With nothing selected, the detail list stays empty and the count label is cleared.
         ' EndUpdate is still called to match BeginUpdate above.
@@ -1156,37 +1156,37 @@ Public Class DenpyoDetailsForm
         DataHelpers.TryFillDataTable(stDetails, strDbNm, strSql)
 
         If stDetails.Rows.Count > 0 Then
-            MainForm.MainWindow.DropDownButton03.Enabled = True
-            MainForm.MainWindow.ToolButton03.Enabled = True
-            MainForm.MainWindow.ToolButton04.Enabled = True
-            MainForm.MainWindow.ButtonThree.Enabled = True
-            MainForm.MainWindow.MenuItemTwentyThree.Enabled = True
-            MainForm.MainWindow.MenuItemTwentySeven.Enabled = True
-            MainForm.MainWindow.MenuItemSixteen.Enabled = True
-            MainForm.MainWindow.MenuItem09.Enabled = True
+            MainForm.Instance.DropDownButton03.Enabled = True
+            MainForm.Instance.ToolButton03.Enabled = True
+            MainForm.Instance.ToolButton04.Enabled = True
+            MainForm.Instance.ButtonThree.Enabled = True
+            MainForm.Instance.MenuItemTwentyThree.Enabled = True
+            MainForm.Instance.MenuItemTwentySeven.Enabled = True
+            MainForm.Instance.MenuItemSixteen.Enabled = True
+            MainForm.Instance.MenuItem09.Enabled = True
         Else
-            MainForm.MainWindow.DropDownButton03.Enabled = False
-            MainForm.MainWindow.ToolButton03.Enabled = False
-            MainForm.MainWindow.ToolButton04.Enabled = False
-            MainForm.MainWindow.ButtonThree.Enabled = False
-            MainForm.MainWindow.MenuItemTwentyThree.Enabled = False
-            MainForm.MainWindow.MenuItemTwentySeven.Enabled = False
-            MainForm.MainWindow.MenuItemSixteen.Enabled = False
-            MainForm.MainWindow.MenuItem09.Enabled = False
+            MainForm.Instance.DropDownButton03.Enabled = False
+            MainForm.Instance.ToolButton03.Enabled = False
+            MainForm.Instance.ToolButton04.Enabled = False
+            MainForm.Instance.ButtonThree.Enabled = False
+            MainForm.Instance.MenuItemTwentyThree.Enabled = False
+            MainForm.Instance.MenuItemTwentySeven.Enabled = False
+            MainForm.Instance.MenuItemSixteen.Enabled = False
+            MainForm.Instance.MenuItem09.Enabled = False
         End If
 
         'プログレスバーを見せる
-        MainForm.MainWindow.ProgressBar.Visible = True
+        MainForm.Instance.ProgressBar.Visible = True
 
-        MainForm.MainWindow.ProgressBar.Maximum = stDetails.Rows.Count
-        MainForm.MainWindow.ProgressBar.Minimum = 0
-        MainForm.MainWindow.ProgressBar.Value = 0
-        MainForm.MainWindow.StatusLabel01.Text = "抽出中...しばらくお待ちください。"
+        MainForm.Instance.ProgressBar.Maximum = stDetails.Rows.Count
+        MainForm.Instance.ProgressBar.Minimum = 0
+        MainForm.Instance.ProgressBar.Value = 0
+        MainForm.Instance.StatusLabel01.Text = "抽出中...しばらくお待ちください。"
 
         For i = 0 To (stDetails.Rows.Count - 1)
             'プログレスバーの最大値を動的に更新
-            If MainForm.MainWindow.ProgressBar.Maximum < stDetails.Rows.Count Then
-                MainForm.MainWindow.ProgressBar.Maximum = stDetails.Rows.Count
+            If MainForm.Instance.ProgressBar.Maximum < stDetails.Rows.Count Then
+                MainForm.Instance.ProgressBar.Maximum = stDetails.Rows.Count
             End If
 
             'To keep the UI responsive
@@ -1194,7 +1194,7 @@ Public Class DenpyoDetailsForm
             Application.DoEvents()
 
             '現在のデータ数を表示(何件目か)
-            MainForm.MainWindow.ProgressBar.Value = i + 1
+            MainForm.Instance.ProgressBar.Value = i + 1
 
             If Me.CustomerListView.SelectedItems.Count > 0 Then
 
@@ -1263,30 +1263,30 @@ Public Class DenpyoDetailsForm
         DetailsCountLabel.Text = "表示データ数：" & Format(Me.DetailsListView.Items.Count, "#,##0")
 
         ' After the load, the bar is returned to 0 of 100 and hidden.
-        MainForm.MainWindow.ProgressBar.Value = MainForm.MainWindow.ProgressBar.Maximum
-        MainForm.MainWindow.ProgressBar.Visible = False
-        MainForm.MainWindow.ProgressBar.Value = 0
-        MainForm.MainWindow.ProgressBar.Maximum = 100
-        MainForm.MainWindow.StatusLabel01.Text = ""
+        MainForm.Instance.ProgressBar.Value = MainForm.Instance.ProgressBar.Maximum
+        MainForm.Instance.ProgressBar.Visible = False
+        MainForm.Instance.ProgressBar.Value = 0
+        MainForm.Instance.ProgressBar.Maximum = 100
+        MainForm.Instance.StatusLabel01.Text = ""
 
         If stDetails.Rows.Count > 0 Then
-            MainForm.MainWindow.DropDownButton03.Enabled = True
-            MainForm.MainWindow.ToolButton03.Enabled = True
-            MainForm.MainWindow.ToolButton04.Enabled = True
-            MainForm.MainWindow.ButtonThree.Enabled = True
-            MainForm.MainWindow.MenuItemTwentyThree.Enabled = True
-            MainForm.MainWindow.MenuItemTwentySeven.Enabled = True
-            MainForm.MainWindow.MenuItemSixteen.Enabled = True
-            MainForm.MainWindow.MenuItem09.Enabled = True
+            MainForm.Instance.DropDownButton03.Enabled = True
+            MainForm.Instance.ToolButton03.Enabled = True
+            MainForm.Instance.ToolButton04.Enabled = True
+            MainForm.Instance.ButtonThree.Enabled = True
+            MainForm.Instance.MenuItemTwentyThree.Enabled = True
+            MainForm.Instance.MenuItemTwentySeven.Enabled = True
+            MainForm.Instance.MenuItemSixteen.Enabled = True
+            MainForm.Instance.MenuItem09.Enabled = True
         Else
-            MainForm.MainWindow.DropDownButton03.Enabled = False
-            MainForm.MainWindow.ToolButton03.Enabled = False
-            MainForm.MainWindow.ToolButton04.Enabled = False
-            MainForm.MainWindow.ButtonThree.Enabled = False
-            MainForm.MainWindow.MenuItemTwentyThree.Enabled = False
-            MainForm.MainWindow.MenuItemTwentySeven.Enabled = False
-            MainForm.MainWindow.MenuItemSixteen.Enabled = False
-            MainForm.MainWindow.MenuItem09.Enabled = False
+            MainForm.Instance.DropDownButton03.Enabled = False
+            MainForm.Instance.ToolButton03.Enabled = False
+            MainForm.Instance.ToolButton04.Enabled = False
+            MainForm.Instance.ButtonThree.Enabled = False
+            MainForm.Instance.MenuItemTwentyThree.Enabled = False
+            MainForm.Instance.MenuItemTwentySeven.Enabled = False
+            MainForm.Instance.MenuItemSixteen.Enabled = False
+            MainForm.Instance.MenuItem09.Enabled = False
         End If
 
         'アクティブにしたコントロールを強制的に描画する
@@ -1496,9 +1496,9 @@ Public Class DenpyoDetailsForm
             ' If an edit form for the same slip type and number is already open, it is brought
             ' forward instead of opening a second one.
             If frm.Name = "frm_20_DenpyoInput" Then
-                denpyonum = CInt(CType(frm, DeliveryNoteForm).txt_DenNo.Text)
+                denpyonum = CInt(CType(frm, DeliveryNoteForm).txt_DenpyoNo.Text)
 
-                If denpyonum = CInt(Me.DetailsListView.SelectedItems(0).SubItems(5).Text) And denpyoubn = CType(frm, DeliveryNoteForm).denpCls Then
+                If denpyonum = CInt(Me.DetailsListView.SelectedItems(0).SubItems(5).Text) And denpyoubn = CType(frm, DeliveryNoteForm).DenpyoKbn Then
                     frm.Focus()
                     Exit Sub
                 End If
@@ -1527,28 +1527,28 @@ Public Class DenpyoDetailsForm
             Dim frm_20_DenpyoInput As New DeliveryNoteForm
             'ダブルクリックの場合
             If clickedMouseButtons.Equals(MouseButtons.Left) = True Then
-                frm_20_DenpyoInput.denpCls = denpyoubn : frm_20_DenpyoInput.kbnChg = 2 : frm_20_DenpyoInput.dbNo = denpyonum
+                frm_20_DenpyoInput.DenpyoKbn = denpyoubn : frm_20_DenpyoInput.SyoriKubun = 2 : frm_20_DenpyoInput.DenpyoNo = denpyonum
 
                 Select Case denpyoubn
                     Case 1
-                        frm_20_DenpyoInput.Text = "見積伝票 - 編集 - " & frm_20_DenpyoInput.dbList
+                        frm_20_DenpyoInput.Text = "見積伝票 - 編集 - " & frm_20_DenpyoInput.DenpyoNoText
                     Case 2
-                        frm_20_DenpyoInput.Text = "納品伝票 - 編集 - " & frm_20_DenpyoInput.dbList
+                        frm_20_DenpyoInput.Text = "納品伝票 - 編集 - " & frm_20_DenpyoInput.DenpyoNoText
                     Case 3
-                        frm_20_DenpyoInput.Text = "請求伝票 - 編集 - " & frm_20_DenpyoInput.dbList
+                        frm_20_DenpyoInput.Text = "請求伝票 - 編集 - " & frm_20_DenpyoInput.DenpyoNoText
                 End Select
 
                 frm_20_DenpyoInput.MdiParent = My.Forms.MainForm
                 'フォームの表示
-                frm_20_DenpyoInput.txt_DenNo.Enabled = False
+                frm_20_DenpyoInput.txt_DenpyoNo.Enabled = False
                 frm_20_DenpyoInput.Show()
                 frm_20_DenpyoInput.WindowState = FormWindowState.Normal
                 frm_20_DenpyoInput.WindowState = FormWindowState.Maximized
 
                 '項目の設定
-                MainForm.MainWindow.DropDownButton03.Enabled = True
-                MainForm.MainWindow.ToolButton03.Enabled = False
-                MainForm.MainWindow.ToolButton04.Enabled = True
+                MainForm.Instance.DropDownButton03.Enabled = True
+                MainForm.Instance.ToolButton03.Enabled = False
+                MainForm.Instance.ToolButton04.Enabled = True
             End If
         End If
 
@@ -1630,14 +1630,14 @@ Public Class DenpyoDetailsForm
         DetailUpdatedLabel.Text = ""
         DetailCreatedLabel.Text = ""
 
-        MainForm.MainWindow.DropDownButton03.Enabled = False
-        MainForm.MainWindow.MenuItemTwentyThree.Enabled = False
-        MainForm.MainWindow.ToolButton03.Enabled = False
-        MainForm.MainWindow.ToolButton04.Enabled = False
-        MainForm.MainWindow.ButtonThree.Enabled = False
-        MainForm.MainWindow.MenuItem09.Enabled = False
-        MainForm.MainWindow.MenuItemTwentySeven.Enabled = False
-        MainForm.MainWindow.MenuItemSixteen.Enabled = False
+        MainForm.Instance.DropDownButton03.Enabled = False
+        MainForm.Instance.MenuItemTwentyThree.Enabled = False
+        MainForm.Instance.ToolButton03.Enabled = False
+        MainForm.Instance.ToolButton04.Enabled = False
+        MainForm.Instance.ButtonThree.Enabled = False
+        MainForm.Instance.MenuItem09.Enabled = False
+        MainForm.Instance.MenuItemTwentySeven.Enabled = False
+        MainForm.Instance.MenuItemSixteen.Enabled = False
 
         ' SelectedIndexChanged also fires when the selection is removed. The buttons disabled
         ' above then stay off.
@@ -1711,14 +1711,14 @@ Public Class DenpyoDetailsForm
 
         '項目の設定
         Me.WindowState = FormWindowState.Maximized
-        MainForm.MainWindow.DropDownButton03.Enabled = True
-        MainForm.MainWindow.MenuItemTwentyThree.Enabled = True
-        MainForm.MainWindow.ToolButton03.Enabled = True
-        MainForm.MainWindow.ToolButton04.Enabled = True
-        MainForm.MainWindow.ButtonThree.Enabled = True
-        MainForm.MainWindow.MenuItem09.Enabled = True
-        MainForm.MainWindow.MenuItemTwentySeven.Enabled = True
-        MainForm.MainWindow.MenuItemSixteen.Enabled = True
+        MainForm.Instance.DropDownButton03.Enabled = True
+        MainForm.Instance.MenuItemTwentyThree.Enabled = True
+        MainForm.Instance.ToolButton03.Enabled = True
+        MainForm.Instance.ToolButton04.Enabled = True
+        MainForm.Instance.ButtonThree.Enabled = True
+        MainForm.Instance.MenuItem09.Enabled = True
+        MainForm.Instance.MenuItemTwentySeven.Enabled = True
+        MainForm.Instance.MenuItemSixteen.Enabled = True
 
     End Sub
 
@@ -1733,7 +1733,7 @@ Public Class DenpyoDetailsForm
     End Sub
 
     Private Sub PB_Search_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles SearchIcon.DoubleClick
-        MainForm.MainWindow.ToolButton01.PerformClick()
+        MainForm.Instance.ToolButton01.PerformClick()
     End Sub
 
 
