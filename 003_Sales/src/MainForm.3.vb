@@ -272,7 +272,7 @@ Partial Public Class MainForm
 
             If File.Exists(w_Datasource) = False Then
                 ' A missing data file is created from the template database under Default.
-                File.Copy(Application.StartupPath & "\Default\Data0001.mdb", w_Datasource, True)
+                File.Copy(Path.Combine(Application.StartupPath, "Default", "Data0001.mdb"), w_Datasource.Replace("\"c, Path.DirectorySeparatorChar), True)
             End If
 
             If w_Pass.Trim() = "" Then
@@ -346,7 +346,7 @@ Partial Public Class MainForm
                 _defaultDbName = w_DB
 
                 If File.Exists(w_Datasource) = False Then
-                    File.Copy(Application.StartupPath & "\Default\Data0001.mdb", w_Datasource, True)
+                    File.Copy(Path.Combine(Application.StartupPath, "Default", "Data0001.mdb"), w_Datasource.Replace("\"c, Path.DirectorySeparatorChar), True)
                 End If
 
                 If w_Pass.Trim() = "" Then
@@ -625,7 +625,7 @@ Partial Public Class MainForm
         If System.IO.File.Exists(w_filePath) Then
             ' The license file is read as Shift_JIS and trimmed, so surrounding whitespace and a
             ' trailing newline do not matter.
-            Dim r As New IO.StreamReader(w_filePath, System.Text.Encoding.GetEncoding("Shift_Jis"))
+            Dim r As New IO.StreamReader(w_filePath.Replace("\"c, Path.DirectorySeparatorChar), System.Text.Encoding.GetEncoding("Shift_Jis"))
             Dim w_ss As String = r.ReadToEnd()
             r.Close()
             w_LicenseKey = w_ss.Trim
@@ -701,10 +701,10 @@ Partial Public Class MainForm
         ' The template ini is copied without overwrite, and only when the configured file is
         ' missing.
         If File.Exists(_configFilePath) = False Then
-            File.Copy(Application.StartupPath & "\Default\Config.ini", Application.StartupPath & "\Config.ini")
+            File.Copy(Path.Combine(Application.StartupPath, "Default", "Config.ini"), Path.Combine(Application.StartupPath, "Config.ini"))
         End If
 
-        ContextHelp.HelpNamespace = Application.StartupPath & "\MNSV2010.chm"
+        ContextHelp.HelpNamespace = Path.Combine(Application.StartupPath, "MNSV2010.chm")
 
         Call CheckLicense()
 
