@@ -1,0 +1,183 @@
+Imports System.Drawing.Printing
+
+''' <summary>
+''' What the summary windows share (得意先別売上集計, 日別売上集計, 日別売上明細, 入金確認表, 売掛残高一覧):
+''' the invoices they total, the customer picker, the main window's toolbar state and the list
+''' printing. Sales are the invoices (伝票種 3): estimates are no sale, and a delivery note is
+''' invoiced later, so counting it too would count the sale twice.
+''' </summary>
+Friend Module SalesSummary
+
+    ''' <summary>Rows a printed page holds in the templates' 明細部 table.</summary>
+    Private Const RowsPerPage As Integer = 38
+
+    Private WithEvents ReportDocument As New PrintDocument
+    Private _reportFile As String
+    Private _reportCondition As String
+    Private _reportList As ListView
+    Private _reportTotals As String()
+    Private _reportRow As Integer
+    Private _reportPage As Integer
+
+    ''' <summary>
+    ''' Invoices dated fromDate to toDate (whole days), oldest first; only those of one customer
+    ''' when customerCode holds a number. The SQL holds no value, the filter runs here.
+    ''' </summary>
+    Public Function SelectInvoices(ByVal fromDate As Date, ByVal toDate As Date, ByVal customerCode As String) As List(Of DataRow)
+        Dim invoices As New DataTable
+        Dim rows As New List(Of DataRow)
+        Dim code As Long
+        Dim byCustomer As Boolean = Long.TryParse(customerCode, code)
+        Dim sql As String
+
+        sql = "SELECT TTH.伝票番号, TTH.日付, TTH.得意先コード, TTH.得意先名, TTH.件名, " & vbCrLf
+        sql &= "TTH.小計, TTH.消費税, TTH.合計金額, TTH.入金フラグ " & vbCrLf
+        sql &= "FROM TT_伝票H AS TTH " & vbCrLf
+        sql &= "WHERE TTH.伝票種=3 " & vbCrLf
+        sql &= "ORDER BY TTH.日付 ASC, TTH.伝票番号 ASC"
+        Utilities.DataHelpers.TryFillDataTable(invoices, MainForm.Instance.DbConnection, sql)
+
+        For Each row As DataRow In invoices.Rows
+            If IsDBNull(row("日付")) Then Continue For
+            If CDate(row("日付")).Date < fromDate.Date OrElse CDate(row("日付")).Date > toDate.Date Then Continue For
+            If byCustomer AndAlso ColumnAmount(row("得意先コード")) <> code Then Continue For
+            rows.Add(row)
+        Next
+        Return rows
+    End Function
+
+    ''' <summary>A money or number column as a value; an empty one counts 0.</summary>
+    Public Function ColumnAmount(ByVal value As Object) As Decimal
+        Return If(IsDBNull(value), 0D, CDec(value))
+    End Function
+
+    ''' <summary>A text column as text; an empty one gives "".</summary>
+    Public Function ColumnText(ByVal value As Object) As String
+        Return If(IsDBNull(value), "", CStr(value).Trim)
+    End Function
+
+    ''' <summary>The search conditions as they are printed in **条件.</summary>
+    Public Function ConditionText(ByVal fromDate As Date, ByVal toDate As Date, ByVal customerCode As String) As String
+        ConditionText = "請求日付：" & Format(fromDate, "yyyy/MM/dd") & "～" & Format(toDate, "yyyy/MM/dd")
+        If customerCode <> "" Then ConditionText &= "　得意先コード：" & customerCode
+    End Function
+
+    ''' <summary>
+    ''' Opens the customer list as a picker over owner. The picker writes the chosen code into
+    ''' owner.SelectedCustomerCode; a code chosen goes into codeBox.
+    ''' </summary>
+    Public Sub SelectCustomer(ByVal owner As Object, ByVal codeBox As TextBox)
+        Dim frmCustomer As New CustomerDetailsForm
+        frmCustomer.Owner = owner
+        frmCustomer.InitializeForm()
+        frmCustomer.LoadCustomers()
+        frmCustomer.SizeGripStyle = SizeGripStyle.Hide
+        frmCustomer.SelectButton.Visible = True
+        owner.SelectedCustomerCode = ""
+        frmCustomer.ShowDialog()
+        frmCustomer.Dispose()
+        If owner.SelectedCustomerCode <> "" Then codeBox.Text = owner.SelectedCustomerCode
+    End Sub
+
+    ''' <summary>
+    ''' Puts the main window's toolbar and menu into the state of a summary window: search key on,
+    ''' list printing while the list has rows, editing only where a selected slip can be opened.
+    ''' With active False (Deactivate) the window's commands are turned off.
+    ''' </summary>
+    Public Sub ShowToolbarState(ByVal active As Boolean, ByVal canOpen As Boolean, ByVal canPrint As Boolean)
+        With MainForm.Instance
+            .DropDownButton01.Enabled = True
+            .ToolButton01.Enabled = active
+            .MenuItemFifteen.Enabled = active
+            .ToolButton02.Enabled = False
+            .MenuItem14.Enabled = False
+            .DropDownButton02.Visible = True
+            .DropDownButton02.Enabled = True
+            .DropDownButton03.Enabled = False
+            .MenuItemTwentyThree.Enabled = False
+            .ToolButton03.Enabled = active And canOpen
+            .MenuItemTwentySeven.Enabled = active And canOpen
+            .ToolButton04.Enabled = False
+            .MenuItemSixteen.Enabled = False
+            .ButtonThree.Visible = False
+            .ButtonThree.Enabled = False
+            .ToolButton05.Visible = True
+            .ToolButton05.Enabled = active And canPrint
+            .MenuItem09.Enabled = active And canPrint
+            .DropDownButton04.Enabled = False
+            .MenuItemSix.Enabled = False
+            .ToolButton06.Enabled = True
+            .StatusLabel01.Text = ""
+            .StatusLabel02.Text = ""
+            .StatusLabel03.Text = ""
+        End With
+    End Sub
+
+    ''' <summary>
+    ''' Previews, then prints, the rows of list through MainForm's PrintControl with the template
+    ''' Report\fileName: the list's columns in the 明細部 table, RowsPerPage rows a page, and totals
+    ''' (one text a column) in the 合計部 table of the last page.
+    ''' </summary>
+    Public Sub PrintList(ByVal fileName As String, ByVal condition As String, ByVal list As ListView, ByVal totals As String())
+        _reportFile = fileName
+        _reportCondition = condition
+        _reportList = list
+        _reportTotals = totals
+
+        Using wfrm_Report As New ReportPreviewForm
+            wfrm_Report.Document = ReportDocument
+            wfrm_Report.WindowState = FormWindowState.Maximized
+            wfrm_Report.ShowDialog(MainForm.Instance)
+        End Using
+    End Sub
+
+    Private Sub ReportDocument_BeginPrint(ByVal sender As Object, ByVal e As PrintEventArgs) Handles ReportDocument.BeginPrint
+        _reportRow = 0
+        _reportPage = 1
+    End Sub
+
+    Private Sub ReportDocument_PrintPage(ByVal sender As Object, ByVal e As PrintPageEventArgs) Handles ReportDocument.PrintPage
+        Dim lineNo As Integer = 0
+        Dim column As Integer
+
+        Try
+            With MainForm.Instance
+                .PrintControl.OpenFile(Application.StartupPath & "\Report\" & _reportFile)
+                .PrintControl.SetText("**Page", "Page:" & _reportPage)
+                .PrintControl.SetText("**出力日", "出力日:" & Format(Now(), "yyyy/MM/dd"))
+                .PrintControl.SetText("**条件", _reportCondition)
+
+                Do While _reportRow < _reportList.Items.Count AndAlso lineNo < RowsPerPage
+                    For column = 0 To _reportList.Items(_reportRow).SubItems.Count - 1
+                        .PrintControl.SetTableCellText("明細部", lineNo, column, _reportList.Items(_reportRow).SubItems(column).Text.Trim)
+                    Next
+                    _reportRow += 1
+                    lineNo += 1
+                Loop
+
+                e.HasMorePages = _reportRow < _reportList.Items.Count
+                If Not e.HasMorePages Then
+                    For column = 0 To _reportTotals.Length - 1
+                        .PrintControl.SetTableCellText("合計部", 0, column, _reportTotals(column))
+                    Next
+                End If
+                _reportPage += 1
+
+                If .IsLicensed = False Then
+                    '透かし文字（見本）を挿入する
+                    Dim markPen As New Pen(Color.FromArgb(128, Color.Red), 12)
+                    e.Graphics.DrawRectangle(markPen, New Rectangle(60, 40, 260, 60))
+                    markPen.Dispose()
+                    Dim markBrush As New SolidBrush(Color.FromArgb(128, Color.Blue))
+                    Dim markFont As New Font("Arial", 30)
+                    e.Graphics.DrawString("SAMPLE", markFont, markBrush, 95, 50)
+                End If
+
+                .PrintControl.PrintPage(e.Graphics)
+            End With
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
+        End Try
+    End Sub
+
+End Module
