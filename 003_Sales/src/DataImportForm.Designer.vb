@@ -420,6 +420,7 @@ Partial Class DataImportForm
     Me.CheckDataList.Font = New System.Drawing.Font("MS UI Gothic", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
     Me.CheckDataList.Location = New System.Drawing.Point(0, 0)
     Me.CheckDataList.Name = "LV_CheckData"
+    Me.CheckDataList.OwnerDraw = True
     Me.CheckDataList.Size = New System.Drawing.Size(486, 239)
     Me.CheckDataList.TabIndex = 3
     Me.CheckDataList.UseCompatibleStateImageBehavior = False

@@ -129,6 +129,8 @@ Public Class DataImportForm
   '＊＊＊引数のコンボボックスにオートコンプリートセット＊＊＊
   Private Sub SetAutoCmpListEmp()
 
+    ' No header is being mapped now, so the SelectedIndexChanged raised below renames no column.
+    m_SortColumnIndex = 0
     ' Lists every field title of the current kind, with "<なし>" first. The column-click handler
     ' later narrows this list to titles not yet used.
     ColumnCombo.Items.Clear() 'リスト内部をクリア
