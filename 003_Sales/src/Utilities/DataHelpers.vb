@@ -377,11 +377,13 @@ Namespace Global.Utilities
         ''' <param name="table">格納するデータテーブル</param>
         ''' <param name="connectionString">DB接続文字</param>
         ''' <param name="sql">取得するSQL文</param>
+        ''' <param name="values">values for the ? marks, in order [optional]</param>
         ''' <returns>1件以上取得できたかどうか</returns>
         Public Function TryFillDataTable( _
             ByRef table As DataTable, _
             Optional ByVal connectionString As String = "", _
-            Optional ByVal sql As String = "" _
+            Optional ByVal sql As String = "", _
+            Optional ByVal values As Object() = Nothing _
         ) As Boolean
 
             Dim connection As New OleDb.OleDbConnection
@@ -404,6 +406,7 @@ Namespace Global.Utilities
                 connection.Open()
 
                 command.CommandText = sql
+                AddValues(command, values)
 
                 'データアダプタを作る
                 adapter.SelectCommand = command
@@ -609,10 +612,12 @@ Namespace Global.Utilities
         ''' </summary>
         ''' <param name="connectionString">DB接続文字列</param>
         ''' <param name="sql">実行SQL文</param>
+        ''' <param name="values">values for the ? marks, in order [optional]</param>
         ''' <returns>成功したかどうか</returns>
         Public Function TryExecuteNonQuery( _
             ByVal connectionString As String, _
-            ByVal sql As String _
+            ByVal sql As String, _
+            Optional ByVal values As Object() = Nothing _
         ) As Boolean
 
             Dim connection As New OleDb.OleDbConnection
@@ -625,6 +630,7 @@ Namespace Global.Utilities
                 connection.Open()
 
                 command.CommandText = sql
+                AddValues(command, values)
                 affectedRows = command.ExecuteNonQuery
                 Return True
 
@@ -637,6 +643,16 @@ Namespace Global.Utilities
             End Try
 
         End Function
+
+        ''' <summary>
+        ''' Passes the values to the ? marks of the command, in order.
+        ''' </summary>
+        Private Sub AddValues(ByVal command As OleDb.OleDbCommand, ByVal values As Object())
+            If values Is Nothing Then Exit Sub
+            For Each value As Object In values
+                command.Parameters.AddWithValue("?", value)
+            Next
+        End Sub
 
         Public Function FindItemIndex(ByVal combo As ComboBox, ByVal value As String) As Integer
 
