@@ -564,8 +564,8 @@ Partial Public Class DeliveryNoteForm
     Public Sub CopyDenpyo(ByVal kind As Integer, ByVal number As Integer)
         Dim header As New DataTable
         Dim details As New DataTable
-        Utilities.DataHelpers.TryFillDataTableWithParameters(header, _connectionString, "SELECT * FROM TT_伝票H WHERE 伝票種=? AND 伝票番号=?", kind, number)
-        Utilities.DataHelpers.TryFillDataTableWithParameters(details, _connectionString, "SELECT * FROM TT_伝票M WHERE 伝票種=? AND 伝票番号=? ORDER BY 明細番号", kind, number)
+        Utilities.DataHelpers.TryFillDataTable(header, _connectionString, "SELECT * FROM TT_伝票H WHERE 伝票種=? AND 伝票番号=?", New Object() {kind, number})
+        Utilities.DataHelpers.TryFillDataTable(details, _connectionString, "SELECT * FROM TT_伝票M WHERE 伝票種=? AND 伝票番号=? ORDER BY 明細番号", New Object() {kind, number})
         PopulateInvoice(SyoriKubun, header, details)
     End Sub
 
@@ -576,7 +576,7 @@ Partial Public Class DeliveryNoteForm
     Private Function GetNextSlipNumber() As Integer
         Dim lastSlip As New DataTable
         Dim startColumn As String = Choose(DenpyoKbn, "開始伝票番号_見積", "開始伝票番号_納品", "開始伝票番号_請求")
-        Utilities.DataHelpers.TryFillDataTableWithParameters(lastSlip, _connectionString, "SELECT MAX(伝票番号) FROM TT_伝票H WHERE 伝票種=?", DenpyoKbn)
+        Utilities.DataHelpers.TryFillDataTable(lastSlip, _connectionString, "SELECT MAX(伝票番号) FROM TT_伝票H WHERE 伝票種=?", New Object() {DenpyoKbn})
         GetNextSlipNumber = Val(_companySettings.Rows(0)(startColumn).ToString)
         If Not IsDBNull(lastSlip.Rows(0)(0)) Then GetNextSlipNumber = Math.Max(GetNextSlipNumber, CInt(lastSlip.Rows(0)(0)) + 1)
     End Function
@@ -747,7 +747,7 @@ Partial Public Class DeliveryNoteForm
         SelectedCustomerCode = ""
         frmCustomer.ShowDialog()
         frmCustomer.Dispose()
-        If Utilities.DataHelpers.TryFillDataTableWithParameters(customer, _connectionString, "SELECT * FROM TM_得意先 WHERE SEQ=?", Val(SelectedCustomerCode)) Then
+        If Utilities.DataHelpers.TryFillDataTable(customer, _connectionString, "SELECT * FROM TM_得意先 WHERE SEQ=?", New Object() {Val(SelectedCustomerCode)}) Then
             codeBox.Text = Format(customer.Rows(0)("SEQ"), "000000")
             nameBox.Text = customer.Rows(0)("得意先名").ToString
             honorificBox.Text = customer.Rows(0)("敬称").ToString
@@ -760,7 +760,7 @@ Partial Public Class DeliveryNoteForm
     Public Sub Details_List1_WheelDown()
         Dim item As New DataTable
         Dim row As Integer = Details_List1.CurrentRow
-        If Utilities.DataHelpers.TryFillDataTableWithParameters(item, _connectionString, "SELECT * FROM TM_商品 WHERE 商品コード=?", Val(Details_List1.DetailText(2, row))) Then
+        If Utilities.DataHelpers.TryFillDataTable(item, _connectionString, "SELECT * FROM TM_商品 WHERE 商品コード=?", New Object() {Val(Details_List1.DetailText(2, row))}) Then
             Details_List1.DetailText(3, row) = item.Rows(0)("商品名").ToString
             Details_List1.DetailText(5, row) = item.Rows(0)("単位").ToString
             Details_List1.DetailText(6, row) = Format(item.Rows(0)("単価"), "#,##0")

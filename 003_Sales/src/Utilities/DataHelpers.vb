@@ -432,44 +432,6 @@ Namespace Global.Utilities
         End Function
 
         ''' <summary>
-        ''' TryFillDataTable for SQL that takes its values as ? placeholders, filled in order.
-        ''' </summary>
-        ''' <returns>1件以上取得できたかどうか</returns>
-        Public Function TryFillDataTableWithParameters( _
-            ByRef table As DataTable, _
-            ByVal connectionString As String, _
-            ByVal sql As String, _
-            ByVal ParamArray values() As Object _
-        ) As Boolean
-
-            Dim connection As New OleDb.OleDbConnection
-            Dim command As New OleDb.OleDbCommand
-            Dim adapter As New OleDb.OleDbDataAdapter
-
-            Try
-                connection.ConnectionString = connectionString
-                command.Connection = connection
-                connection.Open()
-
-                command.CommandText = sql
-                For Each value As Object In values
-                    command.Parameters.AddWithValue("?", value)
-                Next
-                adapter.SelectCommand = command
-                adapter.Fill(table)
-
-                Return table.Rows.Count > 0
-
-            Catch ex As Exception
-                Return False
-
-            Finally
-                connection.Close()
-            End Try
-
-        End Function
-
-        ''' <summary>
         ''' データリーダー取得を行います。
         ''' </summary>
         ''' <param name="reader">格納するデータリーダー</param>
