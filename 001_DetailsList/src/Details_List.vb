@@ -1089,9 +1089,9 @@ Public Class Details_List
                     End If
                     ' An empty code raises no ItemCodeChanged and skips the row recolouring below.
                     If Item.Text = "" Then Exit Sub
-                    ' This passes _ColumnNo and _RowNo as last set by Detail_Control_GotFocus, not
-                    ' this control's own Tag.
-                    RaiseEvent ItemCodeChanged(_ColumnNo, _RowNo, Item.Text)
+                    ' Reports the validated cell: its own row, and the code column of this layout (2, or
+                    ' 1 where there is no item-number column).
+                    RaiseEvent ItemCodeChanged(ColumnNo - _ListType, RowNo, Item.Text)
                 Case Item.Name Like "txt_Suryo_List*"
                     ColumnNo = 4
                     iMax = Item.Text.Length
@@ -1361,7 +1361,7 @@ Public Class Details_List
         txt_Tanka_List(RowCount).Text = ""
         txt_Kingaku_List(RowCount).Text = ""
         If _ListType = 0 Then
-            cmb_Zeikubun_List(RowCount).Text = ""
+            cmb_Zeikubun_List(RowCount).SelectedIndex = 0
         Else
             lbl_Zeikubun_List(RowCount).Text = ""
             txt_JAN_List(RowCount).Text = ""
@@ -1410,7 +1410,7 @@ Public Class Details_List
                 txt_Tanka_List(RowCount).Text = ""
                 txt_Kingaku_List(RowCount).Text = ""
                 If _ListType = 0 Then
-                    cmb_Zeikubun_List(RowCount).Text = ""
+                    cmb_Zeikubun_List(RowCount).SelectedIndex = 0
                 Else
                     lbl_Zeikubun_List(RowCount).Text = ""
                     txt_JAN_List(RowCount).Text = ""
@@ -1449,6 +1449,7 @@ Public Class Details_List
                 End If
             End If
         Next
+        If InsertIndex = MaxRowsCount - 1 Then LineClear(InsertIndex)
         '------------------------------------------------------------------------データ的に１行上に追加
         SetDetailsForeColor()
     End Sub
@@ -1490,7 +1491,7 @@ Public Class Details_List
                 txt_Tanka_List(RowCount).Text = ""
                 txt_Kingaku_List(RowCount).Text = ""
                 If _ListType = 0 Then
-                    cmb_Zeikubun_List(RowCount).Text = ""
+                    cmb_Zeikubun_List(RowCount).SelectedIndex = 0
                 Else
                     lbl_Zeikubun_List(RowCount).Text = ""
                     txt_JAN_List(RowCount).Text = ""
@@ -1529,6 +1530,7 @@ Public Class Details_List
                 End If
             End If
         Next
+        If InsertIndex = MaxRowsCount - 1 Then LineClear(InsertIndex)
         '------------------------------------------------------------------------データ的に１行下に追加
         SetDetailsForeColor()
     End Sub
