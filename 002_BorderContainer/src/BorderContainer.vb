@@ -339,17 +339,22 @@ End Class
 
 ''' <summary>
 ''' Edits the "R, G, B" colour strings of BorderDetailClass and HeaderDetailClass in a property
-''' grid: the text becomes a Color for the framework's colour picker, and the picked colour text.
+''' grid: the text becomes a Color for the framework's colour picker, and the picked colour becomes
+''' text again.
 ''' </summary>
 Public Class ColorEditor : Inherits UITypeEditor
-    Private ReadOnly _Picker As New System.Drawing.Design.ColorEditor
-
     Public Overrides Function GetEditStyle(ByVal context As ITypeDescriptorContext) As UITypeEditorEditStyle
-        Return _Picker.GetEditStyle(context)
+        Return UITypeEditorEditStyle.DropDown
     End Function
 
+    ''' <summary>
+    ''' Each edit takes a new picker, because Mono's keeps the last colour picked. The text is kept
+    ''' when no colour is picked (Mono's picker then returns Nothing).
+    ''' </summary>
     Public Overrides Function EditValue(ByVal context As ITypeDescriptorContext, ByVal provider As IServiceProvider, ByVal value As Object) As Object
-        Return ToText(CType(_Picker.EditValue(context, provider, ToColor(CStr(value))), Color))
+        Dim picked As Object = New System.Drawing.Design.ColorEditor().EditValue(context, provider, ToColor(CStr(value)))
+        If TypeOf picked Is Color Then Return ToText(CType(picked, Color))
+        Return value
     End Function
 
     Public Overrides Function GetPaintValueSupported(ByVal context As ITypeDescriptorContext) As Boolean
