@@ -1,0 +1,19 @@
+''' <summary>Jobs S1 and S2: the program's start on a new PC and the window position it keeps.</summary>
+Public Class StartupTests
+    <Fact>
+    Public Sub StartUp_FreshFolderMakesDataFileRegistersThisPcAndShowsTheMenuWindow()
+        InProgram(AddressOf StartUpBody)
+    End Sub
+
+    Public Shared Sub StartUpBody()
+        Dim main = StartFresh()
+        Dim dataFile = IO.Path.Combine(Application.StartupPath, "Database", "Data0001.mdb")
+        Assert.True(IO.File.Exists(dataFile))
+        Assert.Contains("Data0001.mdb", IO.File.ReadAllText(IO.Path.Combine(Application.StartupPath, "Config.ini")))
+        Assert.True(Utilities.DataHelpers.IsConnectPcRegistered(main.DbConnection))
+        Assert.Contains(Messages, Function(m) m.Contains("自社名が登録されていません"))
+        Dim menu = main.MdiChildren.OfType(Of Sales.MainMenuForm)().Single()
+        Assert.Contains("(0001)", menu.CompanyNameLabel.Text)
+        Assert.True(main.MenuItem21.Enabled)
+    End Sub
+End Class
