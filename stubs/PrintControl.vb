@@ -97,29 +97,23 @@ Namespace Musashi.RprtNET
             t.Cells(New Point(column, row)) = Literal(text)
         End Sub
 
-        ''' <summary>Dots per millimetre of the image a page is drawn into (200 dpi).</summary>
-        Private Const Dots As Single = 200 / 25.4F
+        ''' <summary>Page units per millimetre of the page being drawn.</summary>
+        Private Dots As Single
 
-        ''' <summary>Draws the template with the texts set on the page's Graphics, leaving what is
-        ''' already drawn there (no background). The page is drawn into an image that is then put
-        ''' on the Graphics, whose units it keeps (a print page's Display unit is 1/100 inch): Mono's
-        ''' printer Graphics puts text drawn on it directly at the wrong place and size.</summary>
+        ''' <summary>Draws the template with the texts set on the page's Graphics, in its units,
+        ''' leaving what is already drawn there (no background). Mono's printer page (a PostScript
+        ''' page, the one with no visible bounds) takes text coordinates as points whatever the page
+        ''' unit is, so that page is drawn in points.</summary>
         Public Sub PrintPage(ByVal g As Graphics)
-            Dim size As SizeF = Extent()
-            If size.Width <= 0 OrElse size.Height <= 0 Then Return
-            Using page As New Bitmap(CInt(size.Width * Dots), CInt(size.Height * Dots), Imaging.PixelFormat.Format32bppArgb)
-                Using pg As Graphics = Graphics.FromImage(page)
-                    pg.PageUnit = GraphicsUnit.Pixel
-                    pg.TextRenderingHint = Drawing.Text.TextRenderingHint.AntiAliasGridFit
-                    DrawTemplate(pg)
-                End Using
-                Dim k As Single = UnitsPerMillimetre(g)
-                g.DrawImage(page, 0, 0, size.Width * k, size.Height * k)
-            End Using
+            Dim unit As GraphicsUnit = g.PageUnit
+            If g.VisibleClipBounds.IsEmpty Then g.PageUnit = GraphicsUnit.Point
+            Dots = UnitsPerMillimetre(g)
+            DrawTemplate(g)
+            g.PageUnit = unit
         End Sub
 
         Private Sub DrawTemplate(ByVal g As Graphics)
-            Const k As Single = Dots
+            Dim k As Single = Dots
             For Each l As Single() In _lines
                 Using pen As New Pen(Color.Black, l(4) * k)
                     g.DrawLine(pen, l(0) * k, l(1) * k, l(2) * k, l(3) * k)
@@ -156,28 +150,6 @@ Namespace Musashi.RprtNET
             Next
         End Sub
 
-        ''' <summary>The size in mm from the page corner that every item of the template fits in.</summary>
-        Private Function Extent() As SizeF
-            Dim w, h As Single
-            For Each l As Single() In _lines
-                w = Math.Max(w, Math.Max(l(0), l(2)))
-                h = Math.Max(h, Math.Max(l(1), l(3)))
-            Next
-            For Each b As Single() In _boxes
-                w = Math.Max(w, b(0) + b(2))
-                h = Math.Max(h, b(1) + b(3))
-            Next
-            For Each p As Place In _texts.Select(Function(t) t.Key).Concat(_fields.Values)
-                w = Math.Max(w, p.X + p.W)
-                h = Math.Max(h, p.Y + p.H)
-            Next
-            For Each t As Table In _tables.Values
-                w = Math.Max(w, t.X + t.Widths.Sum())
-                h = Math.Max(h, t.Y + t.Rows * t.RowHeight)
-            Next
-            Return New SizeF(w + 1, h + 1)
-        End Function
-
         ''' <summary>How many of the Graphics' page units make a millimetre.</summary>
         Private Shared Function UnitsPerMillimetre(ByVal g As Graphics) As Single
             Dim perInch As Single
@@ -192,10 +164,10 @@ Namespace Musashi.RprtNET
             Return perInch / 25.4F / g.PageScale
         End Function
 
-        ''' <summary>Draws a text in its place on the page image; the font size is in points.</summary>
+        ''' <summary>Draws a text in its place on the page; the font size is in points.</summary>
         Private Sub Draw(ByVal g As Graphics, ByVal text As String, ByVal p As Place)
             If String.IsNullOrEmpty(text) Then Return
-            Using font As New Font(_fontFamily, p.Size * 25.4F / 72 * Dots, FontStyle.Regular, GraphicsUnit.Pixel), sf As New StringFormat
+            Using font As New Font(_fontFamily, p.Size, FontStyle.Regular, GraphicsUnit.Point), sf As New StringFormat
                 sf.Alignment = p.Align
                 sf.LineAlignment = If(text.Contains(vbLf), StringAlignment.Near, StringAlignment.Center)
                 sf.Trimming = StringTrimming.Character
