@@ -37,8 +37,8 @@ Public Class PaymentDetailsForm
         lsv_Detail.Columns.Add("請求日", 120, HorizontalAlignment.Center)
         lsv_Detail.Columns.Add("請求番号", 100, HorizontalAlignment.Right)
         lsv_Detail.Columns.Add("得意先コード", 120, HorizontalAlignment.Left)
-        lsv_Detail.Columns.Add("得意先名", 260, HorizontalAlignment.Left)
-        lsv_Detail.Columns.Add("件名", 260, HorizontalAlignment.Left)
+        lsv_Detail.Columns.Add("得意先名", 220, HorizontalAlignment.Left)
+        lsv_Detail.Columns.Add("件名", 200, HorizontalAlignment.Left)
         lsv_Detail.Columns.Add("請求金額", 140, HorizontalAlignment.Right)
     End Sub
 

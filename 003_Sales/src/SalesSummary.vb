@@ -3,8 +3,9 @@ Imports System.Drawing.Printing
 ''' <summary>
 ''' What the summary windows share (得意先別売上集計, 日別売上集計, 日別売上明細, 入金確認表, 売掛残高一覧):
 ''' the invoices they total, the customer picker, the main window's toolbar state and the list
-''' printing. Sales are the invoices (伝票種 3): estimates are no sale, and a delivery note is
-''' invoiced later, so counting it too would count the sale twice.
+''' printing. Sales are the invoices (伝票種 3), as MainForm opens every row of the daily slip list
+''' and of the payment list as an invoice: estimates are no sale, and a delivery note is invoiced
+''' later, so counting it too would count the sale twice.
 ''' </summary>
 Friend Module SalesSummary
 
@@ -21,29 +22,25 @@ Friend Module SalesSummary
 
     ''' <summary>
     ''' Invoices dated fromDate to toDate (whole days), oldest first; only those of one customer
-    ''' when customerCode holds a number. The SQL holds no value, the filter runs here.
+    ''' when customerCode holds a number.
     ''' </summary>
     Public Function SelectInvoices(ByVal fromDate As Date, ByVal toDate As Date, ByVal customerCode As String) As List(Of DataRow)
         Dim invoices As New DataTable
-        Dim rows As New List(Of DataRow)
+        Dim values As New List(Of Object) From {fromDate.Date, toDate.Date.Add(New TimeSpan(23, 59, 59))}
         Dim code As Long
-        Dim byCustomer As Boolean = Long.TryParse(customerCode, code)
         Dim sql As String
 
         sql = "SELECT TTH.伝票番号, TTH.日付, TTH.得意先コード, TTH.得意先名, TTH.件名, " & vbCrLf
         sql &= "TTH.小計, TTH.消費税, TTH.合計金額, TTH.入金フラグ " & vbCrLf
         sql &= "FROM TT_伝票H AS TTH " & vbCrLf
-        sql &= "WHERE TTH.伝票種=3 " & vbCrLf
+        sql &= "WHERE TTH.伝票種=3 AND TTH.日付 BETWEEN ? AND ? " & vbCrLf
+        If Long.TryParse(customerCode, code) Then
+            sql &= "AND TTH.得意先コード=? " & vbCrLf
+            values.Add(code)
+        End If
         sql &= "ORDER BY TTH.日付 ASC, TTH.伝票番号 ASC"
-        Utilities.DataHelpers.TryFillDataTable(invoices, MainForm.Instance.DbConnection, sql)
-
-        For Each row As DataRow In invoices.Rows
-            If IsDBNull(row("日付")) Then Continue For
-            If CDate(row("日付")).Date < fromDate.Date OrElse CDate(row("日付")).Date > toDate.Date Then Continue For
-            If byCustomer AndAlso ColumnAmount(row("得意先コード")) <> code Then Continue For
-            rows.Add(row)
-        Next
-        Return rows
+        Utilities.DataHelpers.TryFillDataTable(invoices, MainForm.Instance.DbConnection, sql, values.ToArray())
+        Return invoices.Rows.Cast(Of DataRow)().ToList()
     End Function
 
     ''' <summary>A money or number column as a value; an empty one counts 0.</summary>
