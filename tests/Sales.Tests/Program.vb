@@ -42,6 +42,21 @@ Public Module Program
         Next
     End Sub
 
+    ''' <summary>The text (pdftotext) of a PDF the virtual printer wrote after since that holds marker; "" when none comes in 20 s.</summary>
+    Public Function PrintedText(ByVal since As Date, ByVal marker As String) As String
+        For attempt As Integer = 1 To 100
+            For Each folder As String In {IO.Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF"), "/root/PDF"}.Where(AddressOf IO.Directory.Exists)
+                For Each pdf As String In IO.Directory.GetFiles(folder, "*.pdf").Where(Function(f) IO.File.GetLastWriteTime(f) >= since)
+                    Dim info As New ProcessStartInfo("pdftotext", """" & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True}
+                    Dim text As String = Process.Start(info).StandardOutput.ReadToEnd()
+                    If text.Contains(marker) Then Return text
+                Next
+            Next
+            Threading.Thread.Sleep(200)
+        Next
+        Return ""
+    End Function
+
     Private Sub AnswerDialogs(ByVal sender As Object, ByVal e As EventArgs)
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
             If f.GetType().Name = "MessageBoxForm" Then
