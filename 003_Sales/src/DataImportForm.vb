@@ -1196,6 +1196,8 @@ Public Class DataImportForm
 
     '---------------------------------------------------------------------
 
+    ' A check cancelled part way has not seen every row, so it does not pass.
+    If PF.DialogResult = Windows.Forms.DialogResult.Cancel Then errFlg = True
     If errFlg = True Then
       Select Case m_FileKind
         Case 1

@@ -43,9 +43,8 @@ Partial Public Class WaitForm
             ' Every value update clears the message, so set Message after ProgressValue if it
             ' should stay visible.
             MessageLabel.Text = ""                '念のためメッセージエリアをクリア
-            ' The value must lie between Minimum and Maximum or this throws, so set
-            ' ProgressMaximum first.
-            ProgressBar.Value = myValue
+            ' Set ProgressMaximum first; a value past it (1 of 0 rows) shows a full bar.
+            ProgressBar.Value = Math.Min(myValue, ProgressBar.Maximum)
             ' Repaints at once, so the bar moves even while the caller keeps the UI thread busy.
             ProgressBar.Refresh()           '表示の更新
         End Set
@@ -88,6 +87,11 @@ Partial Public Class WaitForm
         ' Equal minimum and maximum pin the window at its loaded size.
         Me.MaximumSize = New System.Drawing.Size(Me.Width, Me.Height)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
+        ' Under Mono the button whose Click shows this window keeps the mouse grabbed until its
+        ' handler returns, so clicks meant for Cancel reach that button again. Taking the capture
+        ' and giving it back frees the mouse.
+        Me.Capture = True
+        Me.Capture = False
 
     End Sub
 
