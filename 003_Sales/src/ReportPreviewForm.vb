@@ -14,6 +14,8 @@ Public Class ReportPreviewForm
     End Property
 
     Private Sub PrintButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PrintButton.Click
+        ' Mono's preview leaves a controller on the document that prints nothing: print through the plain one.
+        Document.PrintController = New System.Drawing.Printing.StandardPrintController
         Document.Print()
     End Sub
 
