@@ -180,6 +180,8 @@ Partial Public Class DeliveryNoteForm
                 SaveSlip = False
                 Return SaveSlip
             End If
+            ' The slip now names the added customer, so a later save does not add it again.
+            txt_TokuisakiCode.Text = Format(customerSeq, "000000")
         End If
 
         If txt_NouhinsakiCode.Text = "" And txt_NouhinsakiName.Text <> "" Then
@@ -236,6 +238,7 @@ Partial Public Class DeliveryNoteForm
                 SaveSlip = False
                 Return SaveSlip
             End If
+            txt_NouhinsakiCode.Text = Format(deliverySeq, "000000")
         End If
 
 
@@ -524,6 +527,15 @@ Partial Public Class DeliveryNoteForm
         '------------------------------------------------------------------
         '保存ボタンのクリックが終わった後、再読み込みは行わず現在のデータを更新
         txt_DenpyoNo_OLD.Text = txt_DenpyoNo.Text
+        ' A first save wrote the created stamp: the next save keeps it and stamps the update. The
+        ' editor now holds a saved slip (SyoriKubun 2), with nothing left unsaved.
+        If txt_AddNewDate.Text = "" Then
+            txt_AddNewDate.Text = Format(updateTime, "yyyy/MM/dd HH:mm:ss")
+            txt_AddNewPC.Text = updatePcName
+            _addedPcName = updatePcName
+        End If
+        SyoriKubun = 2
+        IsConfirmed = False
 
         '更新日
         If Not IsDBNull(updateTime) Then
@@ -539,6 +551,7 @@ Partial Public Class DeliveryNoteForm
         Else
             MainForm.Instance.StatusLabel02.Text = ""
         End If
+        OnSlipActivated(Me, EventArgs.Empty)
         SaveSlip = True
         Return SaveSlip
     End Function
@@ -718,6 +731,28 @@ Partial Public Class DeliveryNoteForm
         MainForm.Instance.DropDownButton04.Enabled = Details_List1.ToolLineProcEnabled
         MainForm.Instance.MenuItemSix.Enabled = Details_List1.ToolLineProcEnabled
         MainForm.Instance.ToolButton01.Enabled = (Column = 2)
+    End Sub
+
+    ''' <summary>
+    ''' A change to the slip leaves it unsaved (IsConfirmed), so MainForm asks for a save before it
+    ''' copies or prints the slip; loading and saving clear the mark.
+    ''' </summary>
+    Private Sub OnSlipChanged() Handles txt_DenpyoNo.TextChanged, dtp_DenpyoDate.ValueChanged, txt_TokuisakiCode.TextChanged, txt_TokuisakiName.TextChanged, cmb_Keisyo.TextChanged,
+            txt_NouhinsakiCode.TextChanged, txt_NouhinsakiName.TextChanged, cmb_Keisyo2.TextChanged, txt_Title.TextChanged, txt_Kigen.TextChanged, txt_Nouki.TextChanged,
+            txt_Place.TextChanged, txt_How.TextChanged, cmb_Kingaku_Out.SelectedIndexChanged, cmb_Nyukin.SelectedIndexChanged, txt_Bikou1.TextChanged, txt_Bikou2.TextChanged,
+            txt_Bikou3.TextChanged, txt_Bikou4.TextChanged, Details_List1.TotalKingakuChange
+        IsConfirmed = True
+    End Sub
+
+    ''' <summary>
+    ''' 検索 is offered while a customer or destination code box has focus.
+    ''' </summary>
+    Private Sub OnCodeBoxEnter() Handles txt_TokuisakiCode.Enter, txt_NouhinsakiCode.Enter
+        MainForm.Instance.ToolButton01.Enabled = True
+    End Sub
+
+    Private Sub OnCodeBoxLeave() Handles txt_TokuisakiCode.Leave, txt_NouhinsakiCode.Leave
+        MainForm.Instance.ToolButton01.Enabled = False
     End Sub
 
     ''' <summary>
