@@ -1437,7 +1437,7 @@ Public Class DenpyoDetailsForm
                 ' headers go next, then the customer record.
                 strSQL = "DELETE TTM.* " & vbCrLf
                 strSQL &= "FROM TT_伝票H AS TTH " & vbCrLf
-                strSQL &= "LEFT JOIN TT_伝票M AS TTM ON TTH.伝票番号 = TTM.伝票番号 " & vbCrLf
+                strSQL &= "LEFT JOIN TT_伝票M AS TTM ON TTH.伝票種 = TTM.伝票種 AND TTH.伝票番号 = TTM.伝票番号 " & vbCrLf
                 strSQL &= "WHERE (((TTH.得意先コード) = " & slip_SEQ & ")) " & vbCrLf
 
                 DataHelpers.TryExecuteNonQuery(strDbNm, strSQL)
