@@ -12,6 +12,10 @@ Public Module ProgramRun
         Dim parts As String() = args(0).Split("|"c)
         Try
             Type.GetType(parts(0)).GetMethod(parts(1)).Invoke(Nothing, Nothing)
+            ' Forms left to the finalizers at exit make Mono's X11 driver throw (DestroyOffscreenDrawable).
+            For Each f As Form In Application.OpenForms.Cast(Of Form)().Reverse().ToList()
+                f.Dispose()
+            Next
             Return 0
         Catch ex As TargetInvocationException
             Console.Error.WriteLine(ex.InnerException.ToString())

@@ -1,0 +1,351 @@
+Imports Sales
+
+''' <summary>
+''' Jobs S3-S10 and S16: slips made, saved, listed, copied, edited, printed and deleted through the
+''' running program's menus and toolbar, and the rules they rest on (numbering, totals and tax, the
+''' save checks, deleting a customer's slips).
+''' </summary>
+Public Class SlipTests
+
+    <Fact>
+    Public Sub NewSlip_OpensAnEditorOfThatKindWithTheNextNumberAndNoMoreThanFive()
+        InProgram(AddressOf NewSlipBody)
+    End Sub
+
+    Public Shared Sub NewSlipBody()
+        Dim main = StartFresh()
+        Utilities.DataHelpers.TryExecuteNonQuery(main.DbConnection, "UPDATE TM_自社 SET 開始伝票番号_請求=? WHERE SEQ=1", New Object() {7})
+        Dim invoice = NewSlip(main, main.MenuItemNineteen)
+        Assert.Equal(3, invoice.DenpyoKbn)
+        Assert.Equal("7", invoice.txt_DenpyoNo.Text)
+        For Each item In {main.MenuItemSeventeen, main.MenuItemEighteen, main.MenuItemEighteen, main.MenuItemNineteen}
+            NewSlip(main, item)
+        Next
+        main.MenuItemEighteen.PerformClick()
+        Pump()
+        Assert.Equal(5, main.MdiChildren.OfType(Of DeliveryNoteForm)().Count())
+        Assert.Contains(Messages, Function(m) m.Contains("最大5つ"))
+    End Sub
+
+    <Fact>
+    Public Sub SaveSlip_WritesHeaderLinesTaxNewCustomerOnceAndTheNextNumber()
+        InProgram(AddressOf SaveBody)
+    End Sub
+
+    Public Shared Sub SaveBody()
+        Dim main = StartFresh()
+        Dim slip = NewSlip(main, main.MenuItemEighteen)
+        FillSlip(slip, "テスト商事")
+        main.ToolButton02.PerformClick()
+        Dim header = Query(main, "SELECT * FROM TT_伝票H WHERE 伝票種=2 AND 伝票番号=1")
+        Assert.Equal({1360D, 1444D, 136D, 1580D}, {"課税対象額", "小計", "消費税", "合計金額"}.Select(Function(c) CDec(header.Rows(0)(c))))
+        Dim lines = Query(main, "SELECT 品名, 課税フラグ FROM TT_伝票M WHERE 伝票種=2 AND 伝票番号=1 ORDER BY 明細番号")
+        Assert.Equal({"りんご:0", "なし:0", "切手:1"}, lines.Rows.Cast(Of DataRow).Select(Function(r) r(0) & ":" & r(1)))
+        Assert.Equal(2L, CLng(Query(main, "SELECT 開始伝票番号_納品 FROM TM_自社").Rows(0)(0)))
+
+        ' Saved again: the customer is not added twice, the created stamp stays, the update is stamped.
+        Dim created = CDate(header.Rows(0)("追加日"))
+        Threading.Thread.Sleep(1100)
+        main.ToolButton02.PerformClick()
+        header = Query(main, "SELECT * FROM TT_伝票H WHERE 伝票種=2")
+        Assert.Equal(1, header.Rows.Count)
+        Assert.Equal(created, CDate(header.Rows(0)("追加日")))
+        Assert.False(IsDBNull(header.Rows(0)("更新日")))
+        Dim customers = Query(main, "SELECT SEQ FROM TM_得意先")
+        Assert.Equal(1, customers.Rows.Count)
+        Assert.Equal(CLng(customers.Rows(0)(0)), CLng(header.Rows(0)("得意先コード")))
+    End Sub
+
+    <Fact>
+    Public Sub SaveSlip_RefusesNoCustomerNameAUsedNumberAndAnOlderVersion()
+        InProgram(AddressOf SaveChecksBody)
+    End Sub
+
+    Public Shared Sub SaveChecksBody()
+        Dim main = StartFresh()
+        Dim slip = NewSlip(main, main.MenuItemEighteen)
+        main.ToolButton02.PerformClick()
+        Assert.Contains(Messages, Function(m) m.Contains("「得意先名」を入力する必要があります"))
+        Assert.Equal(0, Query(main, "SELECT * FROM TT_伝票H").Rows.Count)
+
+        FillSlip(slip, "A")
+        main.ToolButton02.PerformClick()
+        ' A new slip given a number already saved: refused, and OK gives it the next free number.
+        Dim second = NewSlip(main, main.MenuItemEighteen)
+        FillSlip(second, "B")
+        second.txt_DenpyoNo.Text = "1"
+        main.ToolButton02.PerformClick()
+        Assert.Contains(Messages, Function(m) m.Contains("すでに同一伝票番号"))
+        Assert.Equal("2", second.txt_DenpyoNo.Text)
+        Assert.Equal("A", Query(main, "SELECT 得意先名 FROM TT_伝票H WHERE 伝票番号=1").Rows(0)(0))
+
+        ' Another PC saves slip 1 after this editor loaded it: this save is told of the newer version; Cancel keeps it.
+        Utilities.DataHelpers.TryExecuteNonQuery(main.DbConnection, "UPDATE TT_伝票H SET 件名=?, 更新日=? WHERE 伝票番号=1", New Object() {"newer", #1/1/2099#})
+        slip.Activate()
+        Pump()
+        slip.txt_Title.Text = "older"
+        Answer = DialogResult.Cancel
+        main.ToolButton02.PerformClick()
+        Assert.Contains(Messages, Function(m) m.Contains("更新日時の新しい伝票"))
+        Assert.Equal("newer", Query(main, "SELECT 件名 FROM TT_伝票H WHERE 伝票番号=1").Rows(0)(0))
+    End Sub
+
+    <Fact>
+    Public Sub EditSlip_OpensTheSavedSlipWithItsTotalsSavesItBackAndReusesTheOpenEditor()
+        InProgram(AddressOf EditBody)
+    End Sub
+
+    Public Shared Sub EditBody()
+        Dim main = StartFresh()
+        Dim slip = NewSlip(main, main.MenuItemEighteen)
+        FillSlip(slip, "テスト商事")
+        main.ToolButton02.PerformClick()
+        slip.Close()
+        Dim editor = OpenFromList(main, 0)
+        Assert.Equal(2, editor.SyoriKubun)
+        Assert.Equal({1360L, 1444L, 136L, 1580L}, {editor.Details_List1.KazeiKingaku, editor.Details_List1.SyoukeiKingaku, editor.Details_List1.Zeigaku, editor.Details_List1.TotalKingaku})
+        Assert.Equal("非課税", editor.Details_List1(8, 2))
+        editor.Details_List1(4, 0) = "4" : editor.Details_List1(7, 0) = "480"
+        main.ToolButton02.PerformClick()
+        Assert.Equal(1712D, CDec(Query(main, "SELECT 合計金額 FROM TT_伝票H WHERE 伝票種=2 AND 伝票番号=1").Rows(0)(0)))
+        Assert.Same(editor, OpenFromList(main, 0))
+        Assert.Equal(1, main.MdiChildren.OfType(Of DeliveryNoteForm)().Count())
+    End Sub
+
+    <Fact>
+    Public Sub CopySlip_AsInvoiceFillsANewInvoiceWithTheNextNumberAndRefusesAnUnsavedEditor()
+        InProgram(AddressOf CopyBody)
+    End Sub
+
+    Public Shared Sub CopyBody()
+        Dim main = StartFresh()
+        Dim slip = NewSlip(main, main.MenuItemEighteen)
+        FillSlip(slip, "テスト商事")
+        main.ToolButton02.PerformClick()
+        slip.txt_Title.Text = "changed"
+        main.MenuItemTwentySix.PerformClick()
+        Assert.Contains(Messages, Function(m) m.Contains("編集中のデータを保存し"))
+        Assert.Equal(1, main.MdiChildren.OfType(Of DeliveryNoteForm)().Count())
+
+        main.MenuItem21.PerformClick()
+        Pump()
+        DenpyoDetailsForm.Current.DetailsListView.Items(0).Selected = True
+        main.MenuItemTwentySix.PerformClick()
+        Pump()
+        Dim copy = CType(main.ActiveMdiChild, DeliveryNoteForm)
+        Assert.Equal(3, copy.DenpyoKbn)
+        Assert.Equal("1", copy.txt_DenpyoNo.Text)
+        Assert.Equal("切手", copy.Details_List1(3, 2))
+        Assert.Equal(1580L, copy.Details_List1.TotalKingaku)
+        main.ToolButton02.PerformClick()
+        Assert.Equal(1580D, CDec(Query(main, "SELECT 合計金額 FROM TT_伝票H WHERE 伝票種=3 AND 伝票番号=1").Rows(0)(0)))
+    End Sub
+
+    <Fact>
+    Public Sub LineOperations_InsertDeleteAndClearTheCurrentLineAndRecomputeTotals()
+        InProgram(AddressOf LineBody)
+    End Sub
+
+    Public Shared Sub LineBody()
+        Dim main = StartFresh()
+        Dim slip = NewSlip(main, main.MenuItemEighteen)
+        FillSlip(slip, "テスト商事")
+        Dim list = slip.Details_List1
+        list.SetCurrentCell(3, 1)
+        main.MenuItemEight.PerformClick()
+        Assert.Equal({"りんご", "", "なし", "切手"}, Enumerable.Range(0, 4).Select(Function(r) list(3, r)))
+        list.SetCurrentCell(3, 1)
+        main.MenuItemNine.PerformClick()
+        Assert.Equal({"りんご", "", "", "なし"}, Enumerable.Range(0, 4).Select(Function(r) list(3, r)))
+        list.SetCurrentCell(3, 1)
+        main.MenuItemTen.PerformClick()
+        main.MenuItemTen.PerformClick()
+        Assert.Equal({"りんご", "なし", "切手"}, Enumerable.Range(0, 3).Select(Function(r) list(3, r)))
+        list.SetCurrentCell(3, 0)
+        main.MenuItemTwentyNine.PerformClick()
+        Assert.Equal("", list(3, 0))
+        Assert.Equal(1184L, list.TotalKingaku)
+    End Sub
+
+    <Fact>
+    Public Sub SlipList_SearchesByDateAndCustomerAndSortsByNumber()
+        InProgram(AddressOf ListBody)
+    End Sub
+
+    Public Shared Sub ListBody()
+        Dim main = StartFresh()
+        For Each customer In {"A", "B", "A"}
+            Dim slip = NewSlip(main, main.MenuItemEighteen)
+            FillSlip(slip, customer)
+            slip.dtp_DenpyoDate.Value = If(customer = "B", #1/10/2020#, #2/20/2021#)
+            If slip.txt_DenpyoNo.Text = "3" Then slip.txt_TokuisakiCode.Text = "000001"
+            main.ToolButton02.PerformClick()
+        Next
+        main.MenuItem21.PerformClick()
+        Pump()
+        Dim list = DenpyoDetailsForm.Current
+        list.DateFromPicker.Value = #2/1/2021#
+        list.DateToPicker.Value = #2/28/2021#
+        list.CustomerCodeTextBox.Text = "000001"
+        list.OnSearchClick(list.SearchButton, EventArgs.Empty)
+        Pump()
+        Dim numbers = Function() list.DetailsListView.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(5).Text).ToArray()
+        Assert.Equal({"A"}, list.CustomerListView.Items.Cast(Of ListViewItem).Skip(1).Select(Function(i) i.Text))
+        Dim onColumnClick = GetType(ListView).GetMethod("OnColumnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        onColumnClick.Invoke(list.DetailsListView, {New ColumnClickEventArgs(5)})
+        Assert.Equal({"1", "3"}, numbers())
+        onColumnClick.Invoke(list.DetailsListView, {New ColumnClickEventArgs(5)})
+        Assert.Equal({"3", "1"}, numbers())
+    End Sub
+
+    <Fact>
+    Public Sub DeleteSlip_RemovesTheSelectedSlipAfterTheConfirmation()
+        InProgram(AddressOf DeleteBody)
+    End Sub
+
+    Public Shared Sub DeleteBody()
+        Dim main = StartFresh()
+        Dim slip = NewSlip(main, main.MenuItemEighteen)
+        FillSlip(slip, "テスト商事")
+        main.ToolButton02.PerformClick()
+        main.MenuItem21.PerformClick()
+        Pump()
+        DenpyoDetailsForm.Current.DetailsListView.Focus()
+        DenpyoDetailsForm.Current.DetailsListView.Items(0).Selected = True
+        main.ToolButton04.PerformClick()
+        Assert.Contains(Messages, Function(m) m.Contains("以下の伝票を削除します"))
+        Assert.Equal(0, Query(main, "SELECT * FROM TT_伝票H").Rows.Count + Query(main, "SELECT * FROM TT_伝票M").Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub DeleteCustomer_RemovesItsSlipsAndNotTheLinesOfAnotherKindWithTheSameNumber()
+        InProgram(AddressOf DeleteCustomerBody)
+    End Sub
+
+    Public Shared Sub DeleteCustomerBody()
+        Dim main = StartFresh()
+        FillSlip(NewSlip(main, main.MenuItemEighteen), "A")
+        main.ToolButton02.PerformClick()
+        FillSlip(NewSlip(main, main.MenuItemNineteen), "B")
+        main.ToolButton02.PerformClick()
+        main.MenuItem21.PerformClick()
+        Pump()
+        Dim list = DenpyoDetailsForm.Current
+        list.CustomerListView.Items.Cast(Of ListViewItem).First(Function(i) i.Text = "A").Selected = True
+        list.CustomerListView.Focus()
+        main.ToolButton04.PerformClick()
+        Assert.Equal({"B"}, Query(main, "SELECT 得意先名 FROM TM_得意先").Rows.Cast(Of DataRow).Select(Function(r) r(0)))
+        Assert.Equal(0, Query(main, "SELECT * FROM TT_伝票M WHERE 伝票種=2").Rows.Count)
+        Assert.Equal(3, Query(main, "SELECT * FROM TT_伝票M WHERE 伝票種=3").Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub PrintSlip_PreviewsAndPrintsEveryPageWithTheSampleMarkAndRefusesAnUnsavedEditor()
+        InProgram(AddressOf PrintBody)
+    End Sub
+
+    Public Shared Sub PrintBody()
+        Dim main = StartFresh()
+        Dim slip = NewSlip(main, main.MenuItemEighteen)
+        FillSlip(slip, "テスト商事")
+        main.ButtonThree.PerformClick()
+        Assert.Contains(Messages, Function(m) m.Contains("編集中のデータを保存し"))
+        For row As Integer = 3 To 19
+            slip.Details_List1(3, row) = "品" & row
+        Next
+        main.ToolButton02.PerformClick()
+        Dim folder = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
+        IO.Directory.CreateDirectory(folder)
+        Dim before = IO.Directory.GetFiles(folder)
+        WhenShown(Of ReportPreviewForm)(Sub(preview)
+                                            Pump()
+                                            preview.PrintButton.PerformClick()
+                                            preview.Close()
+                                        End Sub)
+        main.ButtonThree.PerformClick()
+        ' The 20 lines take two pages; printed after the preview, both come out, each with the mark.
+        Dim printed As String = Nothing
+        For wait As Integer = 1 To 60
+            printed = IO.Directory.GetFiles(folder).Except(before).FirstOrDefault(Function(f) SamplePages(f) = 2)
+            If printed IsNot Nothing Then Exit For
+            Threading.Thread.Sleep(500)
+        Next
+        Assert.NotNull(printed)
+    End Sub
+
+    <Fact>
+    Public Sub Lookup_FillsTheCustomerFromThePickerAndTheLineFromTheItemCode()
+        InProgram(AddressOf LookupBody)
+    End Sub
+
+    Public Shared Sub LookupBody()
+        Dim main = StartFresh()
+        Utilities.DataHelpers.TryExecuteNonQuery(main.DbConnection, "INSERT INTO TM_得意先 (SEQ, 得意先名, 敬称) VALUES (?, ?, ?)", New Object() {5, "見本商店", "御中"})
+        Utilities.DataHelpers.TryExecuteNonQuery(main.DbConnection, "INSERT INTO TM_商品 (商品コード, 商品名, 単位, 単価, 課税フラグ) VALUES (?, ?, ?, ?, ?)", New Object() {12, "ノート", "冊", 150, 1})
+        Dim slip = NewSlip(main, main.MenuItemEighteen)
+        slip.txt_TokuisakiCode.Focus()
+        WhenShown(Of CustomerDetailsForm)(Sub(picker)
+                                              picker.CustomerListView.Items(0).Selected = True
+                                              picker.SelectButton.PerformClick()
+                                          End Sub)
+        main.ToolButton01.PerformClick()
+        Assert.Equal({"000005", "見本商店", "御中"}, {slip.txt_TokuisakiCode.Text, slip.txt_TokuisakiName.Text, slip.cmb_Keisyo.Text})
+        slip.Details_List1.SetCurrentCell(2, 0)
+        slip.Details_List1(2, 0) = "12"
+        main.ToolButton01.PerformClick()
+        Assert.Equal({"ノート", "冊", "150", "非課税"}, {3, 5, 6, 8}.Select(Function(c) slip.Details_List1(c, 0)))
+    End Sub
+
+    ''' <summary>Opens a new slip editor through a File›新規作成 item.</summary>
+    Private Shared Function NewSlip(ByVal main As MainForm, ByVal item As ToolStripMenuItem) As DeliveryNoteForm
+        item.PerformClick()
+        Pump()
+        Return CType(main.ActiveMdiChild, DeliveryNoteForm)
+    End Function
+
+    ''' <summary>A customer, 10 % tax and three lines, the last 非課税: 1,360 taxed, 136 tax, 1,580 in all.</summary>
+    Private Shared Sub FillSlip(ByVal slip As DeliveryNoteForm, ByVal customer As String)
+        slip.txt_TokuisakiName.Text = customer
+        slip.Details_List1.Zeiritu = 10
+        Dim lines = {({"りんご", "3", "120", "360"}), ({"なし", "2", "500", "1000"}), ({"切手", "1", "84", "84"})}
+        For row As Integer = 0 To 2
+            slip.Details_List1(3, row) = lines(row)(0)
+            slip.Details_List1(4, row) = lines(row)(1)
+            slip.Details_List1(6, row) = lines(row)(2)
+            slip.Details_List1(7, row) = lines(row)(3)
+        Next
+        slip.Details_List1(8, 2) = "非課税"
+        slip.Details_List1.GetTotalKingaku()
+    End Sub
+
+    ''' <summary>Opens the row-th slip of the slip list with 編集.</summary>
+    Private Shared Function OpenFromList(ByVal main As MainForm, ByVal row As Integer) As DeliveryNoteForm
+        main.MenuItem21.PerformClick()
+        Pump()
+        DenpyoDetailsForm.Current.DetailsListView.Items(row).Selected = True
+        main.ToolButton03.PerformClick()
+        Pump()
+        Return CType(main.ActiveMdiChild, DeliveryNoteForm)
+    End Function
+
+    Private Shared Function Query(ByVal main As MainForm, ByVal sql As String) As DataTable
+        Dim table As New DataTable
+        Utilities.DataHelpers.TryFillDataTable(table, main.DbConnection, sql)
+        Return table
+    End Function
+
+    ''' <summary>The pages of a printed PDF that show the blue SAMPLE mark (drawn, so not text) at the top.</summary>
+    Private Shared Function SamplePages(ByVal file As String) As Integer
+        Dim prefix As String = IO.Path.Combine(IO.Path.GetTempPath(), "slip" & Process.GetCurrentProcess().Id)
+        Process.Start(New ProcessStartInfo("pdftoppm", "-r 30 -png """ & file & """ " & prefix) With {.UseShellExecute = False}).WaitForExit()
+        Dim pages As Integer = 0
+        For Each png As String In IO.Directory.GetFiles(IO.Path.GetTempPath(), IO.Path.GetFileName(prefix) & "-*.png")
+            Using page As New Bitmap(png)
+                Dim blue = Function(x As Integer, y As Integer) page.GetPixel(x, y).B > 200 AndAlso page.GetPixel(x, y).R < 180
+                If Enumerable.Range(0, page.Width).Any(Function(x) Enumerable.Range(0, page.Height \ 5).Any(Function(y) blue(x, y))) Then pages += 1
+            End Using
+            IO.File.Delete(png)
+        Next
+        Return pages
+    End Function
+End Class
