@@ -357,7 +357,12 @@ Partial Public Class MainForm
                         Dim sb As SolidBrush
                         sb = New SolidBrush(Color.FromArgb(128, Color.Blue))
                         Dim sf As Font = New Font("Arial", 30)
-                        e.Graphics.DrawString("SAMPLE", sf, sb, 95, 50)
+                        ' Drawn as an outline: Mono's printer Graphics places drawn text wrongly (the preview
+                        ' is right) but outlines as it places shapes. A print page counts 1/100 inch.
+                        Using mark As New Drawing2D.GraphicsPath
+                            mark.AddString("SAMPLE", sf.FontFamily, sf.Style, sf.SizeInPoints * 100 / 72, New PointF(95, 50), StringFormat.GenericDefault)
+                            e.Graphics.FillPath(sb, mark)
+                        End Using
 
                     End If
                 End If
