@@ -782,6 +782,8 @@ Partial Public Class DeliveryNoteForm
         SelectedCustomerCode = ""
         frmCustomer.ShowDialog()
         frmCustomer.Dispose()
+        ' As the slip list does after its picker, the toolbar is set for this slip again.
+        OnSlipActivated(Me, EventArgs.Empty)
         If Utilities.DataHelpers.TryFillDataTable(customer, _connectionString, "SELECT * FROM TM_得意先 WHERE SEQ=?", New Object() {Val(SelectedCustomerCode)}) Then
             codeBox.Text = Format(customer.Rows(0)("SEQ"), "000000")
             nameBox.Text = customer.Rows(0)("得意先名").ToString

@@ -290,6 +290,7 @@ Public Class SlipTests
                                           End Sub)
         main.ToolButton01.PerformClick()
         Assert.Equal({"000005", "見本商店", "御中"}, {slip.txt_TokuisakiCode.Text, slip.txt_TokuisakiName.Text, slip.cmb_Keisyo.Text})
+        Assert.True(main.ToolButton02.Enabled)
         slip.Details_List1.SetCurrentCell(2, 0)
         slip.Details_List1(2, 0) = "12"
         main.ToolButton01.PerformClick()
