@@ -1499,7 +1499,7 @@ Public Class DenpyoDetailsForm
                 denpyonum = CInt(CType(frm, DeliveryNoteForm).txt_DenpyoNo.Text)
 
                 If denpyonum = CInt(Me.DetailsListView.SelectedItems(0).SubItems(5).Text) And denpyoubn = CType(frm, DeliveryNoteForm).DenpyoKbn Then
-                    frm.Focus()
+                    frm.Activate()
                     Exit Sub
                 End If
             End If

@@ -891,9 +891,10 @@ Partial Public Class MainForm
     Public Sub ShowSlipDetails(ByVal sender As System.Object, ByVal e As EventArgs) Handles MenuItem24.Click
         For Each form_Loopc As Form In Me.MdiChildren
 
-            ' Only one slip-detail window is kept. An open one just gets focus.
+            ' Only one slip-detail window is kept. An open one is activated (Focus does not
+            ' activate an MDI child under Mono).
             If form_Loopc.Name = "frm_01_DenpyoDetails" Then
-                form_Loopc.Focus()
+                form_Loopc.Activate()
                 Exit Sub
             End If
         Next

@@ -621,7 +621,7 @@ Partial Public Class MainForm
                         ' an estimate and an invoice with the same number can be open side by
                         ' side.
                         If DenpyoNo = CInt(CType(MdiChildren(i), DeliveryNoteForm).txt_DenpyoNo.Text) And DenpyoKbn = CType(MdiChildren(i), DeliveryNoteForm).DenpyoKbn Then
-                            MdiChildren(i).Focus()
+                            MdiChildren(i).Activate()
                             Exit Sub
                         End If
                     End If
@@ -694,7 +694,7 @@ Partial Public Class MainForm
                 For i = 0 To MdiChildren.Length - 1 Step 1
                     If MdiChildren(i).Name = "frm_20_DenpyoInput" Then
                         If DenpyoNo = CInt(CType(MdiChildren(i), DeliveryNoteForm).txt_DenpyoNo.Text) And DenpyoKbn = CType(MdiChildren(i), DeliveryNoteForm).DenpyoKbn Then
-                            MdiChildren(i).Focus()
+                            MdiChildren(i).Activate()
                             Exit Sub
                         End If
                     End If
@@ -738,7 +738,7 @@ Partial Public Class MainForm
                 For i = 0 To MdiChildren.Length - 1 Step 1
                     If MdiChildren(i).Name = "frm_20_DenpyoInput" Then
                         If DenpyoNo = CInt(CType(MdiChildren(i), DeliveryNoteForm).txt_DenpyoNo.Text) And DenpyoKbn = CType(MdiChildren(i), DeliveryNoteForm).DenpyoKbn Then
-                            MdiChildren(i).Focus()
+                            MdiChildren(i).Activate()
                             Exit Sub
                         End If
                     End If

@@ -323,6 +323,7 @@ Public Class SlipTests
     Private Shared Function OpenFromList(ByVal main As MainForm, ByVal row As Integer) As DeliveryNoteForm
         main.MenuItem21.PerformClick()
         Pump()
+        Assert.IsType(Of DenpyoDetailsForm)(main.ActiveMdiChild)
         DenpyoDetailsForm.Current.DetailsListView.Items(row).Selected = True
         main.ToolButton03.PerformClick()
         Pump()
