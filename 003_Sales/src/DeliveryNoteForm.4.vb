@@ -572,7 +572,7 @@ Partial Public Class DeliveryNoteForm
 
     ''' <summary>
     ''' Fills this new editor from the saved slip of the given kind and number. The copy keeps this
-    ''' editor's kind and takes the next number.
+    ''' editor's kind and takes the next number; it is not saved yet (IsConfirmed).
     ''' </summary>
     Public Sub CopyDenpyo(ByVal kind As Integer, ByVal number As Integer)
         Dim header As New DataTable
@@ -580,6 +580,7 @@ Partial Public Class DeliveryNoteForm
         Utilities.DataHelpers.TryFillDataTable(header, _connectionString, "SELECT * FROM TT_伝票H WHERE 伝票種=? AND 伝票番号=?", New Object() {kind, number})
         Utilities.DataHelpers.TryFillDataTable(details, _connectionString, "SELECT * FROM TT_伝票M WHERE 伝票種=? AND 伝票番号=? ORDER BY 明細番号", New Object() {kind, number})
         PopulateInvoice(SyoriKubun, header, details)
+        IsConfirmed = True
     End Sub
 
     ''' <summary>

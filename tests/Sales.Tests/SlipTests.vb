@@ -137,6 +137,9 @@ Public Class SlipTests
         Assert.Equal("1", copy.txt_DenpyoNo.Text)
         Assert.Equal("切手", copy.Details_List1(3, 2))
         Assert.Equal(1580L, copy.Details_List1.TotalKingaku)
+        WhenShown(Of ReportPreviewForm)(Sub(preview) preview.Close())
+        main.ButtonThree.PerformClick()
+        Assert.Equal(2, Messages.Where(Function(m) m.Contains("編集中のデータを保存し")).Count())
         main.ToolButton02.PerformClick()
         Assert.Equal(1580D, CDec(Query(main, "SELECT 合計金額 FROM TT_伝票H WHERE 伝票種=3 AND 伝票番号=1").Rows(0)(0)))
     End Sub
