@@ -467,7 +467,7 @@ Partial Class DeliveryNoteForm
         '
         Me.cmb_Kingaku_Out.Font = New System.Drawing.Font("ＭＳ ゴシック", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.cmb_Kingaku_Out.FormattingEnabled = True
-        Me.cmb_Kingaku_Out.Items.AddRange(New Object() {"しない", "する"})
+        Me.cmb_Kingaku_Out.Items.AddRange(New Object() {"する", "しない"})
         Me.cmb_Kingaku_Out.ImeMode = System.Windows.Forms.ImeMode.Hiragana
         Me.cmb_Kingaku_Out.Location = New System.Drawing.Point(334, 147)
         Me.cmb_Kingaku_Out.Name = "cmb_Kingaku_Out"
