@@ -79,7 +79,7 @@ Public Class SlipTests
         Assert.Equal("2", second.txt_DenpyoNo.Text)
         Assert.Equal("A", Query(main, "SELECT 得意先名 FROM TT_伝票H WHERE 伝票番号=1").Rows(0)(0))
 
-        ' Another PC saves slip 1 after this editor loaded it: this save is told of the newer version; Cancel keeps it.
+        ' Another PC saves slip 1 after this editor did: its next save is told of the newer version; Cancel keeps it.
         Utilities.DataHelpers.TryExecuteNonQuery(main.DbConnection, "UPDATE TT_伝票H SET 件名=?, 更新日=? WHERE 伝票番号=1", New Object() {"newer", #1/1/2099#})
         slip.Activate()
         Pump()
@@ -171,7 +171,7 @@ Public Class SlipTests
     End Sub
 
     <Fact>
-    Public Sub SlipList_SearchesByDateAndCustomerAndSortsByNumber()
+    Public Sub SlipList_SearchesByDateCustomerCodeAndNameIgnoringCaseAndSortsByNumber()
         InProgram(AddressOf ListBody)
     End Sub
 
@@ -190,6 +190,7 @@ Public Class SlipTests
         list.DateFromPicker.Value = #2/1/2021#
         list.DateToPicker.Value = #2/28/2021#
         list.CustomerCodeTextBox.Text = "000001"
+        list.CustomerNameTextBox.Text = "a"
         list.OnSearchClick(list.SearchButton, EventArgs.Empty)
         Pump()
         Dim numbers = Function() list.DetailsListView.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(5).Text).ToArray()
