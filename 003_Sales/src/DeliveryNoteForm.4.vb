@@ -180,6 +180,8 @@ Partial Public Class DeliveryNoteForm
                 SaveSlip = False
                 Return SaveSlip
             End If
+            ' The slip now names the added customer, so a later save does not add it again.
+            txt_TokuisakiCode.Text = Format(customerSeq, "000000")
         End If
 
         If txt_NouhinsakiCode.Text = "" And txt_NouhinsakiName.Text <> "" Then
@@ -236,6 +238,7 @@ Partial Public Class DeliveryNoteForm
                 SaveSlip = False
                 Return SaveSlip
             End If
+            txt_NouhinsakiCode.Text = Format(deliverySeq, "000000")
         End If
 
 
@@ -524,6 +527,15 @@ Partial Public Class DeliveryNoteForm
         '------------------------------------------------------------------
         '保存ボタンのクリックが終わった後、再読み込みは行わず現在のデータを更新
         txt_DenpyoNo_OLD.Text = txt_DenpyoNo.Text
+        ' A first save wrote the created stamp: the next save keeps it and stamps the update. The
+        ' editor now holds a saved slip (SyoriKubun 2), with nothing left unsaved.
+        If txt_AddNewDate.Text = "" Then
+            txt_AddNewDate.Text = Format(updateTime, "yyyy/MM/dd HH:mm:ss")
+            txt_AddNewPC.Text = updatePcName
+            _addedPcName = updatePcName
+        End If
+        SyoriKubun = 2
+        IsConfirmed = False
 
         '更新日
         If Not IsDBNull(updateTime) Then
@@ -539,6 +551,7 @@ Partial Public Class DeliveryNoteForm
         Else
             MainForm.Instance.StatusLabel02.Text = ""
         End If
+        OnSlipActivated(Me, EventArgs.Empty)
         SaveSlip = True
         Return SaveSlip
     End Function
@@ -559,7 +572,7 @@ Partial Public Class DeliveryNoteForm
 
     ''' <summary>
     ''' Fills this new editor from the saved slip of the given kind and number. The copy keeps this
-    ''' editor's kind and takes the next number.
+    ''' editor's kind and takes the next number; it is not saved yet (IsConfirmed).
     ''' </summary>
     Public Sub CopyDenpyo(ByVal kind As Integer, ByVal number As Integer)
         Dim header As New DataTable
@@ -567,6 +580,7 @@ Partial Public Class DeliveryNoteForm
         Utilities.DataHelpers.TryFillDataTable(header, _connectionString, "SELECT * FROM TT_伝票H WHERE 伝票種=? AND 伝票番号=?", New Object() {kind, number})
         Utilities.DataHelpers.TryFillDataTable(details, _connectionString, "SELECT * FROM TT_伝票M WHERE 伝票種=? AND 伝票番号=? ORDER BY 明細番号", New Object() {kind, number})
         PopulateInvoice(SyoriKubun, header, details)
+        IsConfirmed = True
     End Sub
 
     ''' <summary>
@@ -721,6 +735,28 @@ Partial Public Class DeliveryNoteForm
     End Sub
 
     ''' <summary>
+    ''' A change to the slip leaves it unsaved (IsConfirmed), so MainForm asks for a save before it
+    ''' copies or prints the slip; loading and saving clear the mark.
+    ''' </summary>
+    Private Sub OnSlipChanged() Handles txt_DenpyoNo.TextChanged, dtp_DenpyoDate.ValueChanged, txt_TokuisakiCode.TextChanged, txt_TokuisakiName.TextChanged, cmb_Keisyo.TextChanged,
+            txt_NouhinsakiCode.TextChanged, txt_NouhinsakiName.TextChanged, cmb_Keisyo2.TextChanged, txt_Title.TextChanged, txt_Kigen.TextChanged, txt_Nouki.TextChanged,
+            txt_Place.TextChanged, txt_How.TextChanged, cmb_Kingaku_Out.SelectedIndexChanged, cmb_Nyukin.SelectedIndexChanged, txt_Bikou1.TextChanged, txt_Bikou2.TextChanged,
+            txt_Bikou3.TextChanged, txt_Bikou4.TextChanged, Details_List1.TotalKingakuChange
+        IsConfirmed = True
+    End Sub
+
+    ''' <summary>
+    ''' 検索 is offered while a customer or destination code box has focus.
+    ''' </summary>
+    Private Sub OnCodeBoxEnter() Handles txt_TokuisakiCode.Enter, txt_NouhinsakiCode.Enter
+        MainForm.Instance.ToolButton01.Enabled = True
+    End Sub
+
+    Private Sub OnCodeBoxLeave() Handles txt_TokuisakiCode.Leave, txt_NouhinsakiCode.Leave
+        MainForm.Instance.ToolButton01.Enabled = False
+    End Sub
+
+    ''' <summary>
     ''' 検索 on the customer code: the customer list opens as a picker.
     ''' </summary>
     Public Sub txt_TokuisakiCode_GotFocus()
@@ -747,6 +783,8 @@ Partial Public Class DeliveryNoteForm
         SelectedCustomerCode = ""
         frmCustomer.ShowDialog()
         frmCustomer.Dispose()
+        ' As the slip list does after its picker, the toolbar is set for this slip again.
+        OnSlipActivated(Me, EventArgs.Empty)
         If Utilities.DataHelpers.TryFillDataTable(customer, _connectionString, "SELECT * FROM TM_得意先 WHERE SEQ=?", New Object() {Val(SelectedCustomerCode)}) Then
             codeBox.Text = Format(customer.Rows(0)("SEQ"), "000000")
             nameBox.Text = customer.Rows(0)("得意先名").ToString

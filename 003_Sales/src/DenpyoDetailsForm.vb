@@ -1437,7 +1437,7 @@ Public Class DenpyoDetailsForm
                 ' headers go next, then the customer record.
                 strSQL = "DELETE TTM.* " & vbCrLf
                 strSQL &= "FROM TT_伝票H AS TTH " & vbCrLf
-                strSQL &= "LEFT JOIN TT_伝票M AS TTM ON TTH.伝票番号 = TTM.伝票番号 " & vbCrLf
+                strSQL &= "LEFT JOIN TT_伝票M AS TTM ON TTH.伝票種 = TTM.伝票種 AND TTH.伝票番号 = TTM.伝票番号 " & vbCrLf
                 strSQL &= "WHERE (((TTH.得意先コード) = " & slip_SEQ & ")) " & vbCrLf
 
                 DataHelpers.TryExecuteNonQuery(strDbNm, strSQL)
@@ -1499,7 +1499,7 @@ Public Class DenpyoDetailsForm
                 denpyonum = CInt(CType(frm, DeliveryNoteForm).txt_DenpyoNo.Text)
 
                 If denpyonum = CInt(Me.DetailsListView.SelectedItems(0).SubItems(5).Text) And denpyoubn = CType(frm, DeliveryNoteForm).DenpyoKbn Then
-                    frm.Focus()
+                    frm.Activate()
                     Exit Sub
                 End If
             End If
