@@ -1265,30 +1265,30 @@ Public Class Details_List
         End If
     End Sub
     ''' <summary>
-    ''' Needs a focused row control, whose Tag gives the row index. The public line operations wrap
-    ''' the data move and the total refresh in one layout suspension.
+    ''' Act on the current row (CurrentRow: the row of the cell focused last, 0 before any). The
+    ''' public line operations wrap the data move and the total refresh in one layout suspension.
     ''' </summary>
     Public Sub LineClear()
         Me.SuspendLayout()
-        LineClear(Me.ActiveControl.Tag)
+        LineClear(_RowNo)
         GetTotalKingaku()
         Me.ResumeLayout(False)
     End Sub
     Public Sub LineDelete()
         Me.SuspendLayout()
-        LineDelete(Me.ActiveControl.Tag)
+        LineDelete(_RowNo)
         GetTotalKingaku()
         Me.ResumeLayout(False)
     End Sub
     Public Sub LineInsertUp()
         Me.SuspendLayout()
-        LineInsert_Up(Me.ActiveControl.Tag)
+        LineInsert_Up(_RowNo)
         GetTotalKingaku()
         Me.ResumeLayout(False)
     End Sub
     Public Sub LineInsertDown()
         Me.SuspendLayout()
-        LineInsert_Down(Me.ActiveControl.Tag)
+        LineInsert_Down(_RowNo)
         GetTotalKingaku()
         Me.ResumeLayout(False)
     End Sub
