@@ -79,6 +79,7 @@ Public Class CustomerDetailDialog
         If CustomerDetailsForm.Current IsNot Nothing AndAlso Not CustomerDetailsForm.Current.IsDisposed Then
             CustomerDetailsForm.Current.LoadCustomers()
         End If
+        CustomerDetailsForm.RefreshMenuSummary()
         Me.DialogResult = DialogResult.OK
     End Sub
 

@@ -170,7 +170,8 @@ Public Class ItemDetailSetInfoForm
         Details_List1.LineClear()
     End Sub
 
-    Private Sub Form_Activated(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Activated
+    ' Shown too, as in CustomerDetailsForm.
+    Private Sub Form_Activated(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Activated, Me.Shown
         SetToolState(True)
     End Sub
 

@@ -137,9 +137,11 @@ Public Class ItemDetailsForm
         If MessageBox.Show(strConfirm, "商品情報削除確認", MessageBoxButtons.OKCancel, MessageBoxIcon.Question) <> DialogResult.OK Then Exit Sub
         DataHelpers.TryExecuteNonQuery(MainForm.Instance.DbConnection, "DELETE FROM TM_商品 WHERE 商品コード = ?", New Object() {item.Tag})
         LoadItems()
+        CustomerDetailsForm.RefreshMenuSummary()
     End Sub
 
-    Private Sub Form_Activated(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Activated
+    ' Shown too, as in CustomerDetailsForm.
+    Private Sub Form_Activated(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Activated, Me.Shown
         CustomerDetailsForm.SetListToolState(True)
     End Sub
 

@@ -19,9 +19,10 @@ Partial Public Class MainForm
         '開いてるウィンドウを検索
         For i = 0 To MdiChildren.Length - 1 Step 1
             ' The match is on the form's Name property, so this string must equal the Name that
-            ' CustomerDetailsForm gives itself. A match is focused and no second window is built.
+            ' CustomerDetailsForm gives itself. A match is activated (Focus does not activate an MDI
+            ' child under Mono) and no second window is built.
             If MdiChildren(i).Name = "frm_M02_TokuisakiDetails" Then
-                MdiChildren(i).Focus()
+                MdiChildren(i).Activate()
                 Exit Sub
             End If
         Next
@@ -65,7 +66,7 @@ Partial Public Class MainForm
         '開いてるウィンドウを検索
         For i = 0 To MdiChildren.Length - 1 Step 1
             If MdiChildren(i).Name = "frm_M03_ItemDetails" Then
-                MdiChildren(i).Focus()
+                MdiChildren(i).Activate()
                 Exit Sub
             End If
         Next
@@ -419,6 +420,9 @@ Partial Public Class MainForm
         ' dialog already has it when it loads, and ShowDialog blocks until it closes.
         fm.Owner = Me
         fm.ShowDialog()
+        ' Disposed here: Mono's finalizer of an owned form detaches it from this window on the
+        ' finalizer thread, which ends the program.
+        fm.Dispose()
 
     End Sub
 

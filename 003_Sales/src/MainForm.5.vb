@@ -355,10 +355,11 @@ Partial Public Class MainForm
         ' With Owner set, the modal settings dialog stays above the main window.
         fm11.Owner = Me
         fm11.ShowDialog()
+        fm11.Dispose()
     End Sub
 
     ''' <summary>
-    ''' Keeps a single bulk item registration window. An existing one is focused instead of opening
+    ''' Keeps a single bulk item registration window. An existing one is activated instead of opening
     ''' another.
     ''' </summary>
     Private Sub OpenItemDetail(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewSetMenuItem.Click
@@ -366,7 +367,7 @@ Partial Public Class MainForm
 
         For Each frmTemp In Me.MdiChildren
             If frmTemp.Name = "frm_M032_ItemDetail_SetInfo" Then
-                frmTemp.Focus()
+                frmTemp.Activate()
                 Exit Sub
             End If
         Next
