@@ -565,6 +565,9 @@ Partial Public Class MainForm
 
     Private Sub BeginPrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles PrintDocumentTwo.BeginPrint
         PrintStartTime = DateTime.Now
+        ' Mono's printer takes the page orientation from DefaultPageSettings only, not from
+        ' QueryPageSettings (SetLandscape).
+        PrintDocumentTwo.DefaultPageSettings.Landscape = True
 
         PageNumber2 = 0
     End Sub

@@ -93,7 +93,11 @@ Partial Public Class MainForm
                     markPen.Dispose()
                     Dim markBrush As New System.Drawing.SolidBrush(System.Drawing.Color.FromArgb(128, System.Drawing.Color.Blue))
                     Dim markFont As New System.Drawing.Font("Arial", 30)
-                    e.Graphics.DrawString("SAMPLE", markFont, markBrush, 95, 50)
+                    ' An outline, as on the slips: Mono's printer Graphics places drawn text wrongly.
+                    Using mark As New Drawing2D.GraphicsPath
+                        mark.AddString("SAMPLE", markFont.FontFamily, markFont.Style, markFont.SizeInPoints * 100 / 72, New PointF(95, 50), StringFormat.GenericDefault)
+                        e.Graphics.FillPath(markBrush, mark)
+                    End Using
                 End If
                 pageGraphics = e.Graphics
                 .PrintControl.PrintPage(pageGraphics)
@@ -183,7 +187,10 @@ Partial Public Class MainForm
                     markPen.Dispose()
                     Dim markBrush As New System.Drawing.SolidBrush(System.Drawing.Color.FromArgb(128, System.Drawing.Color.Blue))
                     Dim markFont As New System.Drawing.Font("Arial", 30)
-                    e.Graphics.DrawString("SAMPLE", markFont, markBrush, 95, 50)
+                    Using mark As New Drawing2D.GraphicsPath
+                        mark.AddString("SAMPLE", markFont.FontFamily, markFont.Style, markFont.SizeInPoints * 100 / 72, New PointF(95, 50), StringFormat.GenericDefault)
+                        e.Graphics.FillPath(markBrush, mark)
+                    End Using
                 End If
                 pageGraphics = e.Graphics
                 .PrintControl.PrintPage(pageGraphics)
