@@ -33,10 +33,10 @@ Public Module ProgramRun
         info.EnvironmentVariables("MONO_IOMAP") = "all"
         Using child As Process = Process.Start(info)
             Dim output As Threading.Tasks.Task(Of String) = child.StandardOutput.ReadToEndAsync()
-            Dim errors As String = child.StandardError.ReadToEnd()
+            Dim errors As Threading.Tasks.Task(Of String) = child.StandardError.ReadToEndAsync()
             Dim ended As Boolean = child.WaitForExit(180000)
             If Not ended Then child.Kill()
-            Assert.True(ended AndAlso child.ExitCode = 0, "program run failed: " & errors & output.Result)
+            Assert.True(ended AndAlso child.ExitCode = 0, "program run failed: " & errors.Result & output.Result)
         End Using
     End Sub
 End Module
