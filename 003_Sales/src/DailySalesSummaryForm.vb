@@ -3,6 +3,12 @@
 ''' per day. Printed with Report_SUM_02.
 ''' </summary>
 Public Class DailySalesSummaryForm
+    Inherits SummaryListForm
+
+    Public Sub New()
+        Me.Name = "frm_S11_DayUriSum_1"
+        Me.Text = "日別売上集計表"
+    End Sub
 
     ''' <summary>The open window, set on Load; MainForm reaches it as Current and as Instance.</summary>
     Public Shared Property Current As DailySalesSummaryForm
@@ -12,16 +18,6 @@ Public Class DailySalesSummaryForm
             Return Current
         End Get
     End Property
-
-    ''' <summary>
-    ''' 選択された得意先コード (written by the customer picker)
-    ''' </summary>
-    Public SelectedCustomerCode As String = ""
-
-    ''' <summary>
-    ''' 合計行 (one text a list column), printed in 合計部
-    ''' </summary>
-    Private _totals As String()
 
     Private Sub Form_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Current = Me
@@ -40,22 +36,9 @@ Public Class DailySalesSummaryForm
     End Sub
 
     ''' <summary>
-    ''' Sets the search to this month and shows its totals.
-    ''' </summary>
-    Public Sub SetControl()
-        txt_Date_From.Value = New Date(Today.Year, Today.Month, 1)
-        txt_Date_To.Value = txt_Date_From.Value.AddMonths(1).AddDays(-1)
-        LoadList()
-    End Sub
-
-    Private Sub btn_Search_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Search.Click
-        LoadList()
-    End Sub
-
-    ''' <summary>
     ''' 一覧表示内容の作成: one row a day with invoices, oldest first.
     ''' </summary>
-    Private Sub LoadList()
+    Protected Overrides Sub LoadList()
         Dim rows As List(Of DataRow) = SelectInvoices(txt_Date_From.Value, txt_Date_To.Value, txt_TokuisakiCode.Text)
         Dim item As ListViewItem
 
@@ -78,34 +61,14 @@ Public Class DailySalesSummaryForm
             Format(rows.Sum(Function(row) ColumnAmount(row("合計金額"))), "#,##0")}
         lbl_Footer.Text = "  日数：" & Format(lsv_Detail.Items.Count, "#,##0") & "　伝票数：" & _totals(1) & _
             "　税抜金額：" & _totals(2) & "　消費税：" & _totals(3) & "　合計金額：" & _totals(4)
-        ShowToolbarState(True, False, lsv_Detail.Items.Count > 0)
-    End Sub
-
-    ''' <summary>
-    ''' 得意先の選択 (the search key while the customer code box has focus).
-    ''' </summary>
-    Public Sub txt_TokuisakiCode_Enter()
-        SelectCustomer(Me, txt_TokuisakiCode)
-    End Sub
-
-    Private Sub txt_TokuisakiCode_FocusChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_TokuisakiCode.GotFocus, txt_TokuisakiCode.LostFocus
-        MainForm.Instance.StatusLabel01.Text = If(txt_TokuisakiCode.Focused, "集計する得意先コードを入力してください。[検索]で得意先一覧から選べます。", "")
+        ShowToolbar()
     End Sub
 
     ''' <summary>
     ''' 一覧の印刷 (Report_SUM_02).
     ''' </summary>
-    Public Sub PrintReport()
-        If lsv_Detail.Items.Count = 0 Then Exit Sub
-        PrintList("Report_SUM_02.rpr", ConditionText(txt_Date_From.Value, txt_Date_To.Value, txt_TokuisakiCode.Text), lsv_Detail, _totals)
-    End Sub
-
-    Private Sub Form_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
-        ShowToolbarState(True, False, lsv_Detail.Items.Count > 0)
-    End Sub
-
-    Private Sub Form_Deactivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Deactivate
-        ShowToolbarState(False, False, False)
+    Public Overloads Sub PrintReport()
+        PrintReport("Report_SUM_02.rpr")
     End Sub
 
 End Class

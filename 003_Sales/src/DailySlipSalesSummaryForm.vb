@@ -4,6 +4,12 @@
 ''' Printed with Report_SUM_03.
 ''' </summary>
 Public Class DailySlipSalesSummaryForm
+    Inherits SummaryListForm
+
+    Public Sub New()
+        Me.Name = "frm_S12_DayDenpyoUriSum_1"
+        Me.Text = "日別売上明細表"
+    End Sub
 
     ''' <summary>The open window, set on Load; MainForm reaches it as Current and as Instance.</summary>
     Public Shared Property Current As DailySlipSalesSummaryForm
@@ -13,16 +19,6 @@ Public Class DailySlipSalesSummaryForm
             Return Current
         End Get
     End Property
-
-    ''' <summary>
-    ''' 選択された得意先コード (written by the customer picker)
-    ''' </summary>
-    Public SelectedCustomerCode As String = ""
-
-    ''' <summary>
-    ''' 合計行 (one text a list column), printed in 合計部
-    ''' </summary>
-    Private _totals As String()
 
     Private Sub Form_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Current = Me
@@ -43,22 +39,9 @@ Public Class DailySlipSalesSummaryForm
     End Sub
 
     ''' <summary>
-    ''' Sets the search to this month and shows its totals.
-    ''' </summary>
-    Public Sub SetControl()
-        txt_Date_From.Value = New Date(Today.Year, Today.Month, 1)
-        txt_Date_To.Value = txt_Date_From.Value.AddMonths(1).AddDays(-1)
-        LoadList()
-    End Sub
-
-    Private Sub btn_Search_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Search.Click
-        LoadList()
-    End Sub
-
-    ''' <summary>
     ''' 一覧表示内容の作成: one row an invoice, oldest first.
     ''' </summary>
-    Private Sub LoadList()
+    Protected Overrides Sub LoadList()
         Dim rows As List(Of DataRow) = SelectInvoices(txt_Date_From.Value, txt_Date_To.Value, txt_TokuisakiCode.Text)
         Dim item As ListViewItem
 
@@ -83,30 +66,25 @@ Public Class DailySlipSalesSummaryForm
             Format(rows.Sum(Function(row) ColumnAmount(row("合計金額"))), "#,##0")}
         lbl_Footer.Text = "  伝票数：" & Format(rows.Count, "#,##0") & _
             "　税抜金額：" & _totals(4) & "　消費税：" & _totals(5) & "　合計金額：" & _totals(6)
-        ShowToolbarState(True, False, lsv_Detail.Items.Count > 0)
-    End Sub
-
-    ''' <summary>
-    ''' 得意先の選択 (the search key while the customer code box has focus).
-    ''' </summary>
-    Public Sub txt_TokuisakiCode_Enter()
-        SelectCustomer(Me, txt_TokuisakiCode)
-    End Sub
-
-    Private Sub txt_TokuisakiCode_FocusChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_TokuisakiCode.GotFocus, txt_TokuisakiCode.LostFocus
-        MainForm.Instance.StatusLabel01.Text = If(txt_TokuisakiCode.Focused, "集計する得意先コードを入力してください。[検索]で得意先一覧から選べます。", "")
+        ShowToolbar()
     End Sub
 
     ''' <summary>
     ''' 一覧の印刷 (Report_SUM_03).
     ''' </summary>
-    Public Sub PrintReport()
-        If lsv_Detail.Items.Count = 0 Then Exit Sub
-        PrintList("Report_SUM_03.rpr", ConditionText(txt_Date_From.Value, txt_Date_To.Value, txt_TokuisakiCode.Text), lsv_Detail, _totals)
+    Public Overloads Sub PrintReport()
+        PrintReport("Report_SUM_03.rpr")
     End Sub
 
-    Private Sub Form_ActivatedOrSelected(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated, lsv_Detail.SelectedIndexChanged
+    ''' <summary>
+    ''' 編集 too while an invoice is selected.
+    ''' </summary>
+    Protected Overrides Sub ShowToolbar()
         ShowToolbarState(True, lsv_Detail.SelectedItems.Count > 0, lsv_Detail.Items.Count > 0)
+    End Sub
+
+    Private Sub lsv_Detail_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lsv_Detail.SelectedIndexChanged
+        ShowToolbar()
     End Sub
 
     ''' <summary>
@@ -114,10 +92,6 @@ Public Class DailySlipSalesSummaryForm
     ''' </summary>
     Private Sub lsv_Detail_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles lsv_Detail.DoubleClick
         MainForm.Instance.ToolButton03.PerformClick()
-    End Sub
-
-    Private Sub Form_Deactivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Deactivate
-        ShowToolbarState(False, False, False)
     End Sub
 
 End Class

@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class DailySlipSalesSummaryForm
+Partial Class SummaryListForm
     Inherits System.Windows.Forms.Form
 
     'フォームがコンポーネントの一覧をクリーンアップするために dispose をオーバーライドします。
@@ -154,7 +154,7 @@ Partial Class DailySlipSalesSummaryForm
         Me.lbl_Footer.TabIndex = 2
         Me.lbl_Footer.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
-        'frm_S12_DayDenpyoUriSum_1
+        'SummaryListForm
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 12.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
@@ -163,10 +163,9 @@ Partial Class DailySlipSalesSummaryForm
         Me.Controls.Add(Me.lsv_Detail)
         Me.Controls.Add(Me.lbl_Footer)
         Me.Controls.Add(Me.ResizeBorderContainer1)
-        Me.Name = "frm_S12_DayDenpyoUriSum_1"
+        Me.Name = "SummaryListForm"
         Me.ShowIcon = False
         Me.ShowInTaskbar = False
-        Me.Text = "日別売上明細表"
         Me.ResizeBorderContainer1.ResumeLayout(False)
         Me.ResizeBorderContainer1.PerformLayout()
         Me.ResumeLayout(False)
