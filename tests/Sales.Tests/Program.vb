@@ -47,10 +47,9 @@ Public Module Program
             If f.GetType().Name = "MessageBoxForm" Then
                 Dim flags As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
                 Messages.Add(CStr(f.GetType().GetField("msgbox_text", flags).GetValue(f)))
-                Dim buttons As Button() = CType(f.GetType().GetField("buttons", flags).GetValue(f), Button())
-                Dim chosen As Button = buttons.FirstOrDefault(Function(b) b IsNot Nothing AndAlso b.DialogResult = Answer)
-                If chosen Is Nothing Then chosen = buttons.First(Function(b) b IsNot Nothing)
-                chosen.PerformClick()
+                ' Mono's buttons do not carry their answers (No is Cancel), so the box is given its answer.
+                Dim kind As MessageBoxButtons = CType(f.GetType().GetField("msgbox_buttons", flags).GetValue(f), MessageBoxButtons)
+                f.DialogResult = If(kind.ToString().Contains(Answer.ToString()), Answer, DialogResult.OK)
             ElseIf DialogActions.ContainsKey(f.GetType()) AndAlso f.Modal Then
                 Dim action As Action(Of Form) = DialogActions(f.GetType())
                 DialogActions.Remove(f.GetType())

@@ -12,6 +12,11 @@ Public Module ProgramRun
         Dim parts As String() = args(0).Split("|"c)
         Try
             Type.GetType(parts(0)).GetMethod(parts(1)).Invoke(Nothing, Nothing)
+            ' The windows are disposed while the display is open: Mono finalizes the controls left
+            ' alive after closing it, and a paint buffer finalized then crashes the exit.
+            For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                f.Dispose()
+            Next
             Return 0
         Catch ex As TargetInvocationException
             Console.Error.WriteLine(ex.InnerException.ToString())
