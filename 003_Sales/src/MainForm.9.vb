@@ -27,7 +27,13 @@ Partial Public Class MainForm
 
 #Region "バージョン情報メニュー"
     Private Sub OpenHomepage(ByVal sender As Object, ByVal e As System.EventArgs) Handles HomePageMenuItem.Click
-        System.Diagnostics.Process.Start("http://www.homepage.example/")
+        ' Mono starts no browser for a bare URL (it throws), so on Unix the desktop's opener,
+        ' xdg-open, is asked to open it.
+        If Environment.OSVersion.Platform = PlatformID.Unix Then
+            System.Diagnostics.Process.Start("xdg-open", "http://www.homepage.example/")
+        Else
+            System.Diagnostics.Process.Start("http://www.homepage.example/")
+        End If
     End Sub
 #End Region
 
