@@ -893,7 +893,7 @@ Partial Public Class MainForm
 
             ' Only one slip-detail window is kept. An open one just gets focus.
             If form_Loopc.Name = "frm_01_DenpyoDetails" Then
-                form_Loopc.Focus()
+                form_Loopc.Activate()
                 Exit Sub
             End If
         Next

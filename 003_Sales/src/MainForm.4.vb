@@ -21,7 +21,7 @@ Partial Public Class MainForm
             ' The match is on the form's Name property, so this string must equal the Name that
             ' CustomerDetailsForm gives itself. A match is focused and no second window is built.
             If MdiChildren(i).Name = "frm_M02_TokuisakiDetails" Then
-                MdiChildren(i).Focus()
+                MdiChildren(i).Activate()
                 Exit Sub
             End If
         Next
@@ -65,7 +65,7 @@ Partial Public Class MainForm
         '開いてるウィンドウを検索
         For i = 0 To MdiChildren.Length - 1 Step 1
             If MdiChildren(i).Name = "frm_M03_ItemDetails" Then
-                MdiChildren(i).Focus()
+                MdiChildren(i).Activate()
                 Exit Sub
             End If
         Next
@@ -104,7 +104,7 @@ Partial Public Class MainForm
         '開いてるウィンドウを検索
         For i = 0 To MdiChildren.Length - 1 Step 1
             If MdiChildren(i).Name = "frm_41_NyukinDetail" Then
-                MdiChildren(i).Focus()
+                MdiChildren(i).Activate()
                 Exit Sub
             End If
         Next
@@ -141,7 +141,7 @@ Partial Public Class MainForm
         '開いてるウィンドウを検索
         For i = 0 To MdiChildren.Length - 1 Step 1
             If MdiChildren(i).Name = "frm_S01_TokuisakiUriSum_1" Then
-                MdiChildren(i).Focus()
+                MdiChildren(i).Activate()
                 Exit Sub
             End If
         Next
@@ -177,7 +177,7 @@ Partial Public Class MainForm
         '開いてるウィンドウを検索
         For i = 0 To MdiChildren.Length - 1 Step 1
             If MdiChildren(i).Name = "frm_S11_DayUriSum_1" Then
-                MdiChildren(i).Focus()
+                MdiChildren(i).Activate()
                 Exit Sub
             End If
         Next
@@ -214,7 +214,7 @@ Partial Public Class MainForm
         '開いてるウィンドウを検索
         For i = 0 To MdiChildren.Length - 1 Step 1
             If MdiChildren(i).Name = "frm_S12_DayDenpyoUriSum_1" Then
-                MdiChildren(i).Focus()
+                MdiChildren(i).Activate()
                 Exit Sub
             End If
         Next
@@ -621,7 +621,7 @@ Partial Public Class MainForm
                         ' an estimate and an invoice with the same number can be open side by
                         ' side.
                         If DenpyoNo = CInt(CType(MdiChildren(i), DeliveryNoteForm).txt_DenpyoNo.Text) And DenpyoKbn = CType(MdiChildren(i), DeliveryNoteForm).DenpyoKbn Then
-                            MdiChildren(i).Focus()
+                            MdiChildren(i).Activate()
                             Exit Sub
                         End If
                     End If
@@ -694,7 +694,7 @@ Partial Public Class MainForm
                 For i = 0 To MdiChildren.Length - 1 Step 1
                     If MdiChildren(i).Name = "frm_20_DenpyoInput" Then
                         If DenpyoNo = CInt(CType(MdiChildren(i), DeliveryNoteForm).txt_DenpyoNo.Text) And DenpyoKbn = CType(MdiChildren(i), DeliveryNoteForm).DenpyoKbn Then
-                            MdiChildren(i).Focus()
+                            MdiChildren(i).Activate()
                             Exit Sub
                         End If
                     End If
@@ -738,7 +738,7 @@ Partial Public Class MainForm
                 For i = 0 To MdiChildren.Length - 1 Step 1
                     If MdiChildren(i).Name = "frm_20_DenpyoInput" Then
                         If DenpyoNo = CInt(CType(MdiChildren(i), DeliveryNoteForm).txt_DenpyoNo.Text) And DenpyoKbn = CType(MdiChildren(i), DeliveryNoteForm).DenpyoKbn Then
-                            MdiChildren(i).Focus()
+                            MdiChildren(i).Activate()
                             Exit Sub
                         End If
                     End If

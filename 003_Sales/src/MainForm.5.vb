@@ -366,7 +366,7 @@ Partial Public Class MainForm
 
         For Each frmTemp In Me.MdiChildren
             If frmTemp.Name = "frm_M032_ItemDetail_SetInfo" Then
-                frmTemp.Focus()
+                frmTemp.Activate()
                 Exit Sub
             End If
         Next
@@ -389,6 +389,9 @@ Partial Public Class MainForm
             ' End stops the process at once without raising FormClosing on this form or its
             ' children.
             If MessageBox.Show("終了しますか？", "終了確認ダイアログ", MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.Yes Then
+                ' The windows are disposed first: Mono finalizes the controls still alive
+                ' after closing the display at exit, and that crashes the exit.
+                Me.Dispose()
                 End
             End If
         Else

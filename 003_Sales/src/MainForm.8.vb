@@ -297,6 +297,9 @@ Partial Public Class MainForm
         If Me.MdiChildren.Length = 0 Then
             ' End stops the process at once, and form closing events do not run.
             If MessageBox.Show("終了しますか？", "終了確認ダイアログ", MessageBoxButtons.YesNo) = DialogResult.Yes Then
+                ' The windows are disposed first: Mono finalizes the controls still alive
+                ' after closing the display at exit, and that crashes the exit.
+                Me.Dispose()
                 End
             End If
 
@@ -358,7 +361,7 @@ Partial Public Class MainForm
             ' All three import menus look for the same form name. If any import window is open, it
             ' gets focus with its current kind, and the requested kind is ignored.
             If child.Name = "frm_M91_DataImport_Text" Then
-                child.Focus()
+                child.Activate()
                 Exit Sub
             End If
         Next
@@ -383,7 +386,7 @@ Partial Public Class MainForm
         '既に開かれていたら、それをアクティブに
         For Each child In Me.MdiChildren
             If child.Name = "frm_M91_DataImport_Text" Then
-                child.Focus()
+                child.Activate()
                 Exit Sub
             End If
         Next
@@ -406,7 +409,7 @@ Partial Public Class MainForm
         '既に開かれていたら、それをアクティブに
         For Each child In Me.MdiChildren
             If child.Name = "frm_M91_DataImport_Text" Then
-                child.Focus()
+                child.Activate()
                 Exit Sub
             End If
         Next
@@ -477,8 +480,9 @@ Partial Public Class MainForm
                         If clipData.GetDataPresent(DataFormats.Text) Then
                             ' Only CRLF pairs are removed, so multi-line text pastes as one line.
                             ' A lone CR or LF stays. The pasted text replaces the current
-                            ' selection.
-                            DirectCast(activeCtl, TextBox).SelectedText = clipData.GetData(DataFormats.Text).ToString.Replace(vbCrLf, "")
+                            ' selection. It is read as UnicodeText: Mono hands Text out in an ANSI
+                            ' code page, which turns Japanese into "?".
+                            DirectCast(activeCtl, TextBox).SelectedText = clipData.GetData(DataFormats.UnicodeText).ToString.Replace(vbCrLf, "")
                         End If
                     End If
                 Case "Details_List.Details_List"
@@ -488,7 +492,7 @@ Partial Public Class MainForm
                         Dim innerData As System.Windows.Forms.IDataObject = System.Windows.Forms.Clipboard.GetDataObject()
                         '(2)クリップボード内のデータがテキストか調べる  
                         If innerData.GetDataPresent(DataFormats.Text) Then
-                            DirectCast(innerCtl, TextBox).SelectedText = innerData.GetData(DataFormats.Text).ToString.Replace(vbCrLf, "")
+                            DirectCast(innerCtl, TextBox).SelectedText = innerData.GetData(DataFormats.UnicodeText).ToString.Replace(vbCrLf, "")
                         End If
                     End If
             End Select

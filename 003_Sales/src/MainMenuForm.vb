@@ -88,6 +88,9 @@ Public Class MainMenuForm
         ' forms.
         If Me.MdiChildren.Length = 0 Then
             If MessageBox.Show("終了しますか？", "終了確認ダイアログ", MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.Yes Then
+                ' The windows are disposed first: Mono finalizes the controls still alive
+                ' after closing the display at exit, and that crashes the exit.
+                MainForm.Instance.Dispose()
                 End
             End If
         Else
