@@ -16,4 +16,21 @@ Public Class StartupTests
         Assert.Contains("(0001)", menu.CompanyNameLabel.Text)
         Assert.True(main.MenuItem21.Enabled)
     End Sub
+
+    <Fact>
+    Public Sub WindowPosition_WrittenToConfigOnClosingAndReadAtNextStart()
+        InProgram(AddressOf WindowPositionBody)
+    End Sub
+
+    Public Shared Sub WindowPositionBody()
+        Dim main = StartFresh()
+        main.WindowState = FormWindowState.Normal
+        main.Bounds = New Rectangle(40, 30, 900, 700)
+        main.Close() : Pump()
+        Dim config = IO.File.ReadAllText(IO.Path.Combine(Application.StartupPath, "Config.ini"))
+        Assert.Contains("[frm_MDI]" & vbLf & "Top=30" & vbLf & "Left=40" & vbLf & "Width=900" & vbLf & "Height=700", config.Replace(vbCr, ""))
+        Dim again = Start()
+        Assert.NotSame(main, again)
+        Assert.Equal(New Rectangle(40, 30, 900, 700), again.Bounds)
+    End Sub
 End Class
