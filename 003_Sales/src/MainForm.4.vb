@@ -105,7 +105,7 @@ Partial Public Class MainForm
         '開いてるウィンドウを検索
         For i = 0 To MdiChildren.Length - 1 Step 1
             If MdiChildren(i).Name = "frm_41_NyukinDetail" Then
-                MdiChildren(i).Focus()
+                MdiChildren(i).Activate()
                 Exit Sub
             End If
         Next
@@ -142,7 +142,7 @@ Partial Public Class MainForm
         '開いてるウィンドウを検索
         For i = 0 To MdiChildren.Length - 1 Step 1
             If MdiChildren(i).Name = "frm_S01_TokuisakiUriSum_1" Then
-                MdiChildren(i).Focus()
+                MdiChildren(i).Activate()
                 Exit Sub
             End If
         Next
@@ -178,7 +178,7 @@ Partial Public Class MainForm
         '開いてるウィンドウを検索
         For i = 0 To MdiChildren.Length - 1 Step 1
             If MdiChildren(i).Name = "frm_S11_DayUriSum_1" Then
-                MdiChildren(i).Focus()
+                MdiChildren(i).Activate()
                 Exit Sub
             End If
         Next
@@ -215,7 +215,7 @@ Partial Public Class MainForm
         '開いてるウィンドウを検索
         For i = 0 To MdiChildren.Length - 1 Step 1
             If MdiChildren(i).Name = "frm_S12_DayDenpyoUriSum_1" Then
-                MdiChildren(i).Focus()
+                MdiChildren(i).Activate()
                 Exit Sub
             End If
         Next

@@ -390,6 +390,9 @@ Partial Public Class MainForm
             ' End stops the process at once without raising FormClosing on this form or its
             ' children.
             If MessageBox.Show("終了しますか？", "終了確認ダイアログ", MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.Yes Then
+                ' The windows are disposed first: Mono finalizes the controls still alive
+                ' after closing the display at exit, and that crashes the exit.
+                Me.Dispose()
                 End
             End If
         Else
