@@ -142,9 +142,15 @@ Namespace MdiTabStrip
             Dim i As Integer = TabAt(e.Location)
             If i < 0 OrElse e.Button <> MouseButtons.Left Then Return
             Dim child As Form = _children(i)
-            child.Activate()
-            If MdiWindowState = MdiChildWindowState.Maximized Then child.WindowState = FormWindowState.Maximized
-            Invalidate()
+            ' Activated after the click is done (inside it, Mono gives the MDI client back to the
+            ' child that was active before). Mono raises the old child's Deactivate and the new one's
+            ' Activated only when the form's ActiveControl is the old child.
+            BeginInvoke(New MethodInvoker(Sub()
+                                              If _form.ActiveMdiChild IsNot Nothing AndAlso _form.ActiveMdiChild IsNot child Then _form.ActiveControl = _form.ActiveMdiChild
+                                              child.Activate()
+                                              If MdiWindowState = MdiChildWindowState.Maximized Then child.WindowState = FormWindowState.Maximized
+                                              Invalidate()
+                                          End Sub))
         End Sub
 
     End Class
