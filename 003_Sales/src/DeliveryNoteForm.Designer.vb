@@ -184,6 +184,7 @@ Partial Class DeliveryNoteForm
         'cmb_Nyukin
         '
         Me.cmb_Nyukin.Font = New System.Drawing.Font("ＭＳ ゴシック", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.cmb_Nyukin.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cmb_Nyukin.FormattingEnabled = True
         Me.cmb_Nyukin.Items.AddRange(New Object() {"未", "済"})
         Me.cmb_Nyukin.ImeMode = System.Windows.Forms.ImeMode.Hiragana
@@ -466,6 +467,7 @@ Partial Class DeliveryNoteForm
         'cmb_Kingaku_Out
         '
         Me.cmb_Kingaku_Out.Font = New System.Drawing.Font("ＭＳ ゴシック", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.cmb_Kingaku_Out.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cmb_Kingaku_Out.FormattingEnabled = True
         Me.cmb_Kingaku_Out.Items.AddRange(New Object() {"する", "しない"})
         Me.cmb_Kingaku_Out.ImeMode = System.Windows.Forms.ImeMode.Hiragana
