@@ -179,6 +179,10 @@ Namespace CButtonLib
                     imageRect.X = content.Left + Math.Max(0, (content.Width - ImageSize.Width - 2 - textWidth) \ 2)
                     textRight = Math.Min(content.Right, imageRect.Right + 2 + textWidth)
                 End If
+                If TextImageRelation = TextImageRelation.TextBeforeImage AndAlso Column(ImageAlign) = 0 Then
+                    ' Text first: an image aligned left makes way for the text and follows it.
+                    imageRect.X = content.Right - ImageSize.Width
+                End If
                 If Enabled Then g.DrawImage(Image, imageRect) Else ControlPaint.DrawImageDisabled(g, Image, imageRect.X, imageRect.Y, Color.Transparent)
                 ' Text beside the image keeps clear of it.
                 Select Case TextImageRelation
