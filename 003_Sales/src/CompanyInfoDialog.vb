@@ -47,7 +47,7 @@ Public Class CompanyInfoDialog
             MessageBox.Show("自社情報の保存に失敗しました。", "保存時エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End If
-        CustomerDetailsForm.RefreshMenuSummary()
+        MainMenuForm.RefreshMenuSummary()
         Me.DialogResult = DialogResult.OK
     End Sub
 

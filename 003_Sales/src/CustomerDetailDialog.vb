@@ -79,7 +79,7 @@ Public Class CustomerDetailDialog
         If CustomerDetailsForm.Current IsNot Nothing AndAlso Not CustomerDetailsForm.Current.IsDisposed Then
             CustomerDetailsForm.Current.LoadCustomers()
         End If
-        CustomerDetailsForm.RefreshMenuSummary()
+        MainMenuForm.RefreshMenuSummary()
         Me.DialogResult = DialogResult.OK
     End Sub
 

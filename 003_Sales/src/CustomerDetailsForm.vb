@@ -174,16 +174,7 @@ Public Class CustomerDetailsForm
         If MessageBox.Show(strConfirm, "得意先情報削除確認", MessageBoxButtons.OKCancel, MessageBoxIcon.Question) <> DialogResult.OK Then Exit Sub
         DataHelpers.TryExecuteNonQuery(MainForm.Instance.DbConnection, "DELETE FROM TM_得意先 WHERE SEQ = ?", New Object() {item.Tag})
         LoadCustomers()
-        RefreshMenuSummary()
-    End Sub
-
-    ''' <summary>
-    ''' Reloads the menu window's summary (company name, customer and item counts) after a change.
-    ''' </summary>
-    Friend Shared Sub RefreshMenuSummary()
-        For Each child As Form In MainForm.Instance.MdiChildren
-            If child.Name = "frm_00_Menu" Then CType(child, MainMenuForm).LoadSummary()
-        Next
+        MainMenuForm.RefreshMenuSummary()
     End Sub
 
     ' Shown too: Mono raises the previous child's Deactivate after a new child's first Activated.

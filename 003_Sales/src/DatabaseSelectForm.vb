@@ -30,9 +30,7 @@ Public Class DatabaseSelectForm
         MainForm.Instance.InitializeConnection()
 
         'メニュー画面の集計を接続先のデータファイルで更新
-        For Each child As Form In MainForm.Instance.MdiChildren
-            If child.Name = "frm_00_Menu" Then CType(child, MainMenuForm).LoadSummary()
-        Next
+        MainMenuForm.RefreshMenuSummary()
         MsgBox("データファイル「" & fileName & "」に接続しました。", MsgBoxStyle.Information, Me.Text)
         Me.Close()
     End Sub

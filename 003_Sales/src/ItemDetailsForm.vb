@@ -137,7 +137,7 @@ Public Class ItemDetailsForm
         If MessageBox.Show(strConfirm, "商品情報削除確認", MessageBoxButtons.OKCancel, MessageBoxIcon.Question) <> DialogResult.OK Then Exit Sub
         DataHelpers.TryExecuteNonQuery(MainForm.Instance.DbConnection, "DELETE FROM TM_商品 WHERE 商品コード = ?", New Object() {item.Tag})
         LoadItems()
-        CustomerDetailsForm.RefreshMenuSummary()
+        MainMenuForm.RefreshMenuSummary()
     End Sub
 
     ' Shown too, as in CustomerDetailsForm.

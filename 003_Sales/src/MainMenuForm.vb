@@ -260,6 +260,15 @@ Public Class MainMenuForm
         Me.ItemCountLabel.Left = pos
     End Sub
 
+    ''' <summary>
+    ''' Reloads the menu window's summary (company name, customer and item counts) after a change.
+    ''' </summary>
+    Friend Shared Sub RefreshMenuSummary()
+        For Each child As Form In MainForm.Instance.MdiChildren
+            If child.Name = "frm_00_Menu" Then CType(child, MainMenuForm).LoadSummary()
+        Next
+    End Sub
+
     Private Sub frm_Default_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         ' Set before LoadSummary, so code reached from the summary can already see this instance.
         Instance = Me

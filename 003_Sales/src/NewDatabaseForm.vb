@@ -7,9 +7,7 @@ Public Class NewDatabaseForm
     Private Sub CreateButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CreateButton.Click
         MainForm.Instance.CreateNewDataFile(sender, e)
         'メニュー画面の集計を新しいデータファイルで更新
-        For Each child As Form In MainForm.Instance.MdiChildren
-            If child.Name = "frm_00_Menu" Then CType(child, MainMenuForm).LoadSummary()
-        Next
+        MainMenuForm.RefreshMenuSummary()
         MsgBox("データファイル「" & MainForm.Instance.DefaultDbName & "」を作成し、接続しました。", MsgBoxStyle.Information, Me.Text)
         Me.Close()
     End Sub

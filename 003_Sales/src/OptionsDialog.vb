@@ -83,7 +83,7 @@ Public Class OptionsDialog
         If ItemDetailsForm.Current IsNot Nothing AndAlso Not ItemDetailsForm.Current.IsDisposed Then
             ItemDetailsForm.Current.LoadItems()
         End If
-        CustomerDetailsForm.RefreshMenuSummary()
+        MainMenuForm.RefreshMenuSummary()
         Me.DialogResult = DialogResult.OK
     End Sub
 
