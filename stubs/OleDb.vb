@@ -14,15 +14,9 @@ Namespace OleDb
         Public Property ConnectionString As String = ""
         Friend Sqlite As SqliteConnection
 
-        ''' <summary>Opens the file named by Data Source (a \ is read as /); a password is accepted and not used.</summary>
+        ''' <summary>Opens the file named by Data Source; a password is accepted and not used.</summary>
         Public Sub Open()
-            Dim path As String = ""
-            For Each part As String In ConnectionString.Split(";"c)
-                Dim pair() As String = part.Split(New Char() {"="c}, 2)
-                If pair.Length = 2 AndAlso pair(0).Trim().Equals("Data Source", StringComparison.OrdinalIgnoreCase) Then
-                    path = pair(1).Trim().Replace("\"c, "/"c)
-                End If
-            Next
+            Dim path As String = DataSource(ConnectionString)
             If Not File.Exists(path) Then
                 Trace.WriteLine("OleDb stand-in: no data file '" & path & "'")
                 Throw New FileNotFoundException("Could not find file '" & path & "'.", path)
@@ -30,6 +24,18 @@ Namespace OleDb
             Sqlite = New SqliteConnection("Data Source=" & path)
             Sqlite.Open()
         End Sub
+
+        ''' <summary>The file named by Data Source in a connection string (a \ is read as /).</summary>
+        Friend Shared Function DataSource(ByVal connectionString As String) As String
+            Dim path As String = ""
+            For Each part As String In connectionString.Split(";"c)
+                Dim pair() As String = part.Split(New Char() {"="c}, 2)
+                If pair.Length = 2 AndAlso pair(0).Trim().Equals("Data Source", StringComparison.OrdinalIgnoreCase) Then
+                    path = pair(1).Trim().Replace("\"c, "/"c)
+                End If
+            Next
+            Return path
+        End Function
 
         Public Sub Close()
             If Sqlite IsNot Nothing Then

@@ -1,8 +1,8 @@
-Imports Utilities
+Imports System.IO
 
 ''' <summary>
-''' データベースユーティリティ: compacts the data file in use. The compaction is sent as VACUUM
-''' through the data stand-in, which passes it to SQLite unchanged.
+''' データベースユーティリティ: compacts the data file in use the Jet way: JRO's JetEngine writes a
+''' compacted copy, which then replaces the data file.
 ''' </summary>
 Public Class DatabaseUtilityForm
 
@@ -11,10 +11,21 @@ Public Class DatabaseUtilityForm
     End Sub
 
     Private Sub CompactButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CompactButton.Click
-        Dim compacted As Boolean
+        Dim dataFile As String = MainForm.Instance.DatabaseFolder & "\" & MainForm.Instance.DataFileLabel
+        Dim compactedFile As String = MainForm.Instance.DatabaseFolder & "\Compact.mdb"
+        Dim compacted As Boolean = True
 
         Me.Cursor = Cursors.WaitCursor
-        compacted = DataHelpers.TryExecuteNonQuery(MainForm.Instance.DbConnection, "VACUUM")
+        Try
+            ' Jet compacts into a new file (a copy left by a failed run goes first), which then takes the data file's place.
+            File.Delete(compactedFile.Replace("\"c, Path.DirectorySeparatorChar))
+            Dim engine As New JRO.JetEngine
+            engine.CompactDatabase(MainForm.Instance.DbConnection, MainForm.Instance.DbConnection.Replace(MainForm.Instance.DataFileLabel, "Compact.mdb"))
+            File.Copy(compactedFile.Replace("\"c, Path.DirectorySeparatorChar), dataFile.Replace("\"c, Path.DirectorySeparatorChar), True)
+            File.Delete(compactedFile.Replace("\"c, Path.DirectorySeparatorChar))
+        Catch ex As Exception
+            compacted = False
+        End Try
         Me.Cursor = Cursors.Default
         If compacted Then
             MsgBox("データファイルの最適化が完了しました。", MsgBoxStyle.Information, Me.Text)

@@ -564,6 +564,10 @@ Partial Public Class DeliveryNoteForm
         If SyoriKubun = 2 Then
             LoadSlip()
         ElseIf txt_DenpyoNo.Text = "" Then
+            ' Quantities show with the decimal places SaveSlip stores from TM_自社, as a loaded slip's do.
+            Dim decimalPlaces As Integer = Val(_companySettings.Rows(0)("小数点以下桁数").ToString)
+            _quantityFormat = "#,##0" & If(decimalPlaces > 0, "." & StrDup(decimalPlaces, "0"), "")
+            Details_List1.SuryoFormat = _quantityFormat
             txt_DenpyoNo.Text = GetNextSlipNumber()
             cmb_Kingaku_Out.SelectedIndex = 0
             cmb_Nyukin.SelectedIndex = 0
@@ -635,6 +639,8 @@ Partial Public Class DeliveryNoteForm
 
         MainForm.Instance.ButtonThree.Visible = True
         MainForm.Instance.ButtonThree.Enabled = True
+        MainForm.Instance.MenuItem09.Enabled = True
+        MainForm.Instance.MenuItemFifteen.Enabled = True
         MainForm.Instance.ToolButton06.Enabled = True
         MainForm.Instance.ButtonOne.Enabled = True
 

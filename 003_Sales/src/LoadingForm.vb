@@ -58,9 +58,9 @@ Public Class LoadingForm
 
 
     ''' <summary>
-    ''' Activated fires each time the form gains focus, so the check can run more than once.
+    ''' Load runs once, as MainForm shows this window, so the files are checked once at start.
     ''' </summary>
-    Private Sub frm_00_Loading_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Private Sub frm_00_Loading_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         Dim i As Integer
         Dim Err_Msg As String = ""
         CopyrightLabel.Text = My.Application.Info.Copyright

@@ -441,6 +441,7 @@ Partial Public Class MainForm
         ' string.
         fm.Text = "自社情報 <" & _companyName & ">"
         fm.ShowDialog()
+        fm.Dispose()
     End Sub
 
 

@@ -629,6 +629,7 @@ Partial Class MainForm
         Me.ImportSetMenuItem.Name = "ToolsMenu_Import_Text_Item_Set"
         Me.ImportSetMenuItem.Size = New System.Drawing.Size(388, 22)
         Me.ImportSetMenuItem.Text = "テキストファイルから商品データ（セット）のインポート"
+        Me.ImportSetMenuItem.Visible = False
         '
         'SeparatorSixteen
         '

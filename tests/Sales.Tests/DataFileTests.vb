@@ -3,7 +3,7 @@ Imports System.Reflection
 Imports Utilities
 
 ''' <summary>
-''' Jobs S21-S23: text import of customers, items and set items; new, connect and drop data file;
+''' Jobs S21-S23: text import of customers and items; new, connect and drop data file;
 ''' the DB utility. Then the rules they rest on: the import checks, the restart on a switched file.
 ''' </summary>
 Public Class DataFileTests
@@ -75,7 +75,7 @@ Public Class DataFileTests
         For seq As Integer = 1 To 100
             DataHelpers.TryExecuteNonQuery(main.DbConnection, "INSERT INTO TM_得意先 (SEQ, 得意先名, 住所1) VALUES (?, ?, ?)", New Object() {seq, "得意先" & seq, New String("x"c, 4000)})
         Next
-        DataHelpers.TryExecuteNonQuery(main.DbConnection, "DELETE * FROM TM_得意先 WHERE SEQ > 1")
+        DataHelpers.TryExecuteNonQuery(main.DbConnection, "DELETE * FROM TM_得意先 WHERE SEQ > ?", New Object() {1})
         Dim before = New FileInfo(dataFile).Length
         WhenShown(Of Sales.DatabaseUtilityForm)(Sub(f) Later(f, Sub()
                                                                      f.CompactButton.PerformClick()
@@ -124,27 +124,6 @@ Public Class DataFileTests
         main.MenuItemFour.PerformClick()
         Dim list = main.MdiChildren.OfType(Of Sales.ItemDetailsForm)().Single()
         Assert.Equal({"りんご", "みかん"}, list.ItemListView.Items.Cast(Of ListViewItem)().Select(Function(i) i.SubItems(1).Text))
-    End Sub
-
-    <Fact>
-    Public Sub ImportSetItems_BadSeqReportedThenGoodRowsShowInTheSetEditor()
-        InProgram(AddressOf ImportSetItemsBody)
-    End Sub
-
-    Public Shared Sub ImportSetItemsBody()
-        Dim main = StartFresh()
-        Dim form = OpenImport(main.ImportSetMenuItem)
-        Dim titles = {"セット商品コード", "連番", "商品コード", "商品名", "単価"}
-        Assert.False(Check(form, "bad.csv", "301,1,201,りんご,120" & vbCrLf & "301,x,202,なし,1" & vbCrLf & "301,2,203,みかん,380", titles))
-        Assert.Contains("0002行目：連番文字種エラー", form.ConfirmBox.Text)
-        Assert.True(Check(form, "good.csv", "301,1,201,りんご,120" & vbCrLf & "301,2,203,みかん,380", titles))
-        Click(form.RunButton)
-        main.MenuItemTwentyTwo.PerformClick()
-        Dim editor = main.MdiChildren.OfType(Of Sales.ItemDetailSetInfoForm)().Single()
-        editor.SetCodeTextBox.Text = "301"
-        editor.SetCodeTextBox.Modified = True
-        Raise(editor.SetCodeTextBox, "OnValidated", EventArgs.Empty)
-        Assert.Equal({"りんご", "みかん", ""}, {0, 1, 2}.Select(Function(line) editor.Details_List1.DetailText(2, line)))
     End Sub
 
     ''' <summary>

@@ -166,7 +166,7 @@ Public Class MainWindowTests
             Utilities.DataHelpers.TryExecuteNonQuery(main.DbConnection, "INSERT INTO TT_伝票H (伝票種, 伝票番号) VALUES (?, ?)", row)
         Next
         Utilities.DataHelpers.TryExecuteNonQuery(main.DbConnection, "INSERT INTO TM_得意先 (SEQ, 得意先名) VALUES (?, ?)", {1, "山田商店"})
-        Utilities.DataHelpers.TryExecuteNonQuery(main.DbConnection, "UPDATE TM_自社 SET 自社名 = ?, 代表者名 = ? WHERE SEQ = 1", {"テスト商事", "山田"})
+        Utilities.DataHelpers.TryExecuteNonQuery(main.DbConnection, "UPDATE TM_自社 SET 自社名 = ?, 代表者名 = ? WHERE SEQ = ?", {"テスト商事", "山田", 1})
         main.MenuItemTwentyEight.PerformClick() : Pump()
         Assert.Equal("テスト商事(0001)", menu.CompanyNameLabel.Text)
         Assert.Equal("代表者：山田", menu.DirectorNameLabel.Text)

@@ -45,12 +45,11 @@ Public Module Program
     ''' <summary>The text (pdftotext) of a PDF the virtual printer wrote after since that holds marker; "" when none comes in 20 s.</summary>
     Public Function PrintedText(ByVal since As Date, ByVal marker As String) As String
         For attempt As Integer = 1 To 100
-            For Each folder As String In {IO.Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF"), "/root/PDF"}.Where(AddressOf IO.Directory.Exists)
-                For Each pdf As String In IO.Directory.GetFiles(folder, "*.pdf").Where(Function(f) IO.File.GetLastWriteTime(f) >= since)
-                    Dim info As New ProcessStartInfo("pdftotext", """" & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True}
-                    Dim text As String = Process.Start(info).StandardOutput.ReadToEnd()
-                    If text.Contains(marker) Then Return text
-                Next
+            Dim folder As String = IO.Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
+            For Each pdf As String In If(IO.Directory.Exists(folder), IO.Directory.GetFiles(folder, "*.pdf"), {}).Where(Function(f) IO.File.GetLastWriteTime(f) >= since)
+                Dim info As New ProcessStartInfo("pdftotext", """" & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True}
+                Dim text As String = Process.Start(info).StandardOutput.ReadToEnd()
+                If text.Contains(marker) Then Return text
             Next
             Threading.Thread.Sleep(200)
         Next

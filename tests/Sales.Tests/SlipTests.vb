@@ -14,7 +14,7 @@ Public Class SlipTests
 
     Public Shared Sub NewSlipBody()
         Dim main = StartFresh()
-        Utilities.DataHelpers.TryExecuteNonQuery(main.DbConnection, "UPDATE TM_自社 SET 開始伝票番号_請求=? WHERE SEQ=1", New Object() {7})
+        Utilities.DataHelpers.TryExecuteNonQuery(main.DbConnection, "UPDATE TM_自社 SET 開始伝票番号_請求=? WHERE SEQ=?", New Object() {7, 1})
         Dim invoice = NewSlip(main, main.MenuItemNineteen)
         Assert.Equal(3, invoice.DenpyoKbn)
         Assert.Equal("7", invoice.txt_DenpyoNo.Text)
@@ -37,9 +37,9 @@ Public Class SlipTests
         Dim slip = NewSlip(main, main.MenuItemEighteen)
         FillSlip(slip, "テスト商事")
         main.ToolButton02.PerformClick()
-        Dim header = Query(main, "SELECT * FROM TT_伝票H WHERE 伝票種=2 AND 伝票番号=1")
+        Dim header = Query(main, "SELECT * FROM TT_伝票H WHERE 伝票種=? AND 伝票番号=?", 2, 1)
         Assert.Equal({1360D, 1444D, 136D, 1580D}, {"課税対象額", "小計", "消費税", "合計金額"}.Select(Function(c) CDec(header.Rows(0)(c))))
-        Dim lines = Query(main, "SELECT 品名, 課税フラグ FROM TT_伝票M WHERE 伝票種=2 AND 伝票番号=1 ORDER BY 明細番号")
+        Dim lines = Query(main, "SELECT 品名, 課税フラグ FROM TT_伝票M WHERE 伝票種=? AND 伝票番号=? ORDER BY 明細番号", 2, 1)
         Assert.Equal({"りんご:0", "なし:0", "切手:1"}, lines.Rows.Cast(Of DataRow).Select(Function(r) r(0) & ":" & r(1)))
         Assert.Equal(2L, CLng(Query(main, "SELECT 開始伝票番号_納品 FROM TM_自社").Rows(0)(0)))
 
@@ -47,7 +47,7 @@ Public Class SlipTests
         Dim created = CDate(header.Rows(0)("追加日"))
         Threading.Thread.Sleep(1100)
         main.ToolButton02.PerformClick()
-        header = Query(main, "SELECT * FROM TT_伝票H WHERE 伝票種=2")
+        header = Query(main, "SELECT * FROM TT_伝票H WHERE 伝票種=?", 2)
         Assert.Equal(1, header.Rows.Count)
         Assert.Equal(created, CDate(header.Rows(0)("追加日")))
         Assert.False(IsDBNull(header.Rows(0)("更新日")))
@@ -77,17 +77,17 @@ Public Class SlipTests
         main.ToolButton02.PerformClick()
         Assert.Contains(Messages, Function(m) m.Contains("すでに同一伝票番号"))
         Assert.Equal("2", second.txt_DenpyoNo.Text)
-        Assert.Equal("A", Query(main, "SELECT 得意先名 FROM TT_伝票H WHERE 伝票番号=1").Rows(0)(0))
+        Assert.Equal("A", Query(main, "SELECT 得意先名 FROM TT_伝票H WHERE 伝票番号=?", 1).Rows(0)(0))
 
         ' Another PC saves slip 1 after this editor did: its next save is told of the newer version; Cancel keeps it.
-        Utilities.DataHelpers.TryExecuteNonQuery(main.DbConnection, "UPDATE TT_伝票H SET 件名=?, 更新日=? WHERE 伝票番号=1", New Object() {"newer", #1/1/2099#})
+        Utilities.DataHelpers.TryExecuteNonQuery(main.DbConnection, "UPDATE TT_伝票H SET 件名=?, 更新日=? WHERE 伝票番号=?", New Object() {"newer", #1/1/2099#, 1})
         slip.Activate()
         Pump()
         slip.txt_Title.Text = "older"
         Answer = DialogResult.Cancel
         main.ToolButton02.PerformClick()
         Assert.Contains(Messages, Function(m) m.Contains("更新日時の新しい伝票"))
-        Assert.Equal("newer", Query(main, "SELECT 件名 FROM TT_伝票H WHERE 伝票番号=1").Rows(0)(0))
+        Assert.Equal("newer", Query(main, "SELECT 件名 FROM TT_伝票H WHERE 伝票番号=?", 1).Rows(0)(0))
     End Sub
 
     <Fact>
@@ -107,9 +107,24 @@ Public Class SlipTests
         Assert.Equal("非課税", editor.Details_List1(8, 2))
         editor.Details_List1(4, 0) = "4" : editor.Details_List1(7, 0) = "480"
         main.ToolButton02.PerformClick()
-        Assert.Equal(1712D, CDec(Query(main, "SELECT 合計金額 FROM TT_伝票H WHERE 伝票種=2 AND 伝票番号=1").Rows(0)(0)))
+        Assert.Equal(1712D, CDec(Query(main, "SELECT 合計金額 FROM TT_伝票H WHERE 伝票種=? AND 伝票番号=?", 2, 1).Rows(0)(0)))
         Assert.Same(editor, OpenFromList(main, 0))
         Assert.Equal(1, main.MdiChildren.OfType(Of DeliveryNoteForm)().Count())
+
+        ' A new slip's quantity shows with TM_自社's decimal places (none), as it is saved and reopened.
+        slip = NewSlip(main, main.MenuItemEighteen)
+        slip.txt_TokuisakiName.Text = "端数商店"
+        slip.Details_List1(3, 0) = "鉛筆" : slip.Details_List1(6, 0) = "100"
+        slip.Details_List1.SetCurrentCell(4, 0)
+        slip.Details_List1(4, 0) = "2.5"
+        slip.Details_List1.SetCurrentCell(6, 0)
+        Dim entered = {slip.Details_List1(4, 0), slip.Details_List1(7, 0)}
+        main.ToolButton02.PerformClick()
+        slip.Close()
+        DenpyoDetailsForm.Current.Close()
+        editor = OpenFromList(main, 1)
+        Assert.Equal("端数商店", editor.txt_TokuisakiName.Text)
+        Assert.Equal(entered, {editor.Details_List1(4, 0), editor.Details_List1(7, 0)})
     End Sub
 
     <Fact>
@@ -141,7 +156,7 @@ Public Class SlipTests
         main.ButtonThree.PerformClick()
         Assert.Equal(2, Messages.Where(Function(m) m.Contains("編集中のデータを保存し")).Count())
         main.ToolButton02.PerformClick()
-        Assert.Equal(1580D, CDec(Query(main, "SELECT 合計金額 FROM TT_伝票H WHERE 伝票種=3 AND 伝票番号=1").Rows(0)(0)))
+        Assert.Equal(1580D, CDec(Query(main, "SELECT 合計金額 FROM TT_伝票H WHERE 伝票種=? AND 伝票番号=?", 3, 1).Rows(0)(0)))
     End Sub
 
     <Fact>
@@ -239,8 +254,8 @@ Public Class SlipTests
         list.CustomerListView.Focus()
         main.ToolButton04.PerformClick()
         Assert.Equal({"B"}, Query(main, "SELECT 得意先名 FROM TM_得意先").Rows.Cast(Of DataRow).Select(Function(r) r(0)))
-        Assert.Equal(0, Query(main, "SELECT * FROM TT_伝票M WHERE 伝票種=2").Rows.Count)
-        Assert.Equal(3, Query(main, "SELECT * FROM TT_伝票M WHERE 伝票種=3").Rows.Count)
+        Assert.Equal(0, Query(main, "SELECT * FROM TT_伝票M WHERE 伝票種=?", 2).Rows.Count)
+        Assert.Equal(3, Query(main, "SELECT * FROM TT_伝票M WHERE 伝票種=?", 3).Rows.Count)
     End Sub
 
     <Fact>
@@ -266,7 +281,9 @@ Public Class SlipTests
                                             preview.PrintButton.PerformClick()
                                             preview.Close()
                                         End Sub)
-        main.ButtonThree.PerformClick()
+        ' Printed through File›印刷 once the editor is active again after another window.
+        main.MdiChildren.OfType(Of MainMenuForm)().Single().Activate() : slip.Activate() : Pump()
+        main.MenuItem09.PerformClick()
         ' The 20 lines take two pages; printed after the preview, both come out, each with the mark.
         Dim printed As String = Nothing
         For wait As Integer = 1 To 60
@@ -287,12 +304,14 @@ Public Class SlipTests
         Utilities.DataHelpers.TryExecuteNonQuery(main.DbConnection, "INSERT INTO TM_得意先 (SEQ, 得意先名, 敬称) VALUES (?, ?, ?)", New Object() {5, "見本商店", "御中"})
         Utilities.DataHelpers.TryExecuteNonQuery(main.DbConnection, "INSERT INTO TM_商品 (商品コード, 商品名, 単位, 単価, 課税フラグ) VALUES (?, ?, ?, ?, ?)", New Object() {12, "ノート", "冊", 150, 1})
         Dim slip = NewSlip(main, main.MenuItemEighteen)
+        ' Back from another window, the editor's Edit›検索 serves its code box.
+        main.MdiChildren.OfType(Of MainMenuForm)().Single().Activate() : slip.Activate() : Pump()
         slip.txt_TokuisakiCode.Focus()
         WhenShown(Of CustomerDetailsForm)(Sub(picker)
                                               picker.CustomerListView.Items(0).Selected = True
                                               picker.SelectButton.PerformClick()
                                           End Sub)
-        main.ToolButton01.PerformClick()
+        main.MenuItemFifteen.PerformClick()
         Assert.Equal({"000005", "見本商店", "御中"}, {slip.txt_TokuisakiCode.Text, slip.txt_TokuisakiName.Text, slip.cmb_Keisyo.Text})
         Assert.True(main.ToolButton02.Enabled)
         slip.Details_List1.SetCurrentCell(2, 0)
@@ -334,9 +353,9 @@ Public Class SlipTests
         Return CType(main.ActiveMdiChild, DeliveryNoteForm)
     End Function
 
-    Private Shared Function Query(ByVal main As MainForm, ByVal sql As String) As DataTable
+    Private Shared Function Query(ByVal main As MainForm, ByVal sql As String, ByVal ParamArray values() As Object) As DataTable
         Dim table As New DataTable
-        Utilities.DataHelpers.TryFillDataTable(table, main.DbConnection, sql)
+        Utilities.DataHelpers.TryFillDataTable(table, main.DbConnection, sql, values)
         Return table
     End Function
 

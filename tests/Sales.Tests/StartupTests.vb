@@ -18,6 +18,29 @@ Public Class StartupTests
     End Sub
 
     <Fact>
+    Public Sub StartUp_MissingListedFilesAreNamedAndTheProgramEnds()
+        Dim reports = {"Report_N11.rpr", "Report_SUM_03.rpr"}.Select(Function(f) IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Report", f)).ToList()
+        Dim shown = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "messages.txt")
+        IO.File.Delete(shown)
+        reports.ForEach(Sub(f) IO.File.Move(f, f & ".away"))
+        Try
+            InProgram(AddressOf MissingFilesBody)
+        Finally
+            reports.ForEach(Sub(f) IO.File.Move(f & ".away", f))
+        End Try
+        Dim text = IO.File.ReadAllText(shown)
+        Assert.Matches("Report.Report_N11\.rpr'\s+'.*Report.Report_SUM_03\.rpr'\s+が見つかりません。", text)
+        Assert.DoesNotContain("went on", text)
+    End Sub
+
+    ''' <summary>The message boxes shown are written out as the program ends (its own End).</summary>
+    Public Shared Sub MissingFilesBody()
+        AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() IO.File.WriteAllLines(IO.Path.Combine(Application.StartupPath, "messages.txt"), Messages)
+        StartFresh()
+        Messages.Add("the program went on")
+    End Sub
+
+    <Fact>
     Public Sub WindowPosition_WrittenToConfigOnClosingAndReadAtNextStart()
         InProgram(AddressOf WindowPositionBody)
     End Sub

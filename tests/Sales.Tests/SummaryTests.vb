@@ -19,7 +19,7 @@ Public Class SummaryTests
         Assert.Contains("1,500", Print(main, "2025/03/02"))
         Dim slips = Open(Of DailySlipSalesSummaryForm)(main, main.MenuItemThirteen)
         Assert.Equal("2025/03/02|2|SumBeta||500|0|500", Rows(slips.lsv_Detail)(1))
-        Assert.Contains("SumAlpha", Print(main, "SumBeta"))
+        Assert.Contains("2025/03/01", Print(main, "SumBeta"))
         ' 編集 (double-click) opens the invoice in the slip editor.
         slips.lsv_Detail.Items(1).Selected = True
         main.ToolButton03.PerformClick() : Pump()
@@ -39,7 +39,7 @@ Public Class SummaryTests
         Dim payments = Open(Of PaymentDetailsForm)(main, main.MenuItemFourteen)
         Assert.Equal({"済|2025/03/01|1|000001|PayAlpha||1,000", "未|2025/03/02|2|000002|PayBeta||500"}, Rows(payments.lsv_Detail))
         Assert.Contains("未入金額：500", payments.lbl_Footer.Text)
-        Assert.Contains("PayAlpha", Print(main, "PayBeta"))
+        Assert.Contains("2025/03/01", Print(main, "PayBeta"))
         ' The search key collapses the search panel and restores it.
         Dim search = payments.ResizeBorderContainer1
         Dim opened = search.Height
