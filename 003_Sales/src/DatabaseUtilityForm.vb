@@ -11,18 +11,18 @@ Public Class DatabaseUtilityForm
     End Sub
 
     Private Sub CompactButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CompactButton.Click
-        Dim dataFile As String = MainForm.Instance.DatabaseFolder & "\" & MainForm.Instance.DataFileLabel
-        Dim compactedFile As String = MainForm.Instance.DatabaseFolder & "\Compact.mdb"
+        Dim folder As String = MainForm.Instance.DatabaseFolder.Replace("\"c, Path.DirectorySeparatorChar)
+        Dim compactedFile As String = Path.Combine(folder, "Compact.mdb")
         Dim compacted As Boolean = True
 
         Me.Cursor = Cursors.WaitCursor
         Try
             ' Jet compacts into a new file (a copy left by a failed run goes first), which then takes the data file's place.
-            File.Delete(compactedFile.Replace("\"c, Path.DirectorySeparatorChar))
+            File.Delete(compactedFile)
             Dim engine As New JRO.JetEngine
-            engine.CompactDatabase(MainForm.Instance.DbConnection, MainForm.Instance.DbConnection.Replace(MainForm.Instance.DataFileLabel, "Compact.mdb"))
-            File.Copy(compactedFile.Replace("\"c, Path.DirectorySeparatorChar), dataFile.Replace("\"c, Path.DirectorySeparatorChar), True)
-            File.Delete(compactedFile.Replace("\"c, Path.DirectorySeparatorChar))
+            engine.CompactDatabase(MainForm.Instance.DbConnection, MainForm.Instance.DbConnection.Replace(MainForm.Instance.DataFileLabel, Path.GetFileName(compactedFile)))
+            File.Copy(compactedFile, Path.Combine(folder, MainForm.Instance.DataFileLabel), True)
+            File.Delete(compactedFile)
         Catch ex As Exception
             compacted = False
         End Try
