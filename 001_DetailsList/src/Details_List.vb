@@ -430,6 +430,7 @@ Public Class Details_List
         Dim PreviouslyTop As Integer = 0
 
         pnl_Details_Header.Height = 24
+        For Each OldItem As Control In pnl_Details_Header.Controls.Cast(Of Control).ToArray() : OldItem.Dispose() : Next
         pnl_Details_Header.Controls.Clear()
         ReDim ColumnsHeaderItems(MaxColumnsCount - 1)
 
@@ -545,6 +546,7 @@ Public Class Details_List
 
         Me.SuspendLayout()
         pnl_Details_List.BackColor = Color.White
+        For Each OldRow As Control In pnl_Details_List.Controls.Cast(Of Control).ToArray() : OldRow.Dispose() : Next
         pnl_Details_List.Controls.Clear()
         ReDim pnl_Detail_List(MaxRowsCount - 1)
         ReDim lbl_No_List(MaxRowsCount - 1)
@@ -1030,21 +1032,21 @@ Public Class Details_List
                     ' "あい".
                     If sjisEnc.GetByteCount(Item.Text) > 4 Then
                         MessageBox.Show("「項目」で入力可能な文字数は、全角で2文字(半角4文字)以内です。", "「項目」入力エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
-                        ' The cut is made at a byte count, so a double-byte character split at the
-                        ' boundary does not decode back to itself.
-                        Item.Text = New String(sjisEnc.GetChars(sjisEnc.GetBytes(Item.Text), 0, 4))
+                        ' Whole characters are dropped from the end, so a double-byte character
+                        ' that would be split at the boundary goes entirely.
+                        Do While sjisEnc.GetByteCount(Item.Text) > 4 : Item.Text = Item.Text.Remove(Item.Text.Length - 1) : Loop
                     End If
                 Case Item.Name Like "txt_ItemName_List*"
                     ColumnNo = 3
                     If sjisEnc.GetByteCount(Item.Text) > 40 Then
                         MessageBox.Show("「品名」で入力可能な文字数は、全角で20文字(半角40文字)以内です。", "「品名」入力エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
-                        Item.Text = New String(sjisEnc.GetChars(sjisEnc.GetBytes(Item.Text), 0, 40))
+                        Do While sjisEnc.GetByteCount(Item.Text) > 40 : Item.Text = Item.Text.Remove(Item.Text.Length - 1) : Loop
                     End If
                 Case Item.Name Like "txt_Tani_List*"
                     ColumnNo = 5
                     If sjisEnc.GetByteCount(Item.Text) > 4 Then
                         MessageBox.Show("「単位」で入力可能な文字数は、全角で2文字(半角4文字)以内です。", "「単位」入力エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
-                        Item.Text = New String(sjisEnc.GetChars(sjisEnc.GetBytes(Item.Text), 0, 4))
+                        Do While sjisEnc.GetByteCount(Item.Text) > 4 : Item.Text = Item.Text.Remove(Item.Text.Length - 1) : Loop
                     End If
                 Case Item.Name Like "cmb_Zeikubun_List*"
                     ColumnNo = 8
@@ -1053,7 +1055,7 @@ Public Class Details_List
                     ColumnNo = 9
                     If sjisEnc.GetByteCount(Item.Text) > 13 Then
                         MessageBox.Show("「JANコード」で入力可能な文字数は、半角13文字以内です。", "「JANコード」入力エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
-                        Item.Text = New String(sjisEnc.GetChars(sjisEnc.GetBytes(Item.Text), 0, 13))
+                        Do While sjisEnc.GetByteCount(Item.Text) > 13 : Item.Text = Item.Text.Remove(Item.Text.Length - 1) : Loop
                     End If
             End Select
         End If
@@ -1085,7 +1087,7 @@ Public Class Details_List
                     ' full-width one is 2, so 6 bytes allows six half-width characters.
                     If sjisEnc.GetByteCount(Item.Text) > 6 Then
                         MessageBox.Show("「商品コード」で入力可能な文字数は、半角6文字以内です。", "「商品コード」入力エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
-                        Item.Text = New String(sjisEnc.GetChars(sjisEnc.GetBytes(Item.Text), 0, 6))
+                        Do While sjisEnc.GetByteCount(Item.Text) > 6 : Item.Text = Item.Text.Remove(Item.Text.Length - 1) : Loop
                     End If
                     ' An empty code raises no ItemCodeChanged and skips the row recolouring below.
                     If Item.Text = "" Then Exit Sub
@@ -1221,8 +1223,8 @@ Public Class Details_List
                 txt_ItemNo_List(RowNo).Focus()
             Case Me.ActiveControl.Name Like "txt_ItemCode_List*"
                 ColumnNo = 2
-                If IsNumeric(Item.Text) Then
-                    Item.Text = Format(CDbl(Item.Text), "000000")
+                If IsNumeric(Me.ActiveControl.Text) Then
+                    Me.ActiveControl.Text = Format(CDbl(Me.ActiveControl.Text), "000000")
                 End If
                 txt_ItemCode_List(RowNo).Focus()
             Case Me.ActiveControl.Name Like "txt_ItemName_List*"
@@ -1230,8 +1232,8 @@ Public Class Details_List
                 txt_ItemName_List(RowNo).Focus()
             Case Me.ActiveControl.Name Like "txt_Suryo_List*"
                 ColumnNo = 4
-                If IsNumeric(Item.Text) Then
-                    Item.Text = Format(CDbl(Item.Text), _SuryoFormat)
+                If IsNumeric(Me.ActiveControl.Text) Then
+                    Me.ActiveControl.Text = Format(CDbl(Me.ActiveControl.Text), _SuryoFormat)
                 End If
                 txt_Suryo_List(RowNo).Focus()
             Case Me.ActiveControl.Name Like "txt_Tani_List*"
@@ -1239,14 +1241,14 @@ Public Class Details_List
                 txt_Tani_List(RowNo).Focus()
             Case Me.ActiveControl.Name Like "txt_Tanka_List*"
                 ColumnNo = 6
-                If IsNumeric(Item.Text) Then
-                    Item.Text = Format(CDbl(Item.Text), "#,###")
+                If IsNumeric(Me.ActiveControl.Text) Then
+                    Me.ActiveControl.Text = Format(CDbl(Me.ActiveControl.Text), "#,###")
                 End If
                 txt_Tanka_List(RowNo).Focus()
             Case Me.ActiveControl.Name Like "txt_Kingaku_List*"
                 ColumnNo = 7
-                If IsNumeric(Item.Text) Then
-                    Item.Text = Format(CDbl(Item.Text), "#,###")
+                If IsNumeric(Me.ActiveControl.Text) Then
+                    Me.ActiveControl.Text = Format(CDbl(Me.ActiveControl.Text), "#,###")
                 End If
                 txt_Kingaku_List(RowNo).Focus()
             Case Me.ActiveControl.Name Like "cmb_Zeikubun_List*"
@@ -1827,6 +1829,7 @@ Public Class Details_List
         Const dir As LinearGradientMode = Drawing2D.LinearGradientMode.Vertical
         Dim br As LinearGradientBrush = New LinearGradientBrush(DirectCast(sender, Panel).ClientRectangle, Color.White, Color.LightGray, dir)
         e.Graphics.FillRectangle(br, DirectCast(sender, Panel).ClientRectangle)
+        br.Dispose()
     End Sub
     Private Sub ColumnsHeaderItems_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs)
         Const dir As LinearGradientMode = Drawing2D.LinearGradientMode.Vertical
@@ -1841,6 +1844,7 @@ Public Class Details_List
 
         Dim pen2 = New Pen(Color.Silver, 3)
         e.Graphics.DrawLine(pen2, DirectCast(sender, Label).Width, GotStrY, DirectCast(sender, Label).Width, GotStrY + DirectCast(sender, Label).Height)
+        br.Dispose() : pen2.Dispose()
     End Sub
     Private Sub lbl_Footer_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles lbl_Discount.Paint, lbl_HowToCalc.Paint, lbl_KazeiKingaku.Paint, lbl_Total_Kingaku_Etc.Paint, lbl_Syoukei.Paint, lbl_Zei.Paint, lbl_Zeiritu.Paint
         Const dir As LinearGradientMode = Drawing2D.LinearGradientMode.Vertical
@@ -1853,6 +1857,7 @@ Public Class Details_List
 
         Dim pen2 = New Pen(Color.Silver, 3)
         e.Graphics.DrawLine(pen2, DirectCast(sender, Label).Width, GotStrY, DirectCast(sender, Label).Width, GotStrY + DirectCast(sender, Label).Height)
+        br.Dispose() : pen2.Dispose()
     End Sub
     ''' <summary>
     ''' Draws a grid line one pixel left of each visible column's Left, over the full row height.
@@ -1865,6 +1870,7 @@ Public Class Details_List
                 e.Graphics.DrawLine(pen, ColumnsHeaderItems(CntJ).Left - 1, 0, ColumnsHeaderItems(CntJ).Left - 1, DirectCast(sender, Panel).Height)
             End If
         Next
+        pen.Dispose()
     End Sub
 
     ''' <summary>

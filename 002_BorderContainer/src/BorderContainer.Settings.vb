@@ -167,8 +167,8 @@ Friend Class BorderDetailConverter
     Inherits ExpandableObjectConverter
 
     ''' <summary>
-    ''' Remembers the last value passed through ConvertTo. ConvertFrom copies from this field, not
-    ''' from its argument.
+    ''' Remembers the last value passed through ConvertTo or ConvertFrom. ConvertFrom copies from
+    ''' this field once it holds its argument.
     ''' </summary>
     Private _myBorder As BorderDetailClass
 
@@ -203,8 +203,8 @@ Friend Class BorderDetailConverter
             Try
                 ' ShowAll and HeaderDetails are not copied. The new instance starts with
                 ' everything True and a fresh HeaderDetailClass, and any copied side set to False
-                ' clears ShowAll. If ConvertTo has not run yet, _myBorder is Nothing and the
-                ' resulting failure is rethrown as ArgumentException.
+                ' clears ShowAll. The values are those of the argument.
+                _myBorder = CType(value, BorderDetailClass)
                 Dim myBorder As New BorderDetailClass
                 myBorder.BorderColor = _myBorder.BorderColor
                 myBorder.DisplayHeader = _myBorder.DisplayHeader
@@ -226,11 +226,12 @@ Friend Class BorderDetailConverter
     ByVal culture As System.Globalization.CultureInfo, ByVal value As Object, _
     ByVal destinationType As System.Type) As Object
 
-        ' The same object is returned, not text, and it is stored for later ConvertFrom calls.
+        ' The grid's text of the object is returned, and the object is stored.
         If destinationType Is GetType(String) AndAlso TypeOf value Is BorderDetailClass Then
             _myBorder = CType(value, BorderDetailClass)
-            Return _myBorder
+            Return _myBorder.ToString()
         End If
+        If destinationType Is GetType(BorderDetailClass) AndAlso TypeOf value Is BorderDetailClass Then Return value
         Return MyBase.ConvertTo(context, culture, value, destinationType)
     End Function
 

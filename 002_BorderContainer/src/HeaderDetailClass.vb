@@ -294,16 +294,15 @@ Friend Class HeaderDetailConverter
     End Function
 
     ''' <summary>
-    ''' Only a HeaderDetailClass value is handled here. Its fields are copied from the header
-    ''' last passed to ConvertTo, not from value. If ConvertTo has not run yet, that read fails
-    ''' and is reported as an ArgumentException. Other values, strings included, go to the base
-    ''' converter.
+    ''' Only a HeaderDetailClass value is handled here. Its fields are copied from value, kept
+    ''' first as the last header seen. Other values, strings included, go to the base converter.
     ''' </summary>
     Public Overloads Overrides Function ConvertFrom(ByVal context As ITypeDescriptorContext, ByVal culture As System.Globalization.CultureInfo, ByVal value As Object) As Object
         If TypeOf value Is HeaderDetailClass Then
             Try
                 ' The new header starts with its own empty ActivationMenu, and the menu is not
                 ' copied.
+                Me._myHeader = DirectCast(value, HeaderDetailClass)
                 Dim h As New HeaderDetailClass
                 h.Text = Me._myHeader.Text
                 h.TextAlignment = Me._myHeader.TextAlignment
@@ -326,11 +325,11 @@ Friend Class HeaderDetailConverter
 
     Public Overloads Overrides Function ConvertTo(ByVal context As ITypeDescriptorContext, ByVal culture As System.Globalization.CultureInfo, ByVal value As Object, ByVal destinationType As System.Type) As Object
         If destinationType Is GetType(String) AndAlso TypeOf value Is HeaderDetailClass Then
-            ' Keeps the header so a later ConvertFrom can copy it. The header object itself is
-            ' returned rather than a string.
+            ' Keeps the header and returns the grid's text of it.
             Me._myHeader = DirectCast(value, HeaderDetailClass)
-            Return Me._myHeader
+            Return Me._myHeader.ToString()
         End If
+        If destinationType Is GetType(HeaderDetailClass) AndAlso TypeOf value Is HeaderDetailClass Then Return value
         Return MyBase.ConvertTo(context, culture, value, destinationType)
     End Function
 

@@ -119,6 +119,13 @@ Public Class BorderContainerTests
         Assert.Equal("169, 169, 169", details.BorderColor)
         Assert.False(colour.ShouldSerializeValue(details))
         Assert.Equal("1, 2, 3", editor.EditValue(Nothing, New Picker(Color.Empty), "1, 2, 3"))
+        ' The grid's text of the nested settings rows, and settings converted from the object given.
+        For Each value As Object In {details, details.HeaderDetails}
+            Assert.IsType(Of String)(TypeDescriptor.GetConverter(value).ConvertTo(value, GetType(String)))
+        Next
+        Dim border = TypeDescriptor.GetConverter(details).ConvertFrom(New BorderContainer.BorderDetailClass With {.BorderColor = "1, 2, 3"})
+        Dim header = TypeDescriptor.GetConverter(details.HeaderDetails).ConvertFrom(New BorderContainer.HeaderDetailClass With {.Text = "見出し"})
+        Assert.Equal({"1, 2, 3", "見出し"}, {CType(border, BorderContainer.BorderDetailClass).BorderColor, CType(header, BorderContainer.HeaderDetailClass).Text})
     End Sub
 
     ''' <summary>The grid's drop-down service: the user picks the given colour from the picker's lists.</summary>
