@@ -248,7 +248,9 @@ Public Class DataImportForm
             MessageBox.Show("選択されたファイルに誤りがあります。" & vbNewLine & "「参照」ボタンより再度テキストファイルを選択してください。", "ファイル選択エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
           End If
-          NowDataListView()
+          If NowDataListView() = True Then
+            Exit Sub
+          End If
           m_PastDataPath = FileNameBox.Text
           ' This makes DataCheckText run on the next page. The column combo also sets this flag
           ' whenever a mapping changes.
@@ -336,6 +338,8 @@ Public Class DataImportForm
 
         PrevButton.Enabled = True
         NextButton.Enabled = True
+        ' A check that passed runs again on the way forward, so 取込開始 comes back with it.
+        m_ChParentRunFlag = RunButton.Enabled
         RunButton.Enabled = False
 
         m_PageIndex = 2
@@ -499,9 +503,9 @@ Public Class DataImportForm
 
   ''' <summary>
   ''' Loads every record of the file into the list and rebuilds the columns with no mapping. A
-  ''' failure part way through leaves the rows added so far.
+  ''' failure part way through leaves the rows added so far and returns True.
   ''' </summary>
-  Private Sub NowDataListView()
+  Private Function NowDataListView() As Boolean
     'データをテキストボックスから読み込む
     Dim delim As String = ","
 
@@ -509,11 +513,12 @@ Public Class DataImportForm
 
     Dim iRecChk As Integer = 0    'レコードカウント
     Dim jRow As Long = 0          '行数
+    Dim srTxt As StreamReader = Nothing
     Try
 
       ' Code page 932 is Shift_JIS, the same encoding the TextFieldParser calls use, so the
       ' preview and the parsed rows decode alike.
-      Dim srTxt As StreamReader = New StreamReader(FileNameBox.Text, System.Text.Encoding.GetEncoding(932))
+      srTxt = New StreamReader(FileNameBox.Text, System.Text.Encoding.GetEncoding(932))
       Dim msTxt As MemoryStream = New MemoryStream(System.Text.Encoding.GetEncoding(932).GetBytes(FileDataBox.Text))
       Dim sr As StreamReader = New StreamReader(msTxt)
       Me.m_SrcRecCnt = 0
@@ -576,17 +581,21 @@ Public Class DataImportForm
 
           For Each curList As String In currentRow
 
-            ' A line break inside a quoted field becomes "n" and a space becomes "_". The replaced
-            ' text is what gets checked and inserted; "ABC Co" is stored as "ABC_Co".
-            curList = curList.Replace(vbNewLine, "n")
-            curList = curList.Replace(" ", "_")
-
+            ' The field is kept as read, spaces and line breaks included; it is what gets checked
+            ' and inserted.
             ReDim Preserve rowItems(iRecChk)
             rowItems(iRecChk) = curList
 
             iRecChk += 1
 
           Next
+          ' A record shorter than the first gets empty fields up to the column count, so every
+          ' mapped column has a cell in each row.
+          Do While iRecChk <= Me.m_RecDataRecchk
+            ReDim Preserve rowItems(iRecChk)
+            rowItems(iRecChk) = ""
+            iRecChk += 1
+          Loop
           '１行目スキップするか
           If iRecChk2 = 1 And FirstLineCheck.Checked = True Then 'これで１行目がチェックできるはず
           Else
@@ -611,12 +620,14 @@ Public Class DataImportForm
 
       PF.Close()
       PF.Dispose()
+      If srTxt IsNot Nothing Then srTxt.Close()
 
       CheckDataList.EndUpdate()
+      NowDataListView = True
 
     End Try
 
-  End Sub
+  End Function
 
 
 #Region "補完リスト起動/ﾌｫｰｶｽ失なったら消える"
@@ -1863,6 +1874,8 @@ Public Class DataImportForm
     e.Graphics.DrawString(movTxt, _
         fnt, System.Drawing.Brushes.RoyalBlue, _
         e.Bounds.Left + iFX, iFY)
+    fnt.Dispose()
+    sf.Dispose()
 
   End Sub
 

@@ -100,12 +100,16 @@ Public Class DataFileTests
         Dim titles = {"得意先コード", "得意先名", "住所1"}
         Assert.False(Check(form, "bad.csv", "101,山田商店,東京都" & vbCrLf & "102,,大阪府" & vbCrLf & "103,鈴木工業,愛知県", titles))
         Assert.Contains("得意先名未入力：あり" & vbNewLine & "0002行目", form.ConfirmBox.Text)
-        Assert.True(Check(form, "good.csv", "101,山田商店,東京都" & vbCrLf & "103,鈴木工業,愛知県", titles))
+        ' A malformed line after the first record keeps the window on the file page.
+        Assert.False(Check(form, "broken.csv", "101,山田商店,東京都" & vbCrLf & "102,""鈴木""工業,大阪府", {}))
+        Assert.Same(form.ImportPanel, form.SelectFilePanel.Parent)
+        Assert.True(Check(form, "good.csv", "101,山田 商店,東京都" & vbCrLf & "103,鈴木工業,""愛知県" & vbCrLf & "名古屋市""", titles))
         Click(form.RunButton)
         Assert.Equal("得意先登録数：2", main.MdiChildren.OfType(Of Sales.MainMenuForm)().Single().TokuisakiCountLabel.Text)
         main.MenuItem22.PerformClick()
         Dim list = main.MdiChildren.OfType(Of Sales.CustomerDetailsForm)().Single()
-        Assert.Equal({"山田商店", "鈴木工業"}, list.CustomerListView.Items.Cast(Of ListViewItem)().Select(Function(i) i.SubItems(1).Text))
+        Assert.Equal({"山田 商店", "鈴木工業"}, list.CustomerListView.Items.Cast(Of ListViewItem)().Select(Function(i) i.SubItems(1).Text))
+        Assert.Equal("愛知県" & vbCrLf & "名古屋市", DataHelpers.GetFirstColumnValue(main.DbConnection, "SELECT 住所1 FROM TM_得意先 WHERE SEQ=103"))
     End Sub
 
     <Fact>
@@ -154,6 +158,13 @@ Public Class DataFileTests
                                        Next
                                    End Sub
         Assert.False(Check(form, "many.csv", String.Join(vbCrLf, rows), {"得意先コード", "得意先名"}, canceller))
+
+        ' A record shorter than the first has no cell for 住所1; a check that passed passes again
+        ' after going back to the list and forward.
+        Assert.True(Check(form, "short.csv", "101,山田商店,東京都" & vbCrLf & "103,鈴木工業", {"得意先コード", "得意先名", "住所1"}))
+        Click(form.PrevButton)
+        Click(form.NextButton)
+        Assert.True(form.RunButton.Enabled)
 
         Assert.True(Check(form, "header.csv", "コード,名前", {"得意先コード", "得意先名"}, Nothing, True))
         Click(form.RunButton)
