@@ -53,7 +53,7 @@ Partial Public Class MainForm
         Else
             StatusFlags(0) = True
         End If
-        ReDim StatusFlags(1)
+        ReDim Preserve StatusFlags(1)
         ' The drive is only inspected when the server name equals the local host name.
         If _serverName = _localHostName Then
             ' The first two characters of the folder path give the drive, for example "C:" from

@@ -245,8 +245,8 @@ Partial Public Class MainForm
 
     Private Sub HandleFunctionKey(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolButton01.Click
 
-        ' With no child open, ActiveMdiChild is Nothing and reading Name throws. Windows not
-        ' listed here ignore the key.
+        ' With no child open, the key does nothing. Windows not listed here ignore the key.
+        If Me.ActiveMdiChild Is Nothing Then Exit Sub
         Select Case Me.ActiveMdiChild.Name
 
             'アクティブフォームが見積書ならば・・・
@@ -625,7 +625,7 @@ Partial Public Class MainForm
                         ' An open editor is the same slip only when both number and kind match, so
                         ' an estimate and an invoice with the same number can be open side by
                         ' side.
-                        If DenpyoNo = CInt(CType(MdiChildren(i), DeliveryNoteForm).txt_DenpyoNo.Text) And DenpyoKbn = CType(MdiChildren(i), DeliveryNoteForm).DenpyoKbn Then
+                        If DenpyoNo = Val(CType(MdiChildren(i), DeliveryNoteForm).txt_DenpyoNo.Text) And DenpyoKbn = CType(MdiChildren(i), DeliveryNoteForm).DenpyoKbn Then
                             MdiChildren(i).Activate()
                             Exit Sub
                         End If
@@ -690,6 +690,10 @@ Partial Public Class MainForm
 
             Case "frm_41_NyukinDetail"
 
+                If CType(Me.ActiveMdiChild, PaymentDetailsForm).lsv_Detail.SelectedItems.Count = 0 Then
+                    Exit Sub
+                End If
+
                 DenpyoNo = CInt(CType(Me.ActiveMdiChild, PaymentDetailsForm).lsv_Detail.SelectedItems(0).SubItems(2).Text.ToString)
                 ' Payment rows always open as invoices (kind 3), and the slip number comes from
                 ' column 2 here, not column 5.
@@ -698,7 +702,7 @@ Partial Public Class MainForm
                 '開いてるウィンドウを検索
                 For i = 0 To MdiChildren.Length - 1 Step 1
                     If MdiChildren(i).Name = "frm_20_DenpyoInput" Then
-                        If DenpyoNo = CInt(CType(MdiChildren(i), DeliveryNoteForm).txt_DenpyoNo.Text) And DenpyoKbn = CType(MdiChildren(i), DeliveryNoteForm).DenpyoKbn Then
+                        If DenpyoNo = Val(CType(MdiChildren(i), DeliveryNoteForm).txt_DenpyoNo.Text) And DenpyoKbn = CType(MdiChildren(i), DeliveryNoteForm).DenpyoKbn Then
                             MdiChildren(i).Activate()
                             Exit Sub
                         End If
@@ -735,6 +739,10 @@ Partial Public Class MainForm
 
             Case "frm_S12_DayDenpyoUriSum_1"
 
+                If CType(Me.ActiveMdiChild, DailySlipSalesSummaryForm).lsv_Detail.SelectedItems.Count = 0 Then
+                    Exit Sub
+                End If
+
                 DenpyoNo = CInt(CType(Me.ActiveMdiChild, DailySlipSalesSummaryForm).lsv_Detail.SelectedItems(0).SubItems(1).Text.ToString)
                 ' Daily slip rows also open as invoices, and the number comes from column 1.
                 DenpyoKbn = 3
@@ -742,7 +750,7 @@ Partial Public Class MainForm
                 '開いてるウィンドウを検索
                 For i = 0 To MdiChildren.Length - 1 Step 1
                     If MdiChildren(i).Name = "frm_20_DenpyoInput" Then
-                        If DenpyoNo = CInt(CType(MdiChildren(i), DeliveryNoteForm).txt_DenpyoNo.Text) And DenpyoKbn = CType(MdiChildren(i), DeliveryNoteForm).DenpyoKbn Then
+                        If DenpyoNo = Val(CType(MdiChildren(i), DeliveryNoteForm).txt_DenpyoNo.Text) And DenpyoKbn = CType(MdiChildren(i), DeliveryNoteForm).DenpyoKbn Then
                             MdiChildren(i).Activate()
                             Exit Sub
                         End If

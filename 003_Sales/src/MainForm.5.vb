@@ -77,6 +77,10 @@ Partial Public Class MainForm
             Case "frm_01_DenpyoDetails"
                 'カレントページが伝票明細一覧の場合
 
+                If CType(Me.ActiveMdiChild, DenpyoDetailsForm).DetailsListView.SelectedItems.Count = 0 Then
+                    Exit Sub
+                End If
+
                 '選択行から複写処理に必要な情報を取得
                 If CType(Me.ActiveMdiChild, DenpyoDetailsForm).DetailsListView.SelectedItems(0).SubItems(4).Text.ToString = "見積" Then
                     ' Column 4 holds the type text and column 5 the slip number. If the type
@@ -174,6 +178,10 @@ Partial Public Class MainForm
             Case "frm_01_DenpyoDetails"
                 'カレントページが伝票明細一覧の場合
 
+                If CType(Me.ActiveMdiChild, DenpyoDetailsForm).DetailsListView.SelectedItems.Count = 0 Then
+                    Exit Sub
+                End If
+
                 '選択行から複写処理に必要な情報を取得
                 If CType(Me.ActiveMdiChild, DenpyoDetailsForm).DetailsListView.SelectedItems(0).SubItems(4).Text.ToString = "見積" Then
                     intDenpyoKbn = 1 '見積伝票
@@ -262,6 +270,10 @@ Partial Public Class MainForm
         Select Case ActiveMdiChild.Name
             Case "frm_01_DenpyoDetails"
                 'カレントページが伝票明細一覧の場合
+
+                If CType(Me.ActiveMdiChild, DenpyoDetailsForm).DetailsListView.SelectedItems.Count = 0 Then
+                    Exit Sub
+                End If
 
                 '選択行から複写処理に必要な情報を取得
                 If CType(Me.ActiveMdiChild, DenpyoDetailsForm).DetailsListView.SelectedItems(0).SubItems(4).Text.ToString = "見積" Then
@@ -476,8 +488,7 @@ Partial Public Class MainForm
         Select Case firstType
             Case "frm_01_DenpyoDetails"
 
-                ' With no selected row nothing is assigned here, and the previous print values
-                ' remain.
+                ' With no selected row nothing is printed.
                 If CType(Me.ActiveMdiChild, DenpyoDetailsForm).DetailsListView.SelectedItems.Count > 0 Then
 
                     If CType(Me.ActiveMdiChild, DenpyoDetailsForm).DetailsListView.SelectedItems(0).SubItems(4).Text.ToString = "見積" Then
@@ -498,12 +509,14 @@ Partial Public Class MainForm
                         ExtraReportFile1 = "Report_S01.rpr"
                         DetailReportFile = "Report_S02.rpr"
                     End If
+                Else
+                    Exit Sub
                 End If
 
             Case "frm_20_DenpyoInput"
 
-                ' An empty slip number leaves the print fields unchanged. A non-empty one must be
-                ' numeric for CInt.
+                ' With an empty slip number nothing is printed. A non-empty one must be numeric
+                ' for CInt.
                 If Not CType(ActiveMdiChild, DeliveryNoteForm).txt_DenpyoNo.Text = "" Then
                     '見積、納品、請求伝票入力の場合
                     DocumentType = CType(ActiveMdiChild, DeliveryNoteForm).DenpyoKbn
@@ -535,6 +548,8 @@ Partial Public Class MainForm
                             ExtraReportFile1 = "Report_S01.rpr"
                             DetailReportFile = "Report_S02.rpr"
                     End Select
+                Else
+                    Exit Sub
                 End If
         End Select
 

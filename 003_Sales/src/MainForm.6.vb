@@ -134,7 +134,7 @@ Partial Public Class MainForm
 			' ReportKind is passed as the layout mode, so it must be 1 or 2 at this point.
 			Call FillDetails(DetailTable, ReportKind)
 
-			If 0 = PageIndex Then	'全ページ（省略値）
+			If 0 = byrMode Then	'全ページ（省略値）
 				CompanyName = ""
 				CompanyAddress = ""
 				CompanyPhone = ""
@@ -186,9 +186,8 @@ Partial Public Class MainForm
 				Exit Sub
 			End If
 
-			' The last row's 明細番号 sizes the array, so rows must arrive with the highest number
-			' last.
-			byDLine = byr.Rows(byr.Rows.Count - 1).Item("明細番号")
+			' The highest 明細番号 sizes the array, in whatever order the rows arrive.
+			byDLine = byr.Compute("MAX(明細番号)", "")
 			Select Case byrMode
 				Case 1	'見積初期設定
 

@@ -111,6 +111,7 @@ Partial Public Class MainForm
                             sCellValue = CStr(Me.CompanyTable.Rows(0)("自社名"))
                         End If
                         .PrintControl.SetText("**自社名", sCellValue)
+                        sCellValue = ""
 
                         '代表者名
                         If IsDBNull(Me.CompanyTable.Rows(0)("代表者名")) Then
@@ -403,6 +404,7 @@ Partial Public Class MainForm
             Exit Sub
         End If
 
+        If ActiveMdiChild Is Nothing Then Exit Sub
         Select Case ActiveMdiChild.Name
 
             '印刷処理（得意先別売上集計）

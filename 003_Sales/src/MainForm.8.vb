@@ -326,7 +326,9 @@ Partial Public Class MainForm
     End Sub
     Private Sub MenuRefreshSlip_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem09.Click	'伝票情報再表示
         ' Dispatch depends on the child form's Name string, so renaming a form changes which
-        ' branch runs. Forms not listed here only get the totals refresh.
+        ' branch runs. Forms not listed here only get the totals refresh; with no child open
+        ' nothing runs.
+        If Me.ActiveMdiChild Is Nothing Then Exit Sub
         Select Case Me.ActiveMdiChild.Name
             Case "frm_01_DenpyoDetails", "frm_20_DenpyoInput"
                 PrintDenpyo(New Object, New EventArgs)

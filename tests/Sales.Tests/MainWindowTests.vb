@@ -27,6 +27,12 @@ Public Class MainWindowTests
         Assert.Same(menu, main.MdiChildren.Single())
         main.MenuItem05.PerformClick() : Pump()
         Assert.Empty(main.MdiChildren)
+        ' With no window open, File›印刷 and (left on by a closed slip list) 検索 do nothing.
+        main.MenuItem09.PerformClick()
+        main.MenuItem21.PerformClick() : Pump()
+        main.ActiveMdiChild.Close() : Pump()
+        main.ToolButton01.PerformClick()
+        Assert.Empty(main.MdiChildren)
     End Sub
 
     <Fact>

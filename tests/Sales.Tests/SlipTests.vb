@@ -122,6 +122,8 @@ Public Class SlipTests
         main.ToolButton02.PerformClick()
         slip.Close()
         DenpyoDetailsForm.Current.Close()
+        ' A new slip with its number box emptied is open meanwhile.
+        NewSlip(main, main.MenuItemEighteen).txt_DenpyoNo.Text = ""
         editor = OpenFromList(main, 1)
         Assert.Equal("端数商店", editor.txt_TokuisakiName.Text)
         Assert.Equal(entered, {editor.Details_List1(4, 0), editor.Details_List1(7, 0)})
@@ -144,6 +146,12 @@ Public Class SlipTests
 
         main.MenuItem21.PerformClick()
         Pump()
+        ' With no row selected (the first is selected on opening), each copy does nothing.
+        DenpyoDetailsForm.Current.DetailsListView.Items(0).Selected = False
+        For Each item In {main.MenuItemTwentyFour, main.MenuItemTwentyFive, main.MenuItemTwentySix}
+            item.PerformClick()
+        Next
+        Assert.Equal(1, main.MdiChildren.OfType(Of DeliveryNoteForm)().Count())
         DenpyoDetailsForm.Current.DetailsListView.Items(0).Selected = True
         main.MenuItemTwentySix.PerformClick()
         Pump()
@@ -292,6 +300,16 @@ Public Class SlipTests
             Threading.Thread.Sleep(500)
         Next
         Assert.NotNull(printed)
+        ' In the slip list with no row selected, 印刷 shows no preview (of the slip printed before).
+        main.MenuItem21.PerformClick() : Pump()
+        DenpyoDetailsForm.Current.DetailsListView.Items(0).Selected = False
+        Dim previewed As Boolean = False
+        WhenShown(Of ReportPreviewForm)(Sub(preview)
+                                            previewed = True
+                                            preview.Close()
+                                        End Sub)
+        main.ButtonThree.PerformClick()
+        Assert.False(previewed)
     End Sub
 
     <Fact>

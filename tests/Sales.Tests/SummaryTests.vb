@@ -20,7 +20,11 @@ Public Class SummaryTests
         Dim slips = Open(Of DailySlipSalesSummaryForm)(main, main.MenuItemThirteen)
         Assert.Equal("2025/03/02|2|SumBeta||500|0|500", Rows(slips.lsv_Detail)(1))
         Assert.Contains("2025/03/01", Print(main, "SumBeta"))
-        ' 編集 (double-click) opens the invoice in the slip editor.
+        ' 編集 (double-click) opens the invoice in the slip editor, also while a new invoice with
+        ' its number box emptied is open.
+        main.MenuItemNineteen.PerformClick() : Pump()
+        CType(main.ActiveMdiChild, DeliveryNoteForm).txt_DenpyoNo.Text = ""
+        slips.Activate() : Pump()
         slips.lsv_Detail.Items(1).Selected = True
         main.ToolButton03.PerformClick() : Pump()
         Dim editor = CType(main.ActiveMdiChild, DeliveryNoteForm)
@@ -48,6 +52,10 @@ Public Class SummaryTests
         Assert.InRange(search.Height, 1, search.BorderDetails.HeaderDetails.Height + 2)
         main.ToolButton01.PerformClick()
         Assert.Equal(opened, search.Height)
+        ' 編集 opens the invoice also while a new invoice with its number box emptied is open.
+        main.MenuItemNineteen.PerformClick() : Pump()
+        CType(main.ActiveMdiChild, DeliveryNoteForm).txt_DenpyoNo.Text = ""
+        payments.Activate() : Pump()
         payments.lsv_Detail.Items(0).Selected = True
         main.ToolButton03.PerformClick() : Pump()
         Dim editor = CType(main.ActiveMdiChild, DeliveryNoteForm)
