@@ -230,4 +230,29 @@ Public Class MasterTests
         main.ToolButton05.PerformClick()
         Return PrintedText(since, marker)
     End Function
+
+    <Fact>
+    Public Sub LookupHelpers_GiveNoValueOnShortInputOrAFailedQueryAndFocusStopsOnReadOnlyForms()
+        InProgram(AddressOf LookupHelpersBody)
+    End Sub
+
+    ''' <summary>No screen calls these helpers yet: each is called as a screen would call it.</summary>
+    Public Shared Sub LookupHelpersBody()
+        Dim main = StartFresh()
+        Assert.Equal("", Utilities.DataHelpers.GetFirstColumnValue(main.DbConnection, "SELECT 住所1 FROM TM_無い表"))
+        Assert.Equal("", Utilities.DataHelpers.FormatDate("2024"))
+        Dim combo As New ComboBox
+        combo.Items.Add("大阪商店" & "1".PadLeft(50))
+        combo.Text = "大阪商店"
+        Assert.Equal(1, Utilities.DataHelpers.FindItemNumericValue(combo))
+        Dim form As New Form With {.MdiParent = main}
+        Dim first As New TextBox With {.ReadOnly = True}
+        form.Controls.AddRange({first, New TextBox With {.ReadOnly = True, .Top = 30}})
+        form.Show() : first.Focus() : Pump()
+        Try
+            Utilities.FocusHelpers.MoveFocus(form, Keys.Return)
+        Catch ex As TypeLoadException ' its last step, user32's beep setting, is not in Mono's user32
+        End Try
+        Assert.Same(first, form.ActiveControl)
+    End Sub
 End Class

@@ -224,6 +224,9 @@ Namespace Global.Utilities
             If separatorIndex = -1 Then
                 '略年月
                 '年月日表示(yyyymmdd → yyyy/mm/dd 変換)
+                If source.Length < 8 Then
+                    Return ""
+                End If
                 source = source.Substring(0, 4) & "/" & _
                             source.Substring(4, 2) & "/" & _
                             source.Substring(6, 2)
@@ -364,6 +367,10 @@ Namespace Global.Utilities
             Dim result As String = ""
             If encoding.GetByteCount(value) > byteCount Then
                 result = New String(encoding.GetChars(encoding.GetBytes(value), 0, byteCount))
+                '2バイト文字の途中で切れた時は、その文字を含めない
+                Do While Not value.StartsWith(result, StringComparison.Ordinal)
+                    result = result.Remove(result.Length - 1)
+                Loop
             Else
                 result = value
             End If
@@ -391,7 +398,7 @@ Namespace Global.Utilities
             Dim adapter As New OleDb.OleDbDataAdapter
             Dim resultSet As New DataSet
 
-            If connectionString Is Nothing Then
+            If connectionString = "" Then
                 connectionString = Sales.My.Forms.MainForm.DbConnection
             End If
 
@@ -464,6 +471,7 @@ Namespace Global.Utilities
 
                 If dataReader.HasRows = True Then
                     reader = dataReader
+                    connection = Nothing '返すリーダーが読む間、接続は閉じない
                     Return True
                 Else
                     Return False
@@ -494,7 +502,7 @@ Namespace Global.Utilities
 
             ' Input Parameter Check
             If connectionString.Length = 0 Or sql.Length = 0 Then
-                Return False
+                Return ""
             End If
 
             Try
@@ -514,7 +522,7 @@ Namespace Global.Utilities
                 End If
 
             Catch ex As Exception
-                Return False
+                Return ""
 
             Finally
                 If Not connection Is Nothing Then
@@ -704,6 +712,7 @@ Namespace Global.Utilities
             textKey = ""
 
             keyLength = combo.Text.Length - 50
+            If keyLength < 0 Then keyLength = combo.Text.Length '入力された名称だけの時は全体
             textKey = Left(combo.Text.ToString, keyLength).Trim
 
             For index = 0 To combo.Items.Count - 1

@@ -45,6 +45,7 @@ Namespace Global.Utilities
             If Not backward Then
                 flag = True
                 Dim c As Control = Focus_Pickup(form, flag)
+                Dim first As Control = c
 
                 ' 指定文字列とフォーカス項目が一致可否
                 If Not IsNothing(skipNames) Then
@@ -52,6 +53,8 @@ Namespace Global.Utilities
                     For i As Integer = 0 To skipNames.Length - 1
                         If c.Name = skipNames(i) Then
                             c = Focus_Pickup(form, flag)
+                            If c Is first Then Exit For '一周した時は抜ける
+                            i = -1 '移動先も最初から確認
                         End If
                     Next
                 End If
@@ -59,6 +62,7 @@ Namespace Global.Utilities
             Else
                 flag = False
                 Dim c As Control = Focus_Pickup(form, flag)
+                Dim first As Control = c
 
                 ' 指定文字列とフォーカス項目が一致可否
                 If Not IsNothing(skipNames) Then
@@ -66,6 +70,8 @@ Namespace Global.Utilities
                     For i As Integer = skipNames.Length - 1 To 0 Step -1
                         If c.Name = skipNames(i) Then
                             c = Focus_Pickup(form, flag)
+                            If c Is first Then Exit For '一周した時は抜ける
+                            i = skipNames.Length '移動先も最初から確認
                         End If
                     Next
                 End If
@@ -77,6 +83,7 @@ Namespace Global.Utilities
 
         Private Function Focus_Pickup(ByVal form As Form, ByVal forward As Boolean) As Control
 
+            Dim start As Control = form.ActiveControl
 18:         '        Tabキー処理
             form.SelectNextControl(form.ActiveControl, forward, True, True, True)
             Dim c As Control = form.ActiveControl
@@ -91,6 +98,13 @@ Namespace Global.Utilities
                     Return c
                 End If
             Else
+                Return c
+            End If
+
+            '一周して元のコントロールに戻った時は抜ける
+            If start Is Nothing Then
+                start = c
+            ElseIf c Is start Then
                 Return c
             End If
 
