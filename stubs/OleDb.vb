@@ -62,6 +62,13 @@ Namespace OleDb
             Return Run(Function(command) New OleDbDataReader(command))
         End Function
 
+        ''' <summary>With CloseConnection, closing the reader closes this command's connection.</summary>
+        Public Function ExecuteReader(ByVal behavior As CommandBehavior) As OleDbDataReader
+            Dim reader As OleDbDataReader = ExecuteReader()
+            If behavior = CommandBehavior.CloseConnection Then reader.Connection = Connection
+            Return reader
+        End Function
+
         ''' <summary>Runs the translated text with the ? parameters in order; a failure is traced with the SQL.</summary>
         Friend Function Run(Of T)(ByVal work As Func(Of SqliteCommand, T)) As T
             Dim sql As String = JetSql.Translate(CommandText)
@@ -93,6 +100,7 @@ Namespace OleDb
     Public Class OleDbDataReader
         Private ReadOnly _rows As New List(Of Object())
         Private _index As Integer = -1
+        Friend Connection As OleDbConnection
 
         Friend Sub New(ByVal command As SqliteCommand)
             Using reader As SqliteDataReader = command.ExecuteReader()
@@ -123,6 +131,7 @@ Namespace OleDb
 
         Public Sub Close()
             _index = _rows.Count
+            If Connection IsNot Nothing Then Connection.Close()
         End Sub
     End Class
 

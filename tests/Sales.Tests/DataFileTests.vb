@@ -109,7 +109,7 @@ Public Class DataFileTests
         main.MenuItem22.PerformClick()
         Dim list = main.MdiChildren.OfType(Of Sales.CustomerDetailsForm)().Single()
         Assert.Equal({"山田 商店", "鈴木工業"}, list.CustomerListView.Items.Cast(Of ListViewItem)().Select(Function(i) i.SubItems(1).Text))
-        Assert.Equal("愛知県" & vbCrLf & "名古屋市", DataHelpers.GetFirstColumnValue(main.DbConnection, "SELECT 住所1 FROM TM_得意先 WHERE SEQ=103"))
+        Assert.Equal("愛知県" & vbCrLf & "名古屋市", DataHelpers.GetFirstColumnValue(main.DbConnection, "SELECT 住所1 FROM TM_得意先 ORDER BY SEQ DESC"))
     End Sub
 
     <Fact>

@@ -467,11 +467,11 @@ Namespace Global.Utilities
                 connection.Open()
 
                 command.CommandText = sql
-                dataReader = command.ExecuteReader
+                dataReader = command.ExecuteReader(CommandBehavior.CloseConnection)
 
                 If dataReader.HasRows = True Then
                     reader = dataReader
-                    connection = Nothing '返すリーダーが読む間、接続は閉じない
+                    connection = Nothing '返すリーダーが読む間、接続は閉じない（リーダーを閉じると閉じる）
                     Return True
                 Else
                     Return False
