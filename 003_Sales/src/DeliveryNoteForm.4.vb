@@ -253,7 +253,7 @@ Partial Public Class DeliveryNoteForm
             deliverySeq = CInt(CLng(txt_NouhinsakiCode.Text))
         End If
 
-        ' The whole header INSERT is built before the old row is deleted. A conversion error in
+        ' The whole header INSERT is built before the old row is set aside. A conversion error in
         ' the text boxes therefore throws before anything is removed.
         sql = "INSERT INTO " & Chr(13) & Chr(10)
         sql = sql & "TT_伝票H  " & Chr(13) & Chr(10)
@@ -387,11 +387,14 @@ Partial Public Class DeliveryNoteForm
         End If
         sql = sql & ") " & Chr(13) & Chr(10)
 
-        '保存するデータが存在していれば削除する
+        '保存するデータが存在していれば退避する
+        ' With no transaction, the saved header and lines are set aside under the negative number
+        ' until the new ones are written: a failed write puts them back (RestoreSlip), a finished
+        ' save deletes them.
         checkSql = "SELECT COUNT(*) FROM TT_伝票H WHERE 伝票種=" & DenpyoKbn & " AND 伝票番号=" & CStr(slipNo)
         If (Utilities.DataHelpers.GetLongScalar(_connectionString, checkSql) > 0) Then
-            checkSql = "DELETE FROM TT_伝票H WHERE 伝票種=" & DenpyoKbn & " AND 伝票番号=" & CStr(slipNo)
-            If Utilities.DataHelpers.TryExecuteNonQuery(_connectionString, checkSql) = False Then
+            checkSql = "UPDATE TT_伝票H SET 伝票番号=? WHERE 伝票種=? AND 伝票番号=?"
+            If Utilities.DataHelpers.TryExecuteNonQuery(_connectionString, checkSql, New Object() {-slipNo, DenpyoKbn, slipNo}) = False Then
                 MessageBox.Show("前回保存データの削除に失敗しました。" & Chr(13) & Chr(10) & "ヘッダ情報", _
                                 "保存時エラー", _
                                 MessageBoxButtons.OK, _
@@ -407,6 +410,7 @@ Partial Public Class DeliveryNoteForm
                             "保存時エラー", _
                             MessageBoxButtons.OK, _
                             MessageBoxIcon.Error)
+            RestoreSlip(slipNo, "TT_伝票H")
             SaveSlip = False
             Return SaveSlip
         End If
@@ -414,15 +418,16 @@ Partial Public Class DeliveryNoteForm
 
         'データベースへの登録を行う
         '---------------------------------
-        '保存するデータが存在していれば削除する
+        '保存するデータが存在していれば退避する
         checkSql = "SELECT COUNT(*) FROM TT_伝票M WHERE 伝票種=" & DenpyoKbn & " AND 伝票番号=" & CStr(slipNo)
         If (Utilities.DataHelpers.GetLongScalar(_connectionString, checkSql) > 0) Then
-            checkSql = "DELETE FROM TT_伝票M WHERE 伝票種=" & DenpyoKbn & " AND 伝票番号=" & CStr(slipNo)
-            If Utilities.DataHelpers.TryExecuteNonQuery(_connectionString, checkSql) = False Then
+            checkSql = "UPDATE TT_伝票M SET 伝票番号=? WHERE 伝票種=? AND 伝票番号=?"
+            If Utilities.DataHelpers.TryExecuteNonQuery(_connectionString, checkSql, New Object() {-slipNo, DenpyoKbn, slipNo}) = False Then
                 MessageBox.Show("前回保存データの削除に失敗しました。" & Chr(13) & Chr(10) & "明細情報", _
                                 "保存時エラー", _
                                 MessageBoxButtons.OK, _
                                 MessageBoxIcon.Error)
+                RestoreSlip(slipNo, "TT_伝票H")
                 SaveSlip = False
                 Return SaveSlip
             End If
@@ -499,22 +504,27 @@ Partial Public Class DeliveryNoteForm
                                         "保存時エラー", _
                                         MessageBoxButtons.OK, _
                                         MessageBoxIcon.Error)
+                        RestoreSlip(slipNo, "TT_伝票H", "TT_伝票M")
                         SaveSlip = False
                         Return SaveSlip
                     End If
                 End If
             End If
         Next
+        ' The new header and lines are written: the set-aside ones go.
+        Utilities.DataHelpers.TryExecuteNonQuery(_connectionString, "DELETE FROM TT_伝票H WHERE 伝票種=? AND 伝票番号=?", New Object() {DenpyoKbn, -slipNo})
+        Utilities.DataHelpers.TryExecuteNonQuery(_connectionString, "DELETE FROM TT_伝票M WHERE 伝票種=? AND 伝票番号=?", New Object() {DenpyoKbn, -slipNo})
 
 
         '伝票番号最大値の更新
+        ' Raised only: saving a slip below the counter (an older one) leaves the counter as it is.
         Select Case DenpyoKbn
             Case 1          '見積書
-                sql = "UPDATE TM_自社 SET 開始伝票番号_見積=" & slipNo + 1 & " WHERE SEQ=1"
+                sql = "UPDATE TM_自社 SET 開始伝票番号_見積=" & slipNo + 1 & " WHERE SEQ=1 AND 開始伝票番号_見積<=" & slipNo
             Case 2          '納品書
-                sql = "UPDATE TM_自社 SET 開始伝票番号_納品=" & slipNo + 1 & " WHERE SEQ=1"
+                sql = "UPDATE TM_自社 SET 開始伝票番号_納品=" & slipNo + 1 & " WHERE SEQ=1 AND 開始伝票番号_納品<=" & slipNo
             Case 3          '請求書
-                sql = "UPDATE TM_自社 SET 開始伝票番号_請求=" & slipNo + 1 & " WHERE SEQ=1"
+                sql = "UPDATE TM_自社 SET 開始伝票番号_請求=" & slipNo + 1 & " WHERE SEQ=1 AND 開始伝票番号_請求<=" & slipNo
         End Select
         If Utilities.DataHelpers.TryExecuteNonQuery(_connectionString, sql) = False Then
             MessageBox.Show("保存に失敗しました。" & Chr(13) & Chr(10) & "伝票番号最大値設定", _
@@ -555,6 +565,17 @@ Partial Public Class DeliveryNoteForm
         SaveSlip = True
         Return SaveSlip
     End Function
+
+    ''' <summary>
+    ''' After a failed save, removes what it wrote to the given tables under this kind and number and
+    ''' puts back the rows SaveSlip set aside there under the negative number.
+    ''' </summary>
+    Private Sub RestoreSlip(ByVal slipNo As Integer, ByVal ParamArray tables() As String)
+        For Each table As String In tables
+            Utilities.DataHelpers.TryExecuteNonQuery(_connectionString, "DELETE FROM " & table & " WHERE 伝票種=? AND 伝票番号=?", New Object() {DenpyoKbn, slipNo})
+            Utilities.DataHelpers.TryExecuteNonQuery(_connectionString, "UPDATE " & table & " SET 伝票番号=? WHERE 伝票種=? AND 伝票番号=?", New Object() {slipNo, DenpyoKbn, -slipNo})
+        Next
+    End Sub
 
     ''' <summary>
     ''' An editor opened on a saved slip (SyoriKubun 2) loads it. A new one that CopyDenpyo has not

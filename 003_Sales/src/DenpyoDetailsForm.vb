@@ -699,7 +699,10 @@ Public Class DenpyoDetailsForm
         If encoding.GetByteCount(CustomerNameTextBox.Text) > 40 Then
             '全角で20文字(半角40文字)で制限
             MessageBox.Show("「得意先」で入力可能な文字数は、全角で20文字(半角40文字)以内です。", "「得意先」入力エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
-            CustomerNameTextBox.Text = New [String](encoding.GetChars(encoding.GetBytes(CustomerNameTextBox.Text), 0, 40))
+            Dim cut As String = New [String](encoding.GetChars(encoding.GetBytes(CustomerNameTextBox.Text), 0, 40))
+            ' A full-width character split by the byte limit decodes to a stray character: it is dropped.
+            If Not CustomerNameTextBox.Text.StartsWith(cut, StringComparison.Ordinal) Then cut = cut.Remove(cut.Length - 1)
+            CustomerNameTextBox.Text = cut
         End If
     End Sub
 
@@ -709,7 +712,10 @@ Public Class DenpyoDetailsForm
         If encoding.GetByteCount(TitleTextBox.Text) > 40 Then
             '全角で20文字(半角40文字)で制限
             MessageBox.Show("「件名」で入力可能な文字数は、全角で20文字(半角40文字)以内です。", "「件名」入力エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
-            TitleTextBox.Text = New [String](encoding.GetChars(encoding.GetBytes(TitleTextBox.Text), 0, 40))
+            Dim cut As String = New [String](encoding.GetChars(encoding.GetBytes(TitleTextBox.Text), 0, 40))
+            ' A full-width character split by the byte limit decodes to a stray character: it is dropped.
+            If Not TitleTextBox.Text.StartsWith(cut, StringComparison.Ordinal) Then cut = cut.Remove(cut.Length - 1)
+            TitleTextBox.Text = cut
         End If
     End Sub
 
@@ -720,7 +726,10 @@ Public Class DenpyoDetailsForm
         If encoding.GetByteCount(BikouTextBox.Text) > 80 Then
             '全角で40文字(半角80文字)で制限
             MessageBox.Show("「備考」で入力可能な文字数は、各行全角で40文字(半角80文字)以内です。", "「備考」入力エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
-            BikouTextBox.Text = New [String](encoding.GetChars(encoding.GetBytes(BikouTextBox.Text), 0, 80))
+            Dim cut As String = New [String](encoding.GetChars(encoding.GetBytes(BikouTextBox.Text), 0, 80))
+            ' A full-width character split by the byte limit decodes to a stray character: it is dropped.
+            If Not BikouTextBox.Text.StartsWith(cut, StringComparison.Ordinal) Then cut = cut.Remove(cut.Length - 1)
+            BikouTextBox.Text = cut
         End If
     End Sub
 
@@ -795,7 +804,7 @@ Public Class DenpyoDetailsForm
         ' fills.
         For i = 0 To stTokuisaki.Rows.Count - 1
             Dim SEQ As String = Format(CLng(stTokuisaki.Rows(i)("SEQ")), "000000")
-            Dim TokuisakiNm As String = CStr(stTokuisaki.Rows(i)("得意先名"))
+            Dim TokuisakiNm As String = stTokuisaki.Rows(i)("得意先名").ToString
 
             stlvItem = New ListViewItem(TokuisakiNm.Trim) '条件一致した得意先名のセット
             stlvItem.Tag = SEQ '得意先コード
@@ -881,15 +890,15 @@ Public Class DenpyoDetailsForm
         frmCustomer.LoadCustomers()
         frmCustomer.SizeGripStyle = SizeGripStyle.Hide
         frmCustomer.SelectButton.Visible = True
-        ' Cleared before the dialog opens. After the dialog closes, the value is copied into the
-        ' code box as it stands.
+        ' Cleared before the dialog opens. The picker closes without a dialog result, so a code
+        ' still empty afterwards means it was cancelled, and the code box is left as it is.
         SelectedCustomerCode = ""
         frmCustomer.ShowDialog()
         frmCustomer.Dispose()
 
         Dim intTag As Integer
         Dim intResult As Integer
-        If intResult = 2 Then
+        If SelectedCustomerCode = "" Then
         Else
             intTag = CInt(CDbl(Me.ActiveControl.Tag))
             CustomerCodeTextBox.Text = SelectedCustomerCode
@@ -1248,7 +1257,7 @@ Public Class DenpyoDetailsForm
             stlvItem.SubItems.Add(stDetails.Rows(i).Item("得意先名_WK"))   '得意先名2列目
             stlvItem.SubItems.Add(stDetails.Rows(i).Item("件名_WK"))   '件名3列目
 
-            stlvItem.SubItems.Add(Space(intKingakuLength - Format(stDetails.Rows(i).Item("合計金額_WK"), "#,##0").Length) & Format(stDetails.Rows(i).Item("合計金額_WK"), "#,##0"))       '合計金額4列目
+            stlvItem.SubItems.Add(Space(Math.Max(0, intKingakuLength - Format(stDetails.Rows(i).Item("合計金額_WK"), "#,##0").Length)) & Format(stDetails.Rows(i).Item("合計金額_WK"), "#,##0"))       '合計金額4列目
             stlvItem.SubItems.Add(strDensyuNam)   '伝票名5列目
             ' Format "0" leaves out thousands separators, so the text converts back with CInt when
             ' a row is selected or opened.
@@ -1269,7 +1278,7 @@ Public Class DenpyoDetailsForm
         MainForm.Instance.ProgressBar.Maximum = 100
         MainForm.Instance.StatusLabel01.Text = ""
 
-        If stDetails.Rows.Count > 0 Then
+        If Me.DetailsListView.Items.Count > 0 Then
             MainForm.Instance.DropDownButton03.Enabled = True
             MainForm.Instance.ToolButton03.Enabled = True
             MainForm.Instance.ToolButton04.Enabled = True
@@ -1457,7 +1466,7 @@ Public Class DenpyoDetailsForm
 
                 DataHelpers.TryExecuteNonQuery(strDbNm, strSQL)
 
-                ALLGridView()
+                ALLGridView(strWhere)
                 LoadSlips()
             End If
 
@@ -1595,6 +1604,8 @@ Public Class DenpyoDetailsForm
 
         e.DrawBackground()
         e.Graphics.DrawString(txtContent, fnt, Brushes.RoyalBlue, e.Bounds.Left + rectLeft, rectTop)
+        fnt.Dispose()
+        strFormatFlags.Dispose()
 
     End Sub
 

@@ -105,6 +105,8 @@ Public Class SlipTests
         Assert.Equal(2, editor.SyoriKubun)
         Assert.Equal({1360L, 1444L, 136L, 1580L}, {editor.Details_List1.KazeiKingaku, editor.Details_List1.SyoukeiKingaku, editor.Details_List1.Zeigaku, editor.Details_List1.TotalKingaku})
         Assert.Equal("非課税", editor.Details_List1(8, 2))
+        ' The start number set to 10: saving the older slip 1 leaves it there.
+        Utilities.DataHelpers.TryExecuteNonQuery(main.DbConnection, "UPDATE TM_自社 SET 開始伝票番号_納品=? WHERE SEQ=?", New Object() {10, 1})
         editor.Details_List1(4, 0) = "4" : editor.Details_List1(7, 0) = "480"
         main.ToolButton02.PerformClick()
         Assert.Equal(1712D, CDec(Query(main, "SELECT 合計金額 FROM TT_伝票H WHERE 伝票種=? AND 伝票番号=?", 2, 1).Rows(0)(0)))
@@ -113,6 +115,7 @@ Public Class SlipTests
 
         ' A new slip's quantity shows with TM_自社's decimal places (none), as it is saved and reopened.
         slip = NewSlip(main, main.MenuItemEighteen)
+        Assert.Equal("10", slip.txt_DenpyoNo.Text)
         slip.txt_TokuisakiName.Text = "端数商店"
         slip.Details_List1(3, 0) = "鉛筆" : slip.Details_List1(6, 0) = "100"
         slip.Details_List1.SetCurrentCell(4, 0)
@@ -125,6 +128,13 @@ Public Class SlipTests
         editor = OpenFromList(main, 1)
         Assert.Equal("端数商店", editor.txt_TokuisakiName.Text)
         Assert.Equal(entered, {editor.Details_List1(4, 0), editor.Details_List1(7, 0)})
+
+        ' Saved again while the lines cannot be written (a trigger stands in for the failing file): the saved slip stays.
+        Utilities.DataHelpers.TryExecuteNonQuery(main.DbConnection, "CREATE TRIGGER failing BEFORE INSERT ON TT_伝票M BEGIN SELECT RAISE(ABORT, 'full'); END")
+        editor.Details_List1(3, 0) = "万年筆"
+        main.ToolButton02.PerformClick()
+        Assert.Contains(Messages, Function(m) m.Contains("行番号:0"))
+        Assert.Equal({"鉛筆"}, Query(main, "SELECT 品名 FROM TT_伝票M WHERE 伝票種=? AND 伝票番号=?", 2, 10).Rows.Cast(Of DataRow).Select(Function(r) r(0)))
     End Sub
 
     <Fact>
@@ -199,9 +209,13 @@ Public Class SlipTests
             If slip.txt_DenpyoNo.Text = "3" Then slip.txt_TokuisakiCode.Text = "000001"
             main.ToolButton02.PerformClick()
         Next
+        ' A customer with no name, and a slip of it, list too.
+        Utilities.DataHelpers.TryExecuteNonQuery(main.DbConnection, "INSERT INTO TM_得意先 (SEQ, 得意先名) VALUES (?, NULL)", New Object() {9})
+        Utilities.DataHelpers.TryExecuteNonQuery(main.DbConnection, "INSERT INTO TT_伝票H (伝票種, 伝票番号, 日付, 得意先コード) VALUES (?, ?, ?, ?)", New Object() {1, 1, #1/5/2020#, 9})
         main.MenuItem21.PerformClick()
         Pump()
         Dim list = DenpyoDetailsForm.Current
+        Assert.Equal(4, list.CustomerListView.Items.Count)
         list.DateFromPicker.Value = #2/1/2021#
         list.DateToPicker.Value = #2/28/2021#
         list.CustomerCodeTextBox.Text = "000001"
