@@ -520,13 +520,13 @@ Partial Public Class DeliveryNoteForm
         ' Raised only: saving a slip below the counter (an older one) leaves the counter as it is.
         Select Case DenpyoKbn
             Case 1          '見積書
-                sql = "UPDATE TM_自社 SET 開始伝票番号_見積=" & slipNo + 1 & " WHERE SEQ=1 AND 開始伝票番号_見積<=" & slipNo
+                sql = "UPDATE TM_自社 SET 開始伝票番号_見積=" & slipNo + 1 & " WHERE SEQ=1 AND 開始伝票番号_見積<=?"
             Case 2          '納品書
-                sql = "UPDATE TM_自社 SET 開始伝票番号_納品=" & slipNo + 1 & " WHERE SEQ=1 AND 開始伝票番号_納品<=" & slipNo
+                sql = "UPDATE TM_自社 SET 開始伝票番号_納品=" & slipNo + 1 & " WHERE SEQ=1 AND 開始伝票番号_納品<=?"
             Case 3          '請求書
-                sql = "UPDATE TM_自社 SET 開始伝票番号_請求=" & slipNo + 1 & " WHERE SEQ=1 AND 開始伝票番号_請求<=" & slipNo
+                sql = "UPDATE TM_自社 SET 開始伝票番号_請求=" & slipNo + 1 & " WHERE SEQ=1 AND 開始伝票番号_請求<=?"
         End Select
-        If Utilities.DataHelpers.TryExecuteNonQuery(_connectionString, sql) = False Then
+        If Utilities.DataHelpers.TryExecuteNonQuery(_connectionString, sql, New Object() {slipNo}) = False Then
             MessageBox.Show("保存に失敗しました。" & Chr(13) & Chr(10) & "伝票番号最大値設定", _
                             "保存時エラー", _
                             MessageBoxButtons.OK, _
