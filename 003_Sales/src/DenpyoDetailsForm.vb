@@ -699,10 +699,8 @@ Public Class DenpyoDetailsForm
         If encoding.GetByteCount(CustomerNameTextBox.Text) > 40 Then
             '全角で20文字(半角40文字)で制限
             MessageBox.Show("「得意先」で入力可能な文字数は、全角で20文字(半角40文字)以内です。", "「得意先」入力エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
-            Dim cut As String = New [String](encoding.GetChars(encoding.GetBytes(CustomerNameTextBox.Text), 0, 40))
-            ' A full-width character split by the byte limit decodes to a stray character: it is dropped.
-            If Not CustomerNameTextBox.Text.StartsWith(cut, StringComparison.Ordinal) Then cut = cut.Remove(cut.Length - 1)
-            CustomerNameTextBox.Text = cut
+            ' A full-width character split by the byte limit is dropped whole.
+            CustomerNameTextBox.Text = DataHelpers.TruncateToByteCount(CustomerNameTextBox.Text, 40)
         End If
     End Sub
 
@@ -712,10 +710,8 @@ Public Class DenpyoDetailsForm
         If encoding.GetByteCount(TitleTextBox.Text) > 40 Then
             '全角で20文字(半角40文字)で制限
             MessageBox.Show("「件名」で入力可能な文字数は、全角で20文字(半角40文字)以内です。", "「件名」入力エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
-            Dim cut As String = New [String](encoding.GetChars(encoding.GetBytes(TitleTextBox.Text), 0, 40))
-            ' A full-width character split by the byte limit decodes to a stray character: it is dropped.
-            If Not TitleTextBox.Text.StartsWith(cut, StringComparison.Ordinal) Then cut = cut.Remove(cut.Length - 1)
-            TitleTextBox.Text = cut
+            ' A full-width character split by the byte limit is dropped whole.
+            TitleTextBox.Text = DataHelpers.TruncateToByteCount(TitleTextBox.Text, 40)
         End If
     End Sub
 
@@ -726,10 +722,8 @@ Public Class DenpyoDetailsForm
         If encoding.GetByteCount(BikouTextBox.Text) > 80 Then
             '全角で40文字(半角80文字)で制限
             MessageBox.Show("「備考」で入力可能な文字数は、各行全角で40文字(半角80文字)以内です。", "「備考」入力エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
-            Dim cut As String = New [String](encoding.GetChars(encoding.GetBytes(BikouTextBox.Text), 0, 80))
-            ' A full-width character split by the byte limit decodes to a stray character: it is dropped.
-            If Not BikouTextBox.Text.StartsWith(cut, StringComparison.Ordinal) Then cut = cut.Remove(cut.Length - 1)
-            BikouTextBox.Text = cut
+            ' A full-width character split by the byte limit is dropped whole.
+            BikouTextBox.Text = DataHelpers.TruncateToByteCount(BikouTextBox.Text, 80)
         End If
     End Sub
 
