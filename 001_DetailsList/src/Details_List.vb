@@ -1882,27 +1882,27 @@ Public Class Details_List
     ''' 987 and the total is 16,332.
     ''' </summary>
     Public Sub GetTotalKingaku()
-        Dim TotalKingaku As Long = 0
+        Dim KazeiKingaku As Long = 0
         Dim SyoukeiKingaku As Long = 0
-        Dim ZeiKingaku As Long = 0
-        Dim Zeigaku As Integer = CLng(_Zeiritu)
+        Dim ZeinukiKingaku As Long = 0
+        Dim Zeiritu As Integer = CLng(_Zeiritu)
         Dim Zei_Real As Double = 0
         Dim Zei As Integer = 0
         Select Case _ListType
             Case 0
-                For GotSubLoop = 0 To MaxRowsCount - 1
-                    If IsNumeric(txt_Kingaku_List(GotSubLoop).Text) Then
-                        If cmb_Zeikubun_List(GotSubLoop).Text = "外税" Then
-                            TotalKingaku += CLng(txt_Kingaku_List(GotSubLoop).Text)
+                For RowCount = 0 To MaxRowsCount - 1
+                    If IsNumeric(txt_Kingaku_List(RowCount).Text) Then
+                        If cmb_Zeikubun_List(RowCount).Text = "外税" Then
+                            KazeiKingaku += CLng(txt_Kingaku_List(RowCount).Text)
                         End If
-                        SyoukeiKingaku += CLng(txt_Kingaku_List(GotSubLoop).Text)
+                        SyoukeiKingaku += CLng(txt_Kingaku_List(RowCount).Text)
                     End If
                 Next
                 ' Tax is 0 when ConsumptionTax is False, when the rate is 0, or when cmb_HowToCalc
                 ' has no selection (-1), because no Case below then matches.
                 If _ConsumptionTax Then
-                    If Zeigaku > 0 Then
-                        Zei_Real = CDbl(TotalKingaku) * (Zeigaku / 100)
+                    If Zeiritu > 0 Then
+                        Zei_Real = CDbl(KazeiKingaku) * (Zeiritu / 100)
                         ' The index follows the items added in CreateFooter: 0 floor, 1 ceiling, 2
                         ' half away from zero. For 987.6 these give 987, 988 and 988. Floor and
                         ' Ceiling go toward minus and plus infinity, so a negative base of -1,234
@@ -1922,22 +1922,22 @@ Public Class Details_List
                     Zei_Real = 0
                     Zei = 0
                 End If
-                ' ZeiKingaku keeps the pre-tax subtotal for txt_Syoukei. After the next line,
+                ' ZeinukiKingaku keeps the pre-tax subtotal for txt_Syoukei. After the next line,
                 ' SyoukeiKingaku holds the subtotal plus tax and becomes the grand total.
-                ZeiKingaku = SyoukeiKingaku
+                ZeinukiKingaku = SyoukeiKingaku
                 SyoukeiKingaku += Zei
-                txt_Syoukei.Text = Format(ZeiKingaku, "#,##0")
+                txt_Syoukei.Text = Format(ZeinukiKingaku, "#,##0")
                 txt_Zei.Text = Format(Zei, "#,##0")
                 txt_Total_Kingaku.Text = Format(SyoukeiKingaku, "#,##0")
-                txt_KazeiKingaku.Text = Format(TotalKingaku, "#,##0")
+                txt_KazeiKingaku.Text = Format(KazeiKingaku, "#,##0")
             ' ListType 1 applies no tax. The total is the row sum plus the discount text, which
             ' txt_Discount_Validating keeps at zero or below. Example: 12,000 + 3,000 + (-500) =
             ' 14,500. The KazeiKingaku, Syoukei and Zei labels are not updated here and keep the
             ' "0" that CreateFooter wrote.
             Case 1
-                For GotSubLoop = 0 To MaxRowsCount - 1
-                    If IsNumeric(txt_Kingaku_List(GotSubLoop).Text) Then
-                        SyoukeiKingaku += CLng(txt_Kingaku_List(GotSubLoop).Text)
+                For RowCount = 0 To MaxRowsCount - 1
+                    If IsNumeric(txt_Kingaku_List(RowCount).Text) Then
+                        SyoukeiKingaku += CLng(txt_Kingaku_List(RowCount).Text)
                     End If
                 Next
 
