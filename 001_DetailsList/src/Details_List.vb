@@ -114,9 +114,9 @@ Public Class Details_List
     Public ReadOnly Property ColumnTotalWidth() As Integer
         Get
             Dim ReturnWidth As Integer = 0
-            For LinkNo = 0 To MaxColumnsCount - 1
-                If ColumnsHeaderItems(LinkNo).Visible Then
-                    ReturnWidth = ColumnsHeaderItems(LinkNo).Left + ColumnsHeaderItems(LinkNo).Width
+            For ColumnIndex = 0 To MaxColumnsCount - 1
+                If ColumnsHeaderItems(ColumnIndex).Visible Then
+                    ReturnWidth = ColumnsHeaderItems(ColumnIndex).Left + ColumnsHeaderItems(ColumnIndex).Width
                 End If
             Next
             Return ReturnWidth
@@ -128,8 +128,8 @@ Public Class Details_List
         End Get
         Set(ByVal value As System.Drawing.Color)
             lbl_RowNoForeColor = value
-            For LinkNo = 0 To MaxRowsCount - 1
-                lbl_No_List(LinkNo).ForeColor = value
+            For RowIndex = 0 To MaxRowsCount - 1
+                lbl_No_List(RowIndex).ForeColor = value
             Next
         End Set
     End Property
@@ -427,7 +427,7 @@ Public Class Details_List
     ''' カラムヘッダーの表示
     ''' </summary>
     Private Sub CreateColumnHeader()
-        Dim PreviouslyTop As Integer = 0
+        Dim NextLeft As Integer = 0
 
         pnl_Details_Header.Height = 24
         For Each OldItem As Control In pnl_Details_Header.Controls.Cast(Of Control).ToArray() : OldItem.Dispose() : Next
@@ -516,8 +516,8 @@ Public Class Details_List
         ' the grid lines and the footer all read these positions by fixed slot number.
         For NewColumn = 0 To MaxColumnsCount - 1
             If ColumnsHeaderItems(NewColumn).Visible Then
-                ColumnsHeaderItems(NewColumn).Left = PreviouslyTop
-                PreviouslyTop = ColumnsHeaderItems(NewColumn).Left + ColumnsHeaderItems(NewColumn).Width
+                ColumnsHeaderItems(NewColumn).Left = NextLeft
+                NextLeft = ColumnsHeaderItems(NewColumn).Left + ColumnsHeaderItems(NewColumn).Width
             End If
         Next
     End Sub
@@ -766,7 +766,7 @@ Public Class Details_List
                 AddHandler cmb_Zeikubun_List(NewRow).LostFocus, AddressOf Detail_Control_LostFocus
                 ' Because the handler is attached only after SelectedIndex is set, building the
                 ' rows does not run GetTotalKingaku once per row.
-                AddHandler cmb_Zeikubun_List(NewRow).SelectedIndexChanged, AddressOf txt_Zeikubun_List_SelectedIndexChanged
+                AddHandler cmb_Zeikubun_List(NewRow).SelectedIndexChanged, AddressOf cmb_Zeikubun_List_SelectedIndexChanged
                 '------------------------------------------------------------------------------税区分
             Else
                 '------------------------------------------------------------------------------税区分
@@ -1196,7 +1196,7 @@ Public Class Details_List
             End If
         End If
     End Sub
-    Private Sub txt_Zeikubun_List_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmb_Zeikubun_List_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
         GetTotalKingaku()
     End Sub
     ''' <summary>
@@ -1842,9 +1842,9 @@ Public Class Details_List
         Dim GotStrY As Integer = (DirectCast(sender, Label).Height - DirectCast(sender, Label).PreferredHeight) / 2 + 2
         e.Graphics.DrawString(DirectCast(sender, Label).Text, DirectCast(sender, Label).Font, Brushes.RoyalBlue, GotStrX, GotStrY)
 
-        Dim pen2 = New Pen(Color.Silver, 3)
-        e.Graphics.DrawLine(pen2, DirectCast(sender, Label).Width, GotStrY, DirectCast(sender, Label).Width, GotStrY + DirectCast(sender, Label).Height)
-        br.Dispose() : pen2.Dispose()
+        Dim pen = New Pen(Color.Silver, 3)
+        e.Graphics.DrawLine(pen, DirectCast(sender, Label).Width, GotStrY, DirectCast(sender, Label).Width, GotStrY + DirectCast(sender, Label).Height)
+        br.Dispose() : pen.Dispose()
     End Sub
     Private Sub lbl_Footer_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles lbl_Discount.Paint, lbl_HowToCalc.Paint, lbl_KazeiKingaku.Paint, lbl_Total_Kingaku_Etc.Paint, lbl_Syoukei.Paint, lbl_Zei.Paint, lbl_Zeiritu.Paint
         Const dir As LinearGradientMode = Drawing2D.LinearGradientMode.Vertical
@@ -1855,9 +1855,9 @@ Public Class Details_List
         Dim GotStrY As Integer = (DirectCast(sender, Label).Height - DirectCast(sender, Label).PreferredHeight) / 2 + 2
         e.Graphics.DrawString(DirectCast(sender, Label).Text, DirectCast(sender, Label).Font, Brushes.RoyalBlue, GotStrX, GotStrY)
 
-        Dim pen2 = New Pen(Color.Silver, 3)
-        e.Graphics.DrawLine(pen2, DirectCast(sender, Label).Width, GotStrY, DirectCast(sender, Label).Width, GotStrY + DirectCast(sender, Label).Height)
-        br.Dispose() : pen2.Dispose()
+        Dim pen = New Pen(Color.Silver, 3)
+        e.Graphics.DrawLine(pen, DirectCast(sender, Label).Width, GotStrY, DirectCast(sender, Label).Width, GotStrY + DirectCast(sender, Label).Height)
+        br.Dispose() : pen.Dispose()
     End Sub
     ''' <summary>
     ''' Draws a grid line one pixel left of each visible column's Left, over the full row height.
