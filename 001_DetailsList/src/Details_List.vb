@@ -26,7 +26,6 @@ Public Class Details_List
 #Region "Component row and column definitely"
     Protected Overrides Sub InitLayout()
         MyBase.InitLayout()
-        Dim parentControl As System.Windows.Forms.Control = Me.Parent
     End Sub
     ''' <summary>
     ''' Header slots are 0 to 10: slot 0 is the row number and slot 10 is the line-operation icon.
@@ -1794,10 +1793,6 @@ Public Class Details_List
     ''' Non-numeric input becomes "0". MaxLength 7 limits what can be typed.
     ''' </summary>
     Private Sub txt_Discount_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txt_Discount.Validating
-        Dim GotSubLoop As Integer
-        Dim ItemBox As TextBox = CType(sender, TextBox)
-        GotSubLoop = ItemBox.Tag
-
         If IsNumeric(txt_Discount.Text) Then
             If CDbl(txt_Discount.Text) > 0 Then txt_Discount.Text = CDbl(txt_Discount.Text) * -1
             txt_Discount.Text = Format(CDbl(txt_Discount.Text), "#,##0")
