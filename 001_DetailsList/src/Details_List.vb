@@ -604,7 +604,7 @@ Public Class Details_List
             lbl_No_List(NewRow).Tag = NewRow
             ' Shows a 1-based number: index 0 shows 1 and index 49 shows 50. The label stays with
             ' its panel, so inserting or deleting never renumbers it.
-            lbl_No_List(NewRow).Text = NewRow + (1).ToString
+            lbl_No_List(NewRow).Text = (NewRow + 1).ToString
             lbl_No_List(NewRow).Size = New System.Drawing.Size(ColumnsHeaderItems(0).Width - 5, 20)
             lbl_No_List(NewRow).Location = New System.Drawing.Point(ColumnsHeaderItems(0).Left, 2)
             '------------------------------------------------------------------------------行番号
