@@ -3,7 +3,7 @@ Imports System.Drawing.Design
 Imports System.Reflection
 Imports System.Windows.Forms.Design
 
-''' <summary>Jobs B1-B4: the titled container hosted on a form, set up as the slip list's search panel.</summary>
+''' <summary>The titled container hosted on a form, set up as the slip list's search panel.</summary>
 Public Class BorderContainerTests
     Private Shared Function Hosted() As BorderContainer.BorderContainer
         Dim host As New Form With {.Size = New Size(500, 300)}

@@ -3,7 +3,7 @@ Imports System.Reflection
 Imports Utilities
 
 ''' <summary>
-''' Jobs S21-S23: text import of customers and items; new, connect and drop data file;
+''' Text import of customers and items; new, connect and drop data file;
 ''' the DB utility. Then the rules they rest on: the import checks, the restart on a switched file.
 ''' </summary>
 Public Class DataFileTests

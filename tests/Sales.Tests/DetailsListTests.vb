@@ -1,4 +1,4 @@
-''' <summary>Jobs L1-L3: the detail-line control hosted on a form, as the slip editor hosts it.</summary>
+''' <summary>The detail-line control hosted on a form, as the slip editor hosts it.</summary>
 Public Class DetailsListTests
     Private Shared Function Hosted(listType As Integer) As Details_List.Details_List
         Dim host As New Form()

@@ -1,5 +1,5 @@
 ''' <summary>
-''' The main window's own jobs (S24 windows, S25 clipboard, S26 help menu, S27 exit) and the menu
+''' The main window's own work (windows, clipboard, help menu, exit) and the menu
 ''' window: its summary footer and its buttons, each reaching what the matching menu item opens.
 ''' </summary>
 Public Class MainWindowTests

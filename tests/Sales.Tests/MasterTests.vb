@@ -1,6 +1,6 @@
 Imports Sales
 
-''' <summary>Jobs S11-S15, S20 and the customer picker of S16: customers, items, set items and company info.</summary>
+''' <summary>Customers, items, set items, company info and the customer picker.</summary>
 Public Class MasterTests
     <Fact>
     Public Sub CustomerList_FiltersPrintsOpensAndDeletes()

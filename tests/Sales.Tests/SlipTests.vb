@@ -1,7 +1,7 @@
 Imports Sales
 
 ''' <summary>
-''' Jobs S3-S10 and S16: slips made, saved, listed, copied, edited, printed and deleted through the
+''' Slips made, saved, listed, copied, edited, printed and deleted through the
 ''' running program's menus and toolbar, and the rules they rest on (numbering, totals and tax, the
 ''' save checks, deleting a customer's slips).
 ''' </summary>

@@ -1,4 +1,4 @@
-''' <summary>Jobs S1 and S2: the program's start on a new PC and the window position it keeps.</summary>
+''' <summary>The program's start on a new PC and the window position it keeps.</summary>
 Public Class StartupTests
     <Fact>
     Public Sub StartUp_FreshFolderMakesDataFileRegistersThisPcAndShowsTheMenuWindow()

@@ -1,6 +1,6 @@
 Imports Sales
 
-''' <summary>Jobs S17-S19: the sales summaries, the payment list and the receivable balance over saved slips.</summary>
+''' <summary>The sales summaries, the payment list and the receivable balance over saved slips.</summary>
 Public Class SummaryTests
     <Fact>
     Public Sub Summaries_ShowAndPrintTheInvoiceTotalsOfTheRange()
