@@ -167,8 +167,7 @@ Namespace CButtonLib
 
             Dim content As Rectangle = Rectangle.FromLTRB(TextMargin.Left, TextMargin.Top, Width - TextMargin.Right, Height - TextMargin.Bottom)
             If SideImage IsNot Nothing Then
-                Dim sideRect As Rectangle = Align(SideImageSize, content, SideImageAlign)
-                g.DrawImage(SideImage, sideRect)
+                g.DrawImage(SideImage, Align(SideImageSize, content, SideImageAlign))
             End If
             If Image IsNot Nothing Then
                 Dim imageRect As Rectangle = Align(ImageSize, content, ImageAlign)
