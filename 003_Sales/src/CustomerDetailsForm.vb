@@ -192,21 +192,21 @@ Public Class CustomerDetailsForm
     ''' </summary>
     Friend Shared Sub SetListToolState(ByVal active As Boolean)
         With MainForm.Instance
-            .ToolButton01.Enabled = active
+            .Tool_Search.Enabled = active
             .MenuItemFifteen.Enabled = active
-            .ToolButton03.Enabled = active
+            .Tool_Edit.Enabled = active
             .MenuItemTwentySeven.Enabled = active
-            .ToolButton04.Enabled = active
+            .Tool_Delete.Enabled = active
             .MenuItemSixteen.Enabled = active
-            .ToolButton05.Visible = True
-            .ToolButton05.Enabled = active
-            .MenuItem09.Enabled = active
+            .Tool_Print_Etc.Visible = True
+            .Tool_Print_Etc.Enabled = active
+            .FileMenu_Print.Enabled = active
             .ButtonThree.Visible = False
-            .ToolButton02.Enabled = False
-            .MenuItem14.Enabled = False
-            .DropDownButton03.Enabled = False
+            .Tool_Save.Enabled = False
+            .FileMenu_Save.Enabled = False
+            .Tool_Copy.Enabled = False
             .MenuItemTwentyThree.Enabled = False
-            .DropDownButton04.Enabled = False
+            .Tool_Grid.Enabled = False
             .MenuItemSix.Enabled = False
         End With
     End Sub

@@ -91,7 +91,7 @@ Public Class DailySlipSalesSummaryForm
     ''' Opens the invoice through the main window's 編集 (OpenSelectedSlip).
     ''' </summary>
     Private Sub lsv_Detail_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles lsv_Detail.DoubleClick
-        MainForm.Instance.ToolButton03.PerformClick()
+        MainForm.Instance.Tool_Edit.PerformClick()
     End Sub
 
 End Class

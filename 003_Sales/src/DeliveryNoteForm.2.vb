@@ -155,17 +155,17 @@ Partial Public Class DeliveryNoteForm
                 _addedDate = TThTB.Rows(0)("追加日")
                 _addedPcName = txt_AddNewPC.Text
 
-                MainForm.Instance.StatusLabel03.Text = "作成日:" & txt_AddNewDate.Text & " "
+                MainForm.Instance.ToolStripStatusLabel_R1.Text = "作成日:" & txt_AddNewDate.Text & " "
                 Select Case (txt_AddNewPC.Text.Trim <> "")
                     Case True
-                        MainForm.Instance.StatusLabel03.Text = MainForm.Instance.StatusLabel03.Text & "(" & txt_AddNewPC.Text.Trim & ") "
+                        MainForm.Instance.ToolStripStatusLabel_R1.Text = MainForm.Instance.ToolStripStatusLabel_R1.Text & "(" & txt_AddNewPC.Text.Trim & ") "
                 End Select
 
             ' With no created date, both status labels are cleared. The updated-date block below
-            ' then refills StatusLabel02 if an updated date exists.
+            ' then refills ToolStripStatusLabel_R2 if an updated date exists.
             Case Else
-                MainForm.Instance.StatusLabel03.Text = ""
-                MainForm.Instance.StatusLabel02.Text = ""
+                MainForm.Instance.ToolStripStatusLabel_R1.Text = ""
+                MainForm.Instance.ToolStripStatusLabel_R2.Text = ""
         End Select
         ' 更新日　PC名
         Select Case Not IsDBNull(TThTB.Rows(0)("更新日"))
@@ -179,13 +179,13 @@ Partial Public Class DeliveryNoteForm
                 ' earlier values stay.
                 _deliveryDate = TThTB.Rows(0)("更新日")
                 _expiryText = txt_UpdatePC.Text
-                MainForm.Instance.StatusLabel02.Text = "更新日:" & txt_UpdateDate.Text & " "
+                MainForm.Instance.ToolStripStatusLabel_R2.Text = "更新日:" & txt_UpdateDate.Text & " "
                 Select Case (txt_UpdatePC.Text.Trim <> "")
                     Case True
-                        MainForm.Instance.StatusLabel02.Text = MainForm.Instance.StatusLabel02.Text & "(" & txt_UpdatePC.Text.Trim & ") "
+                        MainForm.Instance.ToolStripStatusLabel_R2.Text = MainForm.Instance.ToolStripStatusLabel_R2.Text & "(" & txt_UpdatePC.Text.Trim & ") "
                 End Select
             Case Else
-                MainForm.Instance.StatusLabel02.Text = ""
+                MainForm.Instance.ToolStripStatusLabel_R2.Text = ""
         End Select
 
         'テンポラリーテーブルからデータを取得

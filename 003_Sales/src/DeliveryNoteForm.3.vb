@@ -114,9 +114,9 @@ Partial Public Class DeliveryNoteForm
         Details_List1.SuryoFormat = _quantityFormat
 
         '全項目Clear
-        MainForm.Instance.StatusLabel01.Text = ""
-        MainForm.Instance.StatusLabel03.Text = ""
-        MainForm.Instance.StatusLabel02.Text = ""
+        MainForm.Instance.ToolStripStatusLabel_L1.Text = ""
+        MainForm.Instance.ToolStripStatusLabel_R1.Text = ""
+        MainForm.Instance.ToolStripStatusLabel_R2.Text = ""
 
         '明細部を最終明細番号までループする
         For rowIndex = 0 To detailTable.Rows.Count - 1

@@ -556,10 +556,10 @@ Partial Public Class DeliveryNoteForm
             ' update PC name that the activation handler shows in the status bar.
             _deliveryDate = updateTime
             _expiryText = txt_UpdatePC.Text
-            MainForm.Instance.StatusLabel02.Text = "更新日:" & txt_UpdateDate.Text & " "
-            If txt_UpdatePC.Text.Trim <> "" Then MainForm.Instance.StatusLabel02.Text = MainForm.Instance.StatusLabel02.Text & "(" & txt_UpdatePC.Text.Trim & ") "
+            MainForm.Instance.ToolStripStatusLabel_R2.Text = "更新日:" & txt_UpdateDate.Text & " "
+            If txt_UpdatePC.Text.Trim <> "" Then MainForm.Instance.ToolStripStatusLabel_R2.Text = MainForm.Instance.ToolStripStatusLabel_R2.Text & "(" & txt_UpdatePC.Text.Trim & ") "
         Else
-            MainForm.Instance.StatusLabel02.Text = ""
+            MainForm.Instance.ToolStripStatusLabel_R2.Text = ""
         End If
         OnSlipActivated(Me, EventArgs.Empty)
         SaveSlip = True
@@ -633,7 +633,7 @@ Partial Public Class DeliveryNoteForm
 
     ''' <summary>
     ''' Puts focus back where deactivation recorded it, then sets the main window's buttons and
-    ''' status bar for this slip. ToolButton01 is enabled only when grid column 2 was current.
+    ''' status bar for this slip. Tool_Search is enabled only when grid column 2 was current.
     ''' </summary>
     Private Sub OnSlipActivated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated '表示
         _defaultInstance = Me
@@ -642,62 +642,62 @@ Partial Public Class DeliveryNoteForm
                 Details_List1.Focus()
                 Details_List1.SetCurrentCell(_amountOutCode, _focusedRow)
                 If _amountOutCode = 2 Then
-                    MainForm.Instance.ToolButton01.Enabled = True
+                    MainForm.Instance.Tool_Search.Enabled = True
                 Else
-                    MainForm.Instance.ToolButton01.Enabled = False
+                    MainForm.Instance.Tool_Search.Enabled = False
                 End If
             End If
         End If
 
-        MainForm.Instance.DropDownButton01.Enabled = True
-        MainForm.Instance.ToolButton02.Enabled = True
-        MainForm.Instance.MenuItem14.Enabled = True
-        MainForm.Instance.DropDownButton02.Visible = True
-        MainForm.Instance.DropDownButton02.Enabled = True
+        MainForm.Instance.Tool_View.Enabled = True
+        MainForm.Instance.Tool_Save.Enabled = True
+        MainForm.Instance.FileMenu_Save.Enabled = True
+        MainForm.Instance.Tool_New.Visible = True
+        MainForm.Instance.Tool_New.Enabled = True
         MainForm.Instance.MenuItemTwentySeven.Enabled = False
         MainForm.Instance.MenuItemSixteen.Enabled = True
-        MainForm.Instance.ToolButton05.Visible = False
+        MainForm.Instance.Tool_Print_Etc.Visible = False
 
         MainForm.Instance.ButtonThree.Visible = True
         MainForm.Instance.ButtonThree.Enabled = True
-        MainForm.Instance.MenuItem09.Enabled = True
+        MainForm.Instance.FileMenu_Print.Enabled = True
         MainForm.Instance.MenuItemFifteen.Enabled = True
-        MainForm.Instance.ToolButton06.Enabled = True
+        MainForm.Instance.Tool_Company.Enabled = True
         MainForm.Instance.ButtonOne.Enabled = True
 
         If SyoriKubun = 1 Then
-            MainForm.Instance.DropDownButton03.Enabled = False
+            MainForm.Instance.Tool_Copy.Enabled = False
             MainForm.Instance.MenuItemTwentyThree.Enabled = False
-            MainForm.Instance.ToolButton03.Enabled = False
-            MainForm.Instance.ToolButton04.Enabled = False
+            MainForm.Instance.Tool_Edit.Enabled = False
+            MainForm.Instance.Tool_Delete.Enabled = False
             MainForm.Instance.MenuItemTwentySeven.Enabled = False
             MainForm.Instance.MenuItemSixteen.Enabled = False
         Else
-            MainForm.Instance.DropDownButton03.Enabled = True
+            MainForm.Instance.Tool_Copy.Enabled = True
             MainForm.Instance.MenuItemTwentyThree.Enabled = True
-            MainForm.Instance.ToolButton03.Enabled = False
-            MainForm.Instance.ToolButton04.Enabled = True
+            MainForm.Instance.Tool_Edit.Enabled = False
+            MainForm.Instance.Tool_Delete.Enabled = True
             MainForm.Instance.MenuItemTwentySeven.Enabled = False
             MainForm.Instance.MenuItemSixteen.Enabled = True
         End If
 
-        MainForm.Instance.StatusLabel01.Text = _headerText
+        MainForm.Instance.ToolStripStatusLabel_L1.Text = _headerText
 
         '作成日時、更新日時を更新する
         If IsDate(txt_AddNewDate.Text) Then
-            MainForm.Instance.StatusLabel03.Text = "作成日:" & Format(Date.Parse(txt_AddNewDate.Text), "yyyy/MM/dd HH:mm:ss") & " "
-            If MainForm.Instance.StatusLabel03.Text.Trim <> "" Then MainForm.Instance.StatusLabel03.Text = MainForm.Instance.StatusLabel03.Text & "(" & _addedPcName & ") "
+            MainForm.Instance.ToolStripStatusLabel_R1.Text = "作成日:" & Format(Date.Parse(txt_AddNewDate.Text), "yyyy/MM/dd HH:mm:ss") & " "
+            If MainForm.Instance.ToolStripStatusLabel_R1.Text.Trim <> "" Then MainForm.Instance.ToolStripStatusLabel_R1.Text = MainForm.Instance.ToolStripStatusLabel_R1.Text & "(" & _addedPcName & ") "
         Else
-            MainForm.Instance.StatusLabel03.Text = ""
-            MainForm.Instance.StatusLabel02.Text = ""
+            MainForm.Instance.ToolStripStatusLabel_R1.Text = ""
+            MainForm.Instance.ToolStripStatusLabel_R2.Text = ""
         End If
         If IsDate(txt_UpdateDate.Text) Then
-            MainForm.Instance.StatusLabel02.Text = "更新日:" & Format(Date.Parse(txt_UpdateDate.Text), "yyyy/MM/dd HH:mm:ss") & " "
+            MainForm.Instance.ToolStripStatusLabel_R2.Text = "更新日:" & Format(Date.Parse(txt_UpdateDate.Text), "yyyy/MM/dd HH:mm:ss") & " "
             ' The PC name shown comes from _expiryText, which is kept equal to txt_UpdatePC after
             ' a save.
-            If txt_UpdatePC.Text.Trim <> "" Then MainForm.Instance.StatusLabel02.Text = MainForm.Instance.StatusLabel02.Text & "(" & _expiryText & ") "
+            If txt_UpdatePC.Text.Trim <> "" Then MainForm.Instance.ToolStripStatusLabel_R2.Text = MainForm.Instance.ToolStripStatusLabel_R2.Text & "(" & _expiryText & ") "
         Else
-            MainForm.Instance.StatusLabel02.Text = ""
+            MainForm.Instance.ToolStripStatusLabel_R2.Text = ""
         End If
 
     End Sub
@@ -722,31 +722,31 @@ Partial Public Class DeliveryNoteForm
             End If
         End If
 
-        MainForm.Instance.DropDownButton01.Enabled = True
-        MainForm.Instance.ToolButton01.Enabled = False
-        MainForm.Instance.ToolButton02.Enabled = False
-        MainForm.Instance.MenuItem14.Enabled = False
-        MainForm.Instance.DropDownButton02.Visible = True
-        MainForm.Instance.DropDownButton02.Enabled = True
+        MainForm.Instance.Tool_View.Enabled = True
+        MainForm.Instance.Tool_Search.Enabled = False
+        MainForm.Instance.Tool_Save.Enabled = False
+        MainForm.Instance.FileMenu_Save.Enabled = False
+        MainForm.Instance.Tool_New.Visible = True
+        MainForm.Instance.Tool_New.Enabled = True
 
-        MainForm.Instance.DropDownButton03.Enabled = False
+        MainForm.Instance.Tool_Copy.Enabled = False
         MainForm.Instance.MenuItemTwentyThree.Enabled = False
-        MainForm.Instance.ToolButton03.Enabled = False
-        MainForm.Instance.ToolButton04.Enabled = False
+        MainForm.Instance.Tool_Edit.Enabled = False
+        MainForm.Instance.Tool_Delete.Enabled = False
         MainForm.Instance.MenuItemTwentySeven.Enabled = False
         MainForm.Instance.MenuItemSixteen.Enabled = False
 
         MainForm.Instance.ButtonThree.Visible = True
         MainForm.Instance.ButtonThree.Enabled = False
-        MainForm.Instance.ToolButton05.Visible = False
-        MainForm.Instance.MenuItem09.Enabled = False
-        MainForm.Instance.DropDownButton04.Enabled = False
+        MainForm.Instance.Tool_Print_Etc.Visible = False
+        MainForm.Instance.FileMenu_Print.Enabled = False
+        MainForm.Instance.Tool_Grid.Enabled = False
         MainForm.Instance.MenuItemSix.Enabled = False
-        MainForm.Instance.ToolButton06.Enabled = True
+        MainForm.Instance.Tool_Company.Enabled = True
 
-        MainForm.Instance.StatusLabel01.Text = _headerText
-        MainForm.Instance.StatusLabel03.Text = ""     '作成日時
-        MainForm.Instance.StatusLabel02.Text = ""     '更新日時
+        MainForm.Instance.ToolStripStatusLabel_L1.Text = _headerText
+        MainForm.Instance.ToolStripStatusLabel_R1.Text = ""     '作成日時
+        MainForm.Instance.ToolStripStatusLabel_R2.Text = ""     '更新日時
     End Sub
 
     ''' <summary>
@@ -755,10 +755,10 @@ Partial Public Class DeliveryNoteForm
     ''' </summary>
     Private Sub Details_List1_ColumnRowChanged(ByVal Column As Integer, ByVal Row As Integer) Handles Details_List1.ColumnRowChanged
         _headerText = Details_List1.StatusText
-        MainForm.Instance.StatusLabel01.Text = _headerText
-        MainForm.Instance.DropDownButton04.Enabled = Details_List1.ToolLineProcEnabled
+        MainForm.Instance.ToolStripStatusLabel_L1.Text = _headerText
+        MainForm.Instance.Tool_Grid.Enabled = Details_List1.ToolLineProcEnabled
         MainForm.Instance.MenuItemSix.Enabled = Details_List1.ToolLineProcEnabled
-        MainForm.Instance.ToolButton01.Enabled = (Column = 2)
+        MainForm.Instance.Tool_Search.Enabled = (Column = 2)
     End Sub
 
     ''' <summary>
@@ -776,11 +776,11 @@ Partial Public Class DeliveryNoteForm
     ''' 検索 is offered while a customer or destination code box has focus.
     ''' </summary>
     Private Sub OnCodeBoxEnter() Handles txt_TokuisakiCode.Enter, txt_NouhinsakiCode.Enter
-        MainForm.Instance.ToolButton01.Enabled = True
+        MainForm.Instance.Tool_Search.Enabled = True
     End Sub
 
     Private Sub OnCodeBoxLeave() Handles txt_TokuisakiCode.Leave, txt_NouhinsakiCode.Leave
-        MainForm.Instance.ToolButton01.Enabled = False
+        MainForm.Instance.Tool_Search.Enabled = False
     End Sub
 
     ''' <summary>

@@ -233,110 +233,110 @@ Public Class DenpyoDetailsForm
         ' strMsgArea keeps the prompt for the focused box so Form_Activated and Form_Deactivate
         ' can put it back in the status bar. The matching LostFocus handler clears both.
         SlipTypeComboBox.BackColor = Color.BlanchedAlmond
-        MainForm.Instance.StatusLabel01.Text = "検索する伝票の種類を入力してください。"
+        MainForm.Instance.ToolStripStatusLabel_L1.Text = "検索する伝票の種類を入力してください。"
         strMsgArea = "検索する伝票の種類を入力してください。"
     End Sub
 
     Private Sub cmb_PaperType_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SlipTypeComboBox.LostFocus
         SlipTypeComboBox.BackColor = Color.White
         strMsgArea = ""
-        MainForm.Instance.StatusLabel01.Text = ""
+        MainForm.Instance.ToolStripStatusLabel_L1.Text = ""
     End Sub
 
     Private Sub txt_DenNo_From_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SlipNoFromTextBox.GotFocus
         SlipNoFromTextBox.BackColor = Color.BlanchedAlmond
-        MainForm.Instance.StatusLabel01.Text = "検索する伝票番号の範囲を入力してください。"
+        MainForm.Instance.ToolStripStatusLabel_L1.Text = "検索する伝票番号の範囲を入力してください。"
         strMsgArea = "検索する伝票番号の範囲を入力してください。"
     End Sub
 
     Private Sub txt_DenNo_From_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SlipNoFromTextBox.LostFocus
         SlipNoFromTextBox.BackColor = Color.White
         strMsgArea = ""
-        MainForm.Instance.StatusLabel01.Text = ""
+        MainForm.Instance.ToolStripStatusLabel_L1.Text = ""
     End Sub
 
     Private Sub txt_DenNo_To_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SlipNoToTextBox.GotFocus
         SlipNoToTextBox.BackColor = Color.BlanchedAlmond
-        MainForm.Instance.StatusLabel01.Text = "検索する伝票番号の範囲を入力してください。"
+        MainForm.Instance.ToolStripStatusLabel_L1.Text = "検索する伝票番号の範囲を入力してください。"
         strMsgArea = "検索する伝票番号の範囲を入力してください。"
     End Sub
 
     Private Sub txt_DenNo_To_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SlipNoToTextBox.LostFocus
         SlipNoToTextBox.BackColor = Color.White
         strMsgArea = ""
-        MainForm.Instance.StatusLabel01.Text = ""
+        MainForm.Instance.ToolStripStatusLabel_L1.Text = ""
     End Sub
 
     Private Sub txt_Date_From_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DateFromPicker.GotFocus
         DateFromPicker.BackColor = Color.BlanchedAlmond
-        MainForm.Instance.StatusLabel01.Text = "検索する伝票の日付の範囲を入力してください。"
+        MainForm.Instance.ToolStripStatusLabel_L1.Text = "検索する伝票の日付の範囲を入力してください。"
         strMsgArea = "検索する伝票の日付の範囲を入力してください。"
     End Sub
 
     Private Sub txt_Date_From_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DateFromPicker.LostFocus
         DateFromPicker.BackColor = Color.White
         strMsgArea = ""
-        MainForm.Instance.StatusLabel01.Text = ""
+        MainForm.Instance.ToolStripStatusLabel_L1.Text = ""
     End Sub
 
     Private Sub txt_Date_To_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DateToPicker.GotFocus
         DateToPicker.BackColor = Color.BlanchedAlmond
-        MainForm.Instance.StatusLabel01.Text = "検索する伝票の日付の範囲を入力してください。"
+        MainForm.Instance.ToolStripStatusLabel_L1.Text = "検索する伝票の日付の範囲を入力してください。"
         strMsgArea = "検索する伝票の日付の範囲を入力してください。"
     End Sub
 
     Private Sub txt_Date_To_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DateToPicker.LostFocus
         DateToPicker.BackColor = Color.White
         strMsgArea = ""
-        MainForm.Instance.StatusLabel01.Text = ""
+        MainForm.Instance.ToolStripStatusLabel_L1.Text = ""
     End Sub
 
     Private Sub txt_TokuisakiCode_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CustomerCodeTextBox.GotFocus
         CustomerCodeTextBox.BackColor = Color.BlanchedAlmond
-        MainForm.Instance.StatusLabel01.Text = "検索する伝票の得意先コードを入力してください。半角6文字"
+        MainForm.Instance.ToolStripStatusLabel_L1.Text = "検索する伝票の得意先コードを入力してください。半角6文字"
         strMsgArea = "検索する伝票の得意先コードを入力してください。半角6文字"
     End Sub
 
     Private Sub txt_TokuisakiCode_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CustomerCodeTextBox.LostFocus
         CustomerCodeTextBox.BackColor = Color.White
         strMsgArea = ""
-        MainForm.Instance.StatusLabel01.Text = ""
+        MainForm.Instance.ToolStripStatusLabel_L1.Text = ""
     End Sub
 
     Private Sub txt_TokuisakiName_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CustomerNameTextBox.GotFocus
         CustomerNameTextBox.BackColor = Color.BlanchedAlmond
-        MainForm.Instance.StatusLabel01.Text = "検索したい伝票の得意先名に含まれる文字を入力してください。全角20文字（半角40文字）"
+        MainForm.Instance.ToolStripStatusLabel_L1.Text = "検索したい伝票の得意先名に含まれる文字を入力してください。全角20文字（半角40文字）"
         strMsgArea = "検索したい伝票の得意先名に含まれる文字を入力してください。全角20文字（半角40文字）"
     End Sub
 
     Private Sub txt_TokuisakiName_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CustomerNameTextBox.LostFocus
         CustomerNameTextBox.BackColor = Color.White
         strMsgArea = ""
-        MainForm.Instance.StatusLabel01.Text = ""
+        MainForm.Instance.ToolStripStatusLabel_L1.Text = ""
     End Sub
 
     Private Sub txt_Title_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TitleTextBox.GotFocus
         TitleTextBox.BackColor = Color.BlanchedAlmond
-        MainForm.Instance.StatusLabel01.Text = "検索したい伝票の件名に含まれる文字を入力してください。全角20文字（半角40文字）"
+        MainForm.Instance.ToolStripStatusLabel_L1.Text = "検索したい伝票の件名に含まれる文字を入力してください。全角20文字（半角40文字）"
         strMsgArea = "検索したい伝票の件名に含まれる文字を入力してください。全角20文字（半角40文字）"
     End Sub
 
     Private Sub txt_Title_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TitleTextBox.LostFocus
         TitleTextBox.BackColor = Color.White
         strMsgArea = ""
-        MainForm.Instance.StatusLabel01.Text = ""
+        MainForm.Instance.ToolStripStatusLabel_L1.Text = ""
     End Sub
 
     Private Sub txt_Bikou_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BikouTextBox.GotFocus
         BikouTextBox.BackColor = Color.BlanchedAlmond
-        MainForm.Instance.StatusLabel01.Text = "検索したい伝票の備考に含まれる文字を入力してください。全角40文字（半角80文字）"
+        MainForm.Instance.ToolStripStatusLabel_L1.Text = "検索したい伝票の備考に含まれる文字を入力してください。全角40文字（半角80文字）"
         strMsgArea = "検索したい伝票の備考に含まれる文字を入力してください。全角40文字（半角80文字）"
     End Sub
 
     Private Sub txt_Bikou_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BikouTextBox.LostFocus
         BikouTextBox.BackColor = Color.White
         strMsgArea = ""
-        MainForm.Instance.StatusLabel01.Text = ""
+        MainForm.Instance.ToolStripStatusLabel_L1.Text = ""
     End Sub
 
     Private Sub LV_Tokuisaki_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles CustomerListView.Resize
@@ -775,23 +775,23 @@ Public Class DenpyoDetailsForm
         Me.CustomerListView.Items.Add(stlvItemLeft)
 
         If stTokuisaki.Rows.Count > 0 Then
-            MainForm.Instance.DropDownButton03.Enabled = True
-            MainForm.Instance.ToolButton03.Enabled = True
-            MainForm.Instance.ToolButton04.Enabled = True
+            MainForm.Instance.Tool_Copy.Enabled = True
+            MainForm.Instance.Tool_Edit.Enabled = True
+            MainForm.Instance.Tool_Delete.Enabled = True
             MainForm.Instance.ButtonThree.Enabled = True
             MainForm.Instance.MenuItemTwentyThree.Enabled = True
             MainForm.Instance.MenuItemTwentySeven.Enabled = True
             MainForm.Instance.MenuItemSixteen.Enabled = True
-            MainForm.Instance.MenuItem09.Enabled = True
+            MainForm.Instance.FileMenu_Print.Enabled = True
         Else
-            MainForm.Instance.DropDownButton03.Enabled = False
-            MainForm.Instance.ToolButton03.Enabled = False
-            MainForm.Instance.ToolButton04.Enabled = False
+            MainForm.Instance.Tool_Copy.Enabled = False
+            MainForm.Instance.Tool_Edit.Enabled = False
+            MainForm.Instance.Tool_Delete.Enabled = False
             MainForm.Instance.ButtonThree.Enabled = False
             MainForm.Instance.MenuItemTwentyThree.Enabled = False
             MainForm.Instance.MenuItemTwentySeven.Enabled = False
             MainForm.Instance.MenuItemSixteen.Enabled = False
-            MainForm.Instance.MenuItem09.Enabled = False
+            MainForm.Instance.FileMenu_Print.Enabled = False
         End If
 
         ' Application.DoEvents inside the loop lets clicks and repainting happen while the list
@@ -922,60 +922,60 @@ Public Class DenpyoDetailsForm
     End Property
 
     Private Sub Form_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
-        MainForm.Instance.DropDownButton01.Enabled = True
-        MainForm.Instance.ToolButton01.Enabled = True
+        MainForm.Instance.Tool_View.Enabled = True
+        MainForm.Instance.Tool_Search.Enabled = True
         MainForm.Instance.MenuItemFifteen.Enabled = True
-        MainForm.Instance.ToolButton02.Enabled = False
-        MainForm.Instance.MenuItem14.Enabled = False
-        MainForm.Instance.DropDownButton02.Visible = True
-        MainForm.Instance.DropDownButton02.Enabled = True
-        MainForm.Instance.DropDownButton03.Enabled = True
+        MainForm.Instance.Tool_Save.Enabled = False
+        MainForm.Instance.FileMenu_Save.Enabled = False
+        MainForm.Instance.Tool_New.Visible = True
+        MainForm.Instance.Tool_New.Enabled = True
+        MainForm.Instance.Tool_Copy.Enabled = True
         MainForm.Instance.MenuItemTwentyThree.Enabled = True
-        MainForm.Instance.ToolButton03.Enabled = True
-        MainForm.Instance.ToolButton04.Enabled = True
+        MainForm.Instance.Tool_Edit.Enabled = True
+        MainForm.Instance.Tool_Delete.Enabled = True
         MainForm.Instance.MenuItemTwentySeven.Enabled = True
         MainForm.Instance.MenuItemSixteen.Enabled = True
         MainForm.Instance.ButtonThree.Visible = True
         MainForm.Instance.ButtonThree.Enabled = True
-        MainForm.Instance.ToolButton05.Visible = False
-        MainForm.Instance.DropDownButton04.Enabled = False
+        MainForm.Instance.Tool_Print_Etc.Visible = False
+        MainForm.Instance.Tool_Grid.Enabled = False
         MainForm.Instance.MenuItemSix.Enabled = False
-        MainForm.Instance.ToolButton06.Enabled = True
-        MainForm.Instance.StatusLabel01.Text = strMsgArea
-        MainForm.Instance.StatusLabel03.Text = ""
-        MainForm.Instance.StatusLabel02.Text = ""
+        MainForm.Instance.Tool_Company.Enabled = True
+        MainForm.Instance.ToolStripStatusLabel_L1.Text = strMsgArea
+        MainForm.Instance.ToolStripStatusLabel_R1.Text = ""
+        MainForm.Instance.ToolStripStatusLabel_R2.Text = ""
 
         ' The main window's slip actions are enabled only while the detail list has rows.
         If DetailsListView.Items.Count = 0 Then
-            MainForm.Instance.DropDownButton03.Enabled = False
+            MainForm.Instance.Tool_Copy.Enabled = False
             MainForm.Instance.MenuItemTwentyThree.Enabled = False
-            MainForm.Instance.ToolButton03.Enabled = False
-            MainForm.Instance.ToolButton04.Enabled = False
+            MainForm.Instance.Tool_Edit.Enabled = False
+            MainForm.Instance.Tool_Delete.Enabled = False
             MainForm.Instance.MenuItemTwentySeven.Enabled = False
             MainForm.Instance.MenuItemSixteen.Enabled = False
             MainForm.Instance.ButtonThree.Enabled = False
         Else
-            MainForm.Instance.DropDownButton03.Enabled = True
+            MainForm.Instance.Tool_Copy.Enabled = True
             MainForm.Instance.MenuItemTwentyThree.Enabled = True
-            MainForm.Instance.ToolButton03.Enabled = True
-            MainForm.Instance.ToolButton04.Enabled = True
+            MainForm.Instance.Tool_Edit.Enabled = True
+            MainForm.Instance.Tool_Delete.Enabled = True
             MainForm.Instance.MenuItemTwentySeven.Enabled = True
             MainForm.Instance.MenuItemSixteen.Enabled = True
             MainForm.Instance.ButtonThree.Enabled = True
 
             If DetailsListView.SelectedItems Is Nothing Then
-                MainForm.Instance.DropDownButton03.Enabled = False
+                MainForm.Instance.Tool_Copy.Enabled = False
                 MainForm.Instance.MenuItemTwentyThree.Enabled = False
-                MainForm.Instance.ToolButton03.Enabled = False
-                MainForm.Instance.ToolButton04.Enabled = False
+                MainForm.Instance.Tool_Edit.Enabled = False
+                MainForm.Instance.Tool_Delete.Enabled = False
                 MainForm.Instance.MenuItemTwentySeven.Enabled = False
                 MainForm.Instance.MenuItemSixteen.Enabled = False
                 MainForm.Instance.ButtonThree.Enabled = False
             Else
-                MainForm.Instance.DropDownButton03.Enabled = True
+                MainForm.Instance.Tool_Copy.Enabled = True
                 MainForm.Instance.MenuItemTwentyThree.Enabled = True
-                MainForm.Instance.ToolButton03.Enabled = True
-                MainForm.Instance.ToolButton04.Enabled = True
+                MainForm.Instance.Tool_Edit.Enabled = True
+                MainForm.Instance.Tool_Delete.Enabled = True
                 MainForm.Instance.MenuItemTwentySeven.Enabled = True
                 MainForm.Instance.MenuItemSixteen.Enabled = True
                 MainForm.Instance.ButtonThree.Enabled = True
@@ -984,34 +984,34 @@ Public Class DenpyoDetailsForm
     End Sub
 
     ''' <summary>
-    ''' Leaving this form disables the main window's slip actions and shows ToolButton05 in place of
+    ''' Leaving this form disables the main window's slip actions and shows Tool_Print_Etc in place of
     ''' ButtonThree.
     ''' </summary>
     Private Sub Form_Deactivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Deactivate
-        MainForm.Instance.DropDownButton01.Enabled = True
-        MainForm.Instance.ToolButton01.Enabled = False
+        MainForm.Instance.Tool_View.Enabled = True
+        MainForm.Instance.Tool_Search.Enabled = False
         MainForm.Instance.MenuItemFifteen.Enabled = False
-        MainForm.Instance.ToolButton02.Enabled = False
-        MainForm.Instance.MenuItem14.Enabled = False
-        MainForm.Instance.DropDownButton02.Visible = True
-        MainForm.Instance.DropDownButton02.Enabled = True
-        MainForm.Instance.DropDownButton03.Enabled = False
+        MainForm.Instance.Tool_Save.Enabled = False
+        MainForm.Instance.FileMenu_Save.Enabled = False
+        MainForm.Instance.Tool_New.Visible = True
+        MainForm.Instance.Tool_New.Enabled = True
+        MainForm.Instance.Tool_Copy.Enabled = False
         MainForm.Instance.MenuItemTwentyThree.Enabled = False
-        MainForm.Instance.ToolButton03.Enabled = False
-        MainForm.Instance.ToolButton04.Enabled = False
+        MainForm.Instance.Tool_Edit.Enabled = False
+        MainForm.Instance.Tool_Delete.Enabled = False
         MainForm.Instance.MenuItemTwentySeven.Enabled = False
         MainForm.Instance.MenuItemSixteen.Enabled = False
         MainForm.Instance.ButtonThree.Visible = False
         MainForm.Instance.ButtonThree.Enabled = False
-        MainForm.Instance.ToolButton05.Visible = True
-        MainForm.Instance.ToolButton05.Enabled = False
-        MainForm.Instance.MenuItem09.Enabled = False
-        MainForm.Instance.DropDownButton04.Enabled = False
+        MainForm.Instance.Tool_Print_Etc.Visible = True
+        MainForm.Instance.Tool_Print_Etc.Enabled = False
+        MainForm.Instance.FileMenu_Print.Enabled = False
+        MainForm.Instance.Tool_Grid.Enabled = False
         MainForm.Instance.MenuItemSix.Enabled = False
-        MainForm.Instance.ToolButton06.Enabled = True
-        MainForm.Instance.StatusLabel01.Text = strMsgArea
-        MainForm.Instance.StatusLabel03.Text = ""
-        MainForm.Instance.StatusLabel02.Text = ""
+        MainForm.Instance.Tool_Company.Enabled = True
+        MainForm.Instance.ToolStripStatusLabel_L1.Text = strMsgArea
+        MainForm.Instance.ToolStripStatusLabel_R1.Text = ""
+        MainForm.Instance.ToolStripStatusLabel_R2.Text = ""
     End Sub
 
     '伝票一覧の表示内容をDBより再取得する
@@ -1056,9 +1056,9 @@ Public Class DenpyoDetailsForm
         Me.DetailsListView.BeginUpdate()
         Me.DetailsListView.Items.Clear()
 
-        MainForm.Instance.DropDownButton03.Enabled = False
-        MainForm.Instance.ToolButton03.Enabled = False
-        MainForm.Instance.ToolButton04.Enabled = False
+        MainForm.Instance.Tool_Copy.Enabled = False
+        MainForm.Instance.Tool_Edit.Enabled = False
+        MainForm.Instance.Tool_Delete.Enabled = False
         MainForm.Instance.ButtonThree.Enabled = False
 
         ' With nothing selected, the detail list stays empty and the count label is cleared.
@@ -1159,23 +1159,23 @@ Public Class DenpyoDetailsForm
         DataHelpers.TryFillDataTable(stDetails, strDbNm, strSql)
 
         If stDetails.Rows.Count > 0 Then
-            MainForm.Instance.DropDownButton03.Enabled = True
-            MainForm.Instance.ToolButton03.Enabled = True
-            MainForm.Instance.ToolButton04.Enabled = True
+            MainForm.Instance.Tool_Copy.Enabled = True
+            MainForm.Instance.Tool_Edit.Enabled = True
+            MainForm.Instance.Tool_Delete.Enabled = True
             MainForm.Instance.ButtonThree.Enabled = True
             MainForm.Instance.MenuItemTwentyThree.Enabled = True
             MainForm.Instance.MenuItemTwentySeven.Enabled = True
             MainForm.Instance.MenuItemSixteen.Enabled = True
-            MainForm.Instance.MenuItem09.Enabled = True
+            MainForm.Instance.FileMenu_Print.Enabled = True
         Else
-            MainForm.Instance.DropDownButton03.Enabled = False
-            MainForm.Instance.ToolButton03.Enabled = False
-            MainForm.Instance.ToolButton04.Enabled = False
+            MainForm.Instance.Tool_Copy.Enabled = False
+            MainForm.Instance.Tool_Edit.Enabled = False
+            MainForm.Instance.Tool_Delete.Enabled = False
             MainForm.Instance.ButtonThree.Enabled = False
             MainForm.Instance.MenuItemTwentyThree.Enabled = False
             MainForm.Instance.MenuItemTwentySeven.Enabled = False
             MainForm.Instance.MenuItemSixteen.Enabled = False
-            MainForm.Instance.MenuItem09.Enabled = False
+            MainForm.Instance.FileMenu_Print.Enabled = False
         End If
 
         'プログレスバーを見せる
@@ -1184,7 +1184,7 @@ Public Class DenpyoDetailsForm
         MainForm.Instance.ProgressBar.Maximum = stDetails.Rows.Count
         MainForm.Instance.ProgressBar.Minimum = 0
         MainForm.Instance.ProgressBar.Value = 0
-        MainForm.Instance.StatusLabel01.Text = "抽出中...しばらくお待ちください。"
+        MainForm.Instance.ToolStripStatusLabel_L1.Text = "抽出中...しばらくお待ちください。"
 
         For i = 0 To (stDetails.Rows.Count - 1)
             'プログレスバーの最大値を動的に更新
@@ -1270,26 +1270,26 @@ Public Class DenpyoDetailsForm
         MainForm.Instance.ProgressBar.Visible = False
         MainForm.Instance.ProgressBar.Value = 0
         MainForm.Instance.ProgressBar.Maximum = 100
-        MainForm.Instance.StatusLabel01.Text = ""
+        MainForm.Instance.ToolStripStatusLabel_L1.Text = ""
 
         If Me.DetailsListView.Items.Count > 0 Then
-            MainForm.Instance.DropDownButton03.Enabled = True
-            MainForm.Instance.ToolButton03.Enabled = True
-            MainForm.Instance.ToolButton04.Enabled = True
+            MainForm.Instance.Tool_Copy.Enabled = True
+            MainForm.Instance.Tool_Edit.Enabled = True
+            MainForm.Instance.Tool_Delete.Enabled = True
             MainForm.Instance.ButtonThree.Enabled = True
             MainForm.Instance.MenuItemTwentyThree.Enabled = True
             MainForm.Instance.MenuItemTwentySeven.Enabled = True
             MainForm.Instance.MenuItemSixteen.Enabled = True
-            MainForm.Instance.MenuItem09.Enabled = True
+            MainForm.Instance.FileMenu_Print.Enabled = True
         Else
-            MainForm.Instance.DropDownButton03.Enabled = False
-            MainForm.Instance.ToolButton03.Enabled = False
-            MainForm.Instance.ToolButton04.Enabled = False
+            MainForm.Instance.Tool_Copy.Enabled = False
+            MainForm.Instance.Tool_Edit.Enabled = False
+            MainForm.Instance.Tool_Delete.Enabled = False
             MainForm.Instance.ButtonThree.Enabled = False
             MainForm.Instance.MenuItemTwentyThree.Enabled = False
             MainForm.Instance.MenuItemTwentySeven.Enabled = False
             MainForm.Instance.MenuItemSixteen.Enabled = False
-            MainForm.Instance.MenuItem09.Enabled = False
+            MainForm.Instance.FileMenu_Print.Enabled = False
         End If
 
         'アクティブにしたコントロールを強制的に描画する
@@ -1549,9 +1549,9 @@ Public Class DenpyoDetailsForm
                 frm_20_DenpyoInput.WindowState = FormWindowState.Maximized
 
                 '項目の設定
-                MainForm.Instance.DropDownButton03.Enabled = True
-                MainForm.Instance.ToolButton03.Enabled = False
-                MainForm.Instance.ToolButton04.Enabled = True
+                MainForm.Instance.Tool_Copy.Enabled = True
+                MainForm.Instance.Tool_Edit.Enabled = False
+                MainForm.Instance.Tool_Delete.Enabled = True
             End If
         End If
 
@@ -1635,12 +1635,12 @@ Public Class DenpyoDetailsForm
         DetailUpdatedLabel.Text = ""
         DetailCreatedLabel.Text = ""
 
-        MainForm.Instance.DropDownButton03.Enabled = False
+        MainForm.Instance.Tool_Copy.Enabled = False
         MainForm.Instance.MenuItemTwentyThree.Enabled = False
-        MainForm.Instance.ToolButton03.Enabled = False
-        MainForm.Instance.ToolButton04.Enabled = False
+        MainForm.Instance.Tool_Edit.Enabled = False
+        MainForm.Instance.Tool_Delete.Enabled = False
         MainForm.Instance.ButtonThree.Enabled = False
-        MainForm.Instance.MenuItem09.Enabled = False
+        MainForm.Instance.FileMenu_Print.Enabled = False
         MainForm.Instance.MenuItemTwentySeven.Enabled = False
         MainForm.Instance.MenuItemSixteen.Enabled = False
 
@@ -1716,12 +1716,12 @@ Public Class DenpyoDetailsForm
 
         '項目の設定
         Me.WindowState = FormWindowState.Maximized
-        MainForm.Instance.DropDownButton03.Enabled = True
+        MainForm.Instance.Tool_Copy.Enabled = True
         MainForm.Instance.MenuItemTwentyThree.Enabled = True
-        MainForm.Instance.ToolButton03.Enabled = True
-        MainForm.Instance.ToolButton04.Enabled = True
+        MainForm.Instance.Tool_Edit.Enabled = True
+        MainForm.Instance.Tool_Delete.Enabled = True
         MainForm.Instance.ButtonThree.Enabled = True
-        MainForm.Instance.MenuItem09.Enabled = True
+        MainForm.Instance.FileMenu_Print.Enabled = True
         MainForm.Instance.MenuItemTwentySeven.Enabled = True
         MainForm.Instance.MenuItemSixteen.Enabled = True
 
@@ -1738,7 +1738,7 @@ Public Class DenpyoDetailsForm
     End Sub
 
     Private Sub PB_Search_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles SearchIcon.DoubleClick
-        MainForm.Instance.ToolButton01.PerformClick()
+        MainForm.Instance.Tool_Search.PerformClick()
     End Sub
 
 

@@ -117,7 +117,7 @@ Public Class ItemDetailSetInfoForm
         Next
         SyoriKbn = 2
         ShowTitle()
-        MainForm.Instance.StatusLabel01.Text = "セット商品コード " & code & " を保存しました。"
+        MainForm.Instance.ToolStripStatusLabel_L1.Text = "セット商品コード " & code & " を保存しました。"
     End Sub
 
     ''' <summary>
@@ -184,18 +184,18 @@ Public Class ItemDetailSetInfoForm
     ''' </summary>
     Private Sub SetToolState(ByVal active As Boolean)
         With MainForm.Instance
-            .ToolButton01.Enabled = active
+            .Tool_Search.Enabled = active
             .MenuItemFifteen.Enabled = active
-            .ToolButton02.Enabled = active
-            .MenuItem14.Enabled = active
-            .ToolButton04.Enabled = active
+            .Tool_Save.Enabled = active
+            .FileMenu_Save.Enabled = active
+            .Tool_Delete.Enabled = active
             .MenuItemSixteen.Enabled = active
-            .DropDownButton04.Enabled = active
+            .Tool_Grid.Enabled = active
             .MenuItemSix.Enabled = active
-            .ToolButton03.Enabled = False
+            .Tool_Edit.Enabled = False
             .MenuItemTwentySeven.Enabled = False
-            .ToolButton05.Enabled = False
-            .MenuItem09.Enabled = False
+            .Tool_Print_Etc.Enabled = False
+            .FileMenu_Print.Enabled = False
             .ButtonThree.Visible = False
         End With
     End Sub

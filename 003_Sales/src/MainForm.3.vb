@@ -203,9 +203,9 @@ Partial Public Class MainForm
         Me.Width = DataHelpers.GetPrivateProfileInt("frm_MDI", "Width", 1024, _configFilePath)
         Me.Height = DataHelpers.GetPrivateProfileInt("frm_MDI", "Height", 768, _configFilePath)
 
-        DropDownButton02.Visible = True
-        DropDownButton02.Enabled = False
-        MenuItem12.Enabled = False
+        Tool_New.Visible = True
+        Tool_New.Enabled = False
+        FileMenu_New.Enabled = False
 
         'プロバイダー
         pyint = DataHelpers.GetPrivateProfileString("DB_Connection", "Provider", "", gs2, gs2.Capacity, _configFilePath)
@@ -240,9 +240,9 @@ Partial Public Class MainForm
             'Databaseフォルダー存在チェック
 
             If Directory.Exists(Application.StartupPath & "\Database\") Then
-                DropDownButton02.Visible = True
-                DropDownButton02.Enabled = False
-                MenuItem12.Enabled = False
+                Tool_New.Visible = True
+                Tool_New.Enabled = False
+                FileMenu_New.Enabled = False
                 If w_DB = "" Then
                     'iniファイルにデフォールトDBの設定がないケース
 
@@ -309,9 +309,9 @@ Partial Public Class MainForm
             '　データソースフォルダーに存在チェック
             If File.Exists(w_Datasource) = False Then
 
-                DropDownButton02.Visible = True
-                DropDownButton02.Enabled = False
-                MenuItem12.Enabled = False
+                Tool_New.Visible = True
+                Tool_New.Enabled = False
+                FileMenu_New.Enabled = False
                 Call CreateNewDataFile(New Object(), New EventArgs())
                 Exit Sub
             Else
@@ -374,9 +374,9 @@ Partial Public Class MainForm
                 End If
                 ' The data-file menu items are enabled only once an existing data file has been
                 ' connected.
-                DropDownButton02.Visible = True
-                DropDownButton02.Enabled = True
-                MenuItem12.Enabled = True
+                Tool_New.Visible = True
+                Tool_New.Enabled = True
+                FileMenu_New.Enabled = True
             End If
         End If
 
@@ -433,9 +433,9 @@ Partial Public Class MainForm
         ' and _defaultDbName are left as they were.
         _serverName = "(Local)"
         If w_Datasource = "" Then
-            DropDownButton02.Visible = True
-            DropDownButton02.Enabled = False
-            MenuItem12.Enabled = False
+            Tool_New.Visible = True
+            Tool_New.Enabled = False
+            FileMenu_New.Enabled = False
             _databaseFolder = Application.StartupPath & "\Database"
             Call CreateNewDataFile(New Object(), New EventArgs())
         Else
@@ -444,9 +444,9 @@ Partial Public Class MainForm
             Else
                 _connectionString2 = "Provider=" & w_Provider & " Data Source=" & w_Datasource & ";Jet OLEDB:Database Password=" & w_Pass & ";"
             End If
-            DropDownButton02.Visible = True
-            DropDownButton02.Enabled = True
-            MenuItem12.Enabled = True
+            Tool_New.Visible = True
+            Tool_New.Enabled = True
+            FileMenu_New.Enabled = True
             ' The folder is set to the local Database folder even when DataSource points somewhere
             ' else.
             _databaseFolder = Application.StartupPath & "\Database"
@@ -695,7 +695,7 @@ Partial Public Class MainForm
     '//********************************************************************
     Private Sub HandleFormLoad(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim k_wat As New LoadingForm
-        StatusLabel01.Text = ""
+        ToolStripStatusLabel_L1.Text = ""
         ProgressBar.Value = 0
         ProgressBar.Visible = False
         ' The template ini is copied without overwrite, and only when the configured file is
@@ -733,22 +733,22 @@ Partial Public Class MainForm
 
             If IsInitializing = True Then
                 MenuItemSix.Enabled = True
-                MenuItem09.Enabled = True
-                MenuItem14.Enabled = True
+                FileMenu_Print.Enabled = True
+                FileMenu_Save.Enabled = True
                 MenuItemTwentyThree.Enabled = True
                 MenuItemFifteen.Enabled = True
                 MenuItemTwentySeven.Enabled = True
                 MenuItemSixteen.Enabled = True
                 MenuItemSix.Enabled = True
                 MenuItemTwentyEight.Enabled = True
-                MenuItem21.Enabled = True
-                MenuItem22.Enabled = True
+                ViewMenu_Denpyo.Enabled = True
+                ViewMenu_Tokuisaki.Enabled = True
                 MenuItemFour.Enabled = True
                 MenuItemFive.Enabled = True
                 MenuItemFourteen.Enabled = True
                 MenuItemThree.Enabled = True
                 MenuItemThirtyFive.Enabled = True
-                MenuItem07.Enabled = True
+                ToolsMenu_Options.Enabled = True
 
 
                 Dim gfrm_Next As New MainMenuForm
@@ -766,38 +766,38 @@ Partial Public Class MainForm
             IsInitializing = False
         Else
 
-            DropDownButton01.Enabled = False
+            Tool_View.Enabled = False
 
-            ToolButton01.Enabled = False
-            ToolButton02.Enabled = False
-            DropDownButton02.Enabled = False
-            DropDownButton03.Enabled = False
-            ToolButton03.Enabled = False
-            ToolButton04.Enabled = False
+            Tool_Search.Enabled = False
+            Tool_Save.Enabled = False
+            Tool_New.Enabled = False
+            Tool_Copy.Enabled = False
+            Tool_Edit.Enabled = False
+            Tool_Delete.Enabled = False
             ButtonThree.Enabled = False
-            ToolButton05.Enabled = False
-            DropDownButton04.Enabled = False
+            Tool_Print_Etc.Enabled = False
+            Tool_Grid.Enabled = False
             ButtonOne.Enabled = False
-            ToolButton06.Enabled = False
-            DropDownButton01.Enabled = False
+            Tool_Company.Enabled = False
+            Tool_View.Enabled = False
 
             MenuItemSix.Enabled = False
-            MenuItem09.Enabled = False
-            MenuItem14.Enabled = False
+            FileMenu_Print.Enabled = False
+            FileMenu_Save.Enabled = False
             MenuItemTwentyThree.Enabled = False
             MenuItemFifteen.Enabled = False
             MenuItemTwentySeven.Enabled = False
             MenuItemSixteen.Enabled = False
             MenuItemSix.Enabled = False
             MenuItemTwentyEight.Enabled = False
-            MenuItem21.Enabled = False
-            MenuItem22.Enabled = False
+            ViewMenu_Denpyo.Enabled = False
+            ViewMenu_Tokuisaki.Enabled = False
             MenuItemFour.Enabled = False
             MenuItemFive.Enabled = False
             MenuItemFourteen.Enabled = False
             MenuItemThree.Enabled = False
             MenuItemThirtyFive.Enabled = False
-            MenuItem07.Enabled = False
+            ToolsMenu_Options.Enabled = False
 
         End If
 
@@ -888,7 +888,7 @@ Partial Public Class MainForm
     '//
     '//
     '//********************************************************************
-    Public Sub ShowSlipDetails(ByVal sender As System.Object, ByVal e As EventArgs) Handles MenuItem24.Click
+    Public Sub ShowSlipDetails(ByVal sender As System.Object, ByVal e As EventArgs) Handles Tool_View_Denpyo.Click
         For Each form_Loopc As Form In Me.MdiChildren
 
             ' Only one slip-detail window is kept. An open one is activated (Focus does not

@@ -9,7 +9,7 @@ Partial Public Class MainForm
     '
     '******************************************************************
 
-    Private Sub OpenCustomerDetails(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem25.Click
+    Private Sub OpenCustomerDetails(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Tool_View_Tokuisaki.Click
 
         ' Opens the customer details window as a maximized MDI child, or focuses the one already
         ' open.
@@ -58,7 +58,7 @@ Partial Public Class MainForm
     '
     '******************************************************************
 
-    Private Sub OpenItemDetails(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem26.Click
+    Private Sub OpenItemDetails(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Tool_View_Items.Click
 
         Dim fm As ItemDetailsForm
         Dim i As Integer
@@ -95,7 +95,7 @@ Partial Public Class MainForm
     '
     '******************************************************************
 
-    Private Sub OpenReceiptDetails(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem31.Click
+    Private Sub OpenReceiptDetails(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Tool_View_Nyukin.Click
 
         ' Same single-instance steps as the customer window, but this form has no
         ' Param_Master_Flag to hide.
@@ -134,7 +134,7 @@ Partial Public Class MainForm
     '
     '******************************************************************
 
-    Private Sub OpenCustomerSalesSummary(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem28.Click
+    Private Sub OpenCustomerSalesSummary(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Tool_View_Sum_TokuisakiUriSum_1.Click
 
         Dim fm As CustomerSalesSumForm
         Dim i As Integer
@@ -170,7 +170,7 @@ Partial Public Class MainForm
     '
     '******************************************************************
 
-    Private Sub OpenDailySalesSummary(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem29.Click
+    Private Sub OpenDailySalesSummary(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Tool_View_Sum_DayUriSum_1.Click
 
         Dim fm As DailySalesSummaryForm
         Dim i As Integer
@@ -207,7 +207,7 @@ Partial Public Class MainForm
     '
     '******************************************************************
 
-    Private Sub OpenDailySlipSalesSummary(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem30.Click
+    Private Sub OpenDailySlipSalesSummary(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Tool_View_Sum_DayDenpyoUriSum_1.Click
 
         Dim fm As DailySlipSalesSummaryForm
         Dim i As Integer
@@ -243,7 +243,7 @@ Partial Public Class MainForm
     '
     '******************************************************************
 
-    Private Sub HandleFunctionKey(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolButton01.Click
+    Private Sub HandleFunctionKey(ByVal sender As Object, ByVal e As System.EventArgs) Handles Tool_Search.Click
 
         ' With no child open, the key does nothing. Windows not listed here ignore the key.
         If Me.ActiveMdiChild Is Nothing Then Exit Sub
@@ -434,7 +434,7 @@ Partial Public Class MainForm
     '
     '******************************************************************
 
-    Private Sub ShowCompanyInfo(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolButton06.Click
+    Private Sub ShowCompanyInfo(ByVal sender As Object, ByVal e As System.EventArgs) Handles Tool_Company.Click
         'ウィンドウオープン
         Dim fm As New CompanyInfoDialog
         ' Nothing in this file assigns _companyName. When it is Nothing, & joins it as an empty
@@ -471,7 +471,7 @@ Partial Public Class MainForm
     '
     '******************************************************************
 
-    Private Sub RefreshActiveChildTotals(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolButton02.Click
+    Private Sub RefreshActiveChildTotals(ByVal sender As Object, ByVal e As System.EventArgs) Handles Tool_Save.Click
 
         ' Insert command. Only the slip editor and the item set-info window respond, and other
         ' windows ignore it.
@@ -499,7 +499,7 @@ Partial Public Class MainForm
     '
     '******************************************************************
 
-    Private Sub ApplyActiveChildChanges(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItem39.Click
+    Private Sub ApplyActiveChildChanges(ByVal sender As Object, ByVal e As System.EventArgs) Handles Tool_Grid_SpaceInsert_Up.Click
 
         ' Update command, routed the same way. Other windows ignore it.
         Select Case Me.ActiveMdiChild.Name
@@ -523,7 +523,7 @@ Partial Public Class MainForm
     '
     '******************************************************************
 
-    Private Sub PrintActiveChild(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItem40.Click
+    Private Sub PrintActiveChild(ByVal sender As Object, ByVal e As System.EventArgs) Handles Tool_Grid_SpaceInsert_Down.Click
         ' Calls Delete_Item on the item set-info window, or inserts a line below in the slip
         ' editor. Other windows ignore the command.
         Select Case Me.ActiveMdiChild.Name
@@ -545,7 +545,7 @@ Partial Public Class MainForm
     '
     '******************************************************************
 
-    Private Sub ExportActiveChild(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItem41.Click
+    Private Sub ExportActiveChild(ByVal sender As Object, ByVal e As System.EventArgs) Handles Tool_Grid_Delete.Click
         ' Calls ItemUpCopy on the item set-info window, or deletes the line in the slip editor.
         ' Other windows ignore it.
         Select Case Me.ActiveMdiChild.Name
@@ -589,7 +589,7 @@ Partial Public Class MainForm
     '
     '******************************************************************
 
-    Private Sub OpenSelectedSlip(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolButton03.Click
+    Private Sub OpenSelectedSlip(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Tool_Edit.Click
 
         Dim DenpyoKbn As Integer = 0
         Dim DenpyoNo As Integer = 0
@@ -797,7 +797,7 @@ Partial Public Class MainForm
     '
     '******************************************************************
 
-    Private Sub EditSelectedEntry(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolButton04.Click
+    Private Sub EditSelectedEntry(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Tool_Delete.Click
 
         Dim DenpyoKbn As Integer = 0
         Dim DenpyoNo As Integer = 0
@@ -870,7 +870,7 @@ Partial Public Class MainForm
     '　戻値：なし
     '
     '******************************************************************
-    Private Sub NewEstimateSlip(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem32.Click
+    Private Sub NewEstimateSlip(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Tool_New_Mitumori.Click
 
         Dim Param_Denpyo As Integer = 0
         Dim fm As DeliveryNoteForm

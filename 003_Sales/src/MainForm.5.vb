@@ -9,7 +9,7 @@ Partial Public Class MainForm
     ''' <summary>
     ''' Opens a new delivery note editor (type 2, SyoriKubun 1), subject to the cap of five editors.
     ''' </summary>
-    Private Sub NewDeliveryNote(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem33.Click
+    Private Sub NewDeliveryNote(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Tool_New_Nouhin.Click
         Dim cnt As Integer = 0
         For Each frmTemp As Form In Me.MdiChildren
             If frmTemp.Name = "frm_20_DenpyoInput" Then
@@ -41,7 +41,7 @@ Partial Public Class MainForm
     ''' <summary>
     ''' Opens a new invoice editor (type 3, SyoriKubun 1), subject to the cap of five editors.
     ''' </summary>
-    Private Sub NewInvoice(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem34.Click
+    Private Sub NewInvoice(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Tool_New_Seikyu.Click
         Dim cnt As Integer = 0
         For Each frmTemp As Form In Me.MdiChildren
             If frmTemp.Name = "frm_20_DenpyoInput" Then
@@ -69,7 +69,7 @@ Partial Public Class MainForm
     ''' Copies the selected or currently edited slip into a new estimate editor (type 1). Active
     ''' children other than the slip list and the editor are ignored.
     ''' </summary>
-    Private Sub CopyAsEstimate(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem35.Click
+    Private Sub CopyAsEstimate(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Tool_Copy_Mitumori.Click
         Dim intDenpyoKbn As Integer = 0
         Dim intDenpyoNo As Integer = 0
 
@@ -170,7 +170,7 @@ Partial Public Class MainForm
     ''' Copies the selected or currently edited slip into a new delivery note editor (type 2). Other
     ''' active children are ignored.
     ''' </summary>
-    Private Sub CopyAsDeliveryNote(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem36.Click
+    Private Sub CopyAsDeliveryNote(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Tool_Copy_Nouhin.Click
         Dim intDenpyoKbn As Integer = 0
         Dim intDenpyoNo As Integer = 0
 
@@ -263,7 +263,7 @@ Partial Public Class MainForm
     ''' Copies the selected or currently edited slip into a new invoice editor (type 3). Other
     ''' active children are ignored.
     ''' </summary>
-    Private Sub CopyAsInvoice(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem37.Click
+    Private Sub CopyAsInvoice(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Tool_Copy_Seikyu.Click
         Dim intDenpyoKbn As Integer = 0
         Dim intDenpyoNo As Integer = 0
 

@@ -384,7 +384,7 @@ Partial Public Class MainForm
     '* 機能　：印刷ダイアログで印刷ボタンを押下した際の処理を行います。
     '* 備考　：
     '****************************************************************
-    Private Sub OnPrintRequested(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolButton05.Click
+    Private Sub OnPrintRequested(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Tool_Print_Etc.Click
 
         Dim i As Integer = 0
         Dim str As String

@@ -206,7 +206,7 @@ Partial Public Class MainForm
     ''' MdiChildren returns an array, so closing forms while looping is allowed. An exception stops
     ''' the remaining closes without any message.
     ''' </summary>
-    Public Sub CloseAllWindows_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem05.Click '全ウィン閉じる
+    Public Sub CloseAllWindows_Click(ByVal sender As Object, ByVal e As EventArgs) Handles WindowsMenu_CloseAll.Click '全ウィン閉じる
         Dim frm As Form
         Try
             For Each frm In Me.MdiChildren
@@ -258,10 +258,10 @@ Partial Public Class MainForm
     Private Sub MenuShowMenuWindow_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemTwentyEight.Click
         ShowMenuWindow(New Object, New EventArgs)
     End Sub
-    Public Sub MenuShowSlipDetails_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem21.Click
+    Public Sub MenuShowSlipDetails_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ViewMenu_Denpyo.Click
         ShowSlipDetails(New Object, New EventArgs)
     End Sub
-    Public Sub MenuCustomerDetails_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem22.Click
+    Public Sub MenuCustomerDetails_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ViewMenu_Tokuisaki.Click
         OpenCustomerDetails(New Object, New EventArgs)
     End Sub
     Public Sub MenuItemDetails_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemFour.Click
@@ -294,11 +294,11 @@ Partial Public Class MainForm
     Public Sub MenuAboutBox_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemThree.Click
         ShowAboutBox(New Object, New EventArgs)
     End Sub
-    Public Sub MenuCompanyInfo_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem07.Click
+    Public Sub MenuCompanyInfo_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ToolsMenu_Options.Click
         ShowCompanyInfo(New Object, New EventArgs)
     End Sub
     '閉じるボタンの処理
-    Private Sub MenuExit_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem10.Click
+    Private Sub MenuExit_Click(ByVal sender As Object, ByVal e As EventArgs) Handles FileMenu_Exit.Click
 
         ' Exit is offered only when no child window is open. Otherwise the click does nothing.
         If Me.MdiChildren.Length = 0 Then
@@ -321,10 +321,10 @@ Partial Public Class MainForm
         Exit Sub
 
     End Sub
-    Private Sub MenuRefresh_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem14.Click	'情報再表示
+    Private Sub MenuRefresh_Click(ByVal sender As Object, ByVal e As EventArgs) Handles FileMenu_Save.Click	'情報再表示
         RefreshActiveChildTotals(New Object, New EventArgs)
     End Sub
-    Private Sub MenuRefreshSlip_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem09.Click	'伝票情報再表示
+    Private Sub MenuRefreshSlip_Click(ByVal sender As Object, ByVal e As EventArgs) Handles FileMenu_Print.Click	'伝票情報再表示
         ' Dispatch depends on the child form's Name string, so renaming a form changes which
         ' branch runs. Forms not listed here only get the totals refresh; with no child open
         ' nothing runs.
@@ -339,7 +339,7 @@ Partial Public Class MainForm
         End Select
         RefreshActiveChildTotals(New Object, New EventArgs)
     End Sub
-    Private Sub MenuSystemInfo_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem04.Click
+    Private Sub MenuSystemInfo_Click(ByVal sender As Object, ByVal e As EventArgs) Handles HelpMenu_About.Click
         Dim dlg As New SystemInfoForm
         dlg.ShowDialog()
     End Sub
@@ -441,7 +441,7 @@ Partial Public Class MainForm
 #End Region
 
 #Region "編集処理"
-    Private Sub MenuCopy_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem17.Click	'コピー
+    Private Sub MenuCopy_Click(ByVal sender As Object, ByVal e As EventArgs) Handles EditMenu_Copy.Click	'コピー
         If Not Me.ActiveMdiChild Is Nothing Then
             Dim activeCtl As Control
             activeCtl = Me.ActiveMdiChild.ActiveControl
@@ -472,7 +472,7 @@ Partial Public Class MainForm
         End If
 
     End Sub
-    Private Sub MenuPaste_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem18.Click     '貼付
+    Private Sub MenuPaste_Click(ByVal sender As Object, ByVal e As EventArgs) Handles EditMenu_Paste.Click     '貼付
         If Not Me.ActiveMdiChild Is Nothing Then
             Dim activeCtl As Control
             activeCtl = Me.ActiveMdiChild.ActiveControl
@@ -507,7 +507,7 @@ Partial Public Class MainForm
             End Select
         End If
     End Sub
-    Private Sub MenuCut_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem16.Click	'切取
+    Private Sub MenuCut_Click(ByVal sender As Object, ByVal e As EventArgs) Handles EditMenu_Cut.Click	'切取
         If Not Me.ActiveMdiChild Is Nothing Then
             Dim activeCtl As Control
             activeCtl = Me.ActiveMdiChild.ActiveControl

@@ -9,8 +9,8 @@ Partial Class MainForm
         Me._components = New System.ComponentModel.Container
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(MainForm))
         Me.MenuStrip = New System.Windows.Forms.MenuStrip
-        Me.MenuItem13 = New System.Windows.Forms.ToolStripMenuItem
-        Me.MenuItem12 = New System.Windows.Forms.ToolStripMenuItem
+        Me.FileMenu = New System.Windows.Forms.ToolStripMenuItem
+        Me.FileMenu_New = New System.Windows.Forms.ToolStripMenuItem
         Me.MenuItemSeventeen = New System.Windows.Forms.ToolStripMenuItem
         Me.MenuItemEighteen = New System.Windows.Forms.ToolStripMenuItem
         Me.MenuItemNineteen = New System.Windows.Forms.ToolStripMenuItem
@@ -19,25 +19,25 @@ Partial Class MainForm
         Me.SeparatorTen = New System.Windows.Forms.ToolStripSeparator
         Me.MenuItemTwentyOne = New System.Windows.Forms.ToolStripMenuItem
         Me.MenuItemTwentyTwo = New System.Windows.Forms.ToolStripMenuItem
-        Me.Separator04 = New System.Windows.Forms.ToolStripSeparator
+        Me.ToolStripSeparator3 = New System.Windows.Forms.ToolStripSeparator
         Me.MenuItemTwentyThree = New System.Windows.Forms.ToolStripMenuItem
         Me.MenuItemTwentyFour = New System.Windows.Forms.ToolStripMenuItem
         Me.MenuItemTwentyFive = New System.Windows.Forms.ToolStripMenuItem
         Me.MenuItemTwentySix = New System.Windows.Forms.ToolStripMenuItem
         Me.SeparatorEleven = New System.Windows.Forms.ToolStripSeparator
-        Me.MenuItem14 = New System.Windows.Forms.ToolStripMenuItem
-        Me.Separator02 = New System.Windows.Forms.ToolStripSeparator
-        Me.MenuItem09 = New System.Windows.Forms.ToolStripMenuItem
-        Me.MenuItem08 = New System.Windows.Forms.ToolStripMenuItem
-        Me.MenuItem11 = New System.Windows.Forms.ToolStripMenuItem
-        Me.Separator03 = New System.Windows.Forms.ToolStripSeparator
-        Me.MenuItem10 = New System.Windows.Forms.ToolStripMenuItem
-        Me.MenuItem15 = New System.Windows.Forms.ToolStripMenuItem
-        Me.MenuItem16 = New System.Windows.Forms.ToolStripMenuItem
-        Me.MenuItem17 = New System.Windows.Forms.ToolStripMenuItem
-        Me.MenuItem18 = New System.Windows.Forms.ToolStripMenuItem
-        Me.Separator05 = New System.Windows.Forms.ToolStripSeparator
-        Me.MenuItem19 = New System.Windows.Forms.ToolStripMenuItem
+        Me.FileMenu_Save = New System.Windows.Forms.ToolStripMenuItem
+        Me.ToolStripSeparator4 = New System.Windows.Forms.ToolStripSeparator
+        Me.FileMenu_Print = New System.Windows.Forms.ToolStripMenuItem
+        Me.FileMenu_PrintPreview = New System.Windows.Forms.ToolStripMenuItem
+        Me.FileMenu_PrintSetup = New System.Windows.Forms.ToolStripMenuItem
+        Me.ToolStripSeparator5 = New System.Windows.Forms.ToolStripSeparator
+        Me.FileMenu_Exit = New System.Windows.Forms.ToolStripMenuItem
+        Me.EditMenu = New System.Windows.Forms.ToolStripMenuItem
+        Me.EditMenu_Cut = New System.Windows.Forms.ToolStripMenuItem
+        Me.EditMenu_Copy = New System.Windows.Forms.ToolStripMenuItem
+        Me.EditMenu_Paste = New System.Windows.Forms.ToolStripMenuItem
+        Me.ToolStripSeparator7 = New System.Windows.Forms.ToolStripSeparator
+        Me.EditMenu_SelectAll = New System.Windows.Forms.ToolStripMenuItem
         Me.SeparatorSix = New System.Windows.Forms.ToolStripSeparator
         Me.MenuItemFifteen = New System.Windows.Forms.ToolStripMenuItem
         Me.SeparatorSeven = New System.Windows.Forms.ToolStripSeparator
@@ -50,11 +50,11 @@ Partial Class MainForm
         Me.MenuItemNine = New System.Windows.Forms.ToolStripMenuItem
         Me.MenuItemTen = New System.Windows.Forms.ToolStripMenuItem
         Me.MenuItemTwentyNine = New System.Windows.Forms.ToolStripMenuItem
-        Me.MenuItem20 = New System.Windows.Forms.ToolStripMenuItem
+        Me.ViewMenu = New System.Windows.Forms.ToolStripMenuItem
         Me.MenuItemTwentyEight = New System.Windows.Forms.ToolStripMenuItem
         Me.SeparatorTwelve = New System.Windows.Forms.ToolStripSeparator
-        Me.MenuItem21 = New System.Windows.Forms.ToolStripMenuItem
-        Me.MenuItem22 = New System.Windows.Forms.ToolStripMenuItem
+        Me.ViewMenu_Denpyo = New System.Windows.Forms.ToolStripMenuItem
+        Me.ViewMenu_Tokuisaki = New System.Windows.Forms.ToolStripMenuItem
         Me.MenuItemFour = New System.Windows.Forms.ToolStripMenuItem
         Me.SeparatorFour = New System.Windows.Forms.ToolStripSeparator
         Me.MenuItemFive = New System.Windows.Forms.ToolStripMenuItem
@@ -63,7 +63,7 @@ Partial Class MainForm
         Me.MenuItemThirteen = New System.Windows.Forms.ToolStripMenuItem
         Me.SeparatorFive = New System.Windows.Forms.ToolStripSeparator
         Me.MenuItemFourteen = New System.Windows.Forms.ToolStripMenuItem
-        Me.MenuItem23 = New System.Windows.Forms.ToolStripMenuItem
+        Me.ToolsMenu = New System.Windows.Forms.ToolStripMenuItem
         Me.MenuItemThirtyTwo = New System.Windows.Forms.ToolStripMenuItem
         Me.MenuItemThirtyThree = New System.Windows.Forms.ToolStripMenuItem
         Me.MenuItemThirtyFour = New System.Windows.Forms.ToolStripMenuItem
@@ -78,67 +78,67 @@ Partial Class MainForm
         Me.MenuItemThirtySeven = New System.Windows.Forms.ToolStripMenuItem
         Me.ImportSetMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.SeparatorSixteen = New System.Windows.Forms.ToolStripSeparator
-        Me.MenuItem07 = New System.Windows.Forms.ToolStripMenuItem
-        Me.MenuItem06 = New System.Windows.Forms.ToolStripMenuItem
-        Me.MenuItem05 = New System.Windows.Forms.ToolStripMenuItem
-        Me.MenuItem02 = New System.Windows.Forms.ToolStripMenuItem
+        Me.ToolsMenu_Options = New System.Windows.Forms.ToolStripMenuItem
+        Me.WindowsMenu = New System.Windows.Forms.ToolStripMenuItem
+        Me.WindowsMenu_CloseAll = New System.Windows.Forms.ToolStripMenuItem
+        Me.HelpMenu = New System.Windows.Forms.ToolStripMenuItem
         Me.HelpMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.MenuItem01 = New System.Windows.Forms.ToolStripMenuItem
-        Me.MenuItem03 = New System.Windows.Forms.ToolStripMenuItem
-        Me.Separator01 = New System.Windows.Forms.ToolStripSeparator
-        Me.MenuItem04 = New System.Windows.Forms.ToolStripMenuItem
+        Me.ContentsToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.IndexToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.ToolStripSeparator8 = New System.Windows.Forms.ToolStripSeparator
+        Me.HelpMenu_About = New System.Windows.Forms.ToolStripMenuItem
         Me.LicenseKeyMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.HomePageMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.StatusStrip = New System.Windows.Forms.StatusStrip
-        Me.StatusLabel01 = New System.Windows.Forms.ToolStripStatusLabel
+        Me.ToolStripStatusLabel_L1 = New System.Windows.Forms.ToolStripStatusLabel
         Me.ProgressBar = New System.Windows.Forms.ToolStripProgressBar
-        Me.StatusLabel02 = New System.Windows.Forms.ToolStripStatusLabel
-        Me.StatusLabel03 = New System.Windows.Forms.ToolStripStatusLabel
+        Me.ToolStripStatusLabel_R2 = New System.Windows.Forms.ToolStripStatusLabel
+        Me.ToolStripStatusLabel_R1 = New System.Windows.Forms.ToolStripStatusLabel
         Me.ToolStrip = New System.Windows.Forms.ToolStrip
-        Me.DropDownButton01 = New System.Windows.Forms.ToolStripDropDownButton
+        Me.Tool_View = New System.Windows.Forms.ToolStripDropDownButton
         Me.MenuItemThirtyOne = New System.Windows.Forms.ToolStripMenuItem
         Me.SeparatorThirteen = New System.Windows.Forms.ToolStripSeparator
-        Me.MenuItem24 = New System.Windows.Forms.ToolStripMenuItem
-        Me.MenuItem25 = New System.Windows.Forms.ToolStripMenuItem
-        Me.MenuItem26 = New System.Windows.Forms.ToolStripMenuItem
-        Me.Separator06 = New System.Windows.Forms.ToolStripSeparator
-        Me.MenuItem27 = New System.Windows.Forms.ToolStripMenuItem
-        Me.MenuItem28 = New System.Windows.Forms.ToolStripMenuItem
-        Me.MenuItem29 = New System.Windows.Forms.ToolStripMenuItem
-        Me.MenuItem30 = New System.Windows.Forms.ToolStripMenuItem
-        Me.Separator07 = New System.Windows.Forms.ToolStripSeparator
-        Me.MenuItem31 = New System.Windows.Forms.ToolStripMenuItem
-        Me.Separator08 = New System.Windows.Forms.ToolStripSeparator
-        Me.ToolButton01 = New System.Windows.Forms.ToolStripButton
-        Me.Separator09 = New System.Windows.Forms.ToolStripSeparator
-        Me.ToolButton02 = New System.Windows.Forms.ToolStripButton
-        Me.DropDownButton02 = New System.Windows.Forms.ToolStripDropDownButton
-        Me.MenuItem32 = New System.Windows.Forms.ToolStripMenuItem
-        Me.MenuItem33 = New System.Windows.Forms.ToolStripMenuItem
-        Me.MenuItem34 = New System.Windows.Forms.ToolStripMenuItem
+        Me.Tool_View_Denpyo = New System.Windows.Forms.ToolStripMenuItem
+        Me.Tool_View_Tokuisaki = New System.Windows.Forms.ToolStripMenuItem
+        Me.Tool_View_Items = New System.Windows.Forms.ToolStripMenuItem
+        Me.ToolStripSeparator2 = New System.Windows.Forms.ToolStripSeparator
+        Me.Tool_View_Sum = New System.Windows.Forms.ToolStripMenuItem
+        Me.Tool_View_Sum_TokuisakiUriSum_1 = New System.Windows.Forms.ToolStripMenuItem
+        Me.Tool_View_Sum_DayUriSum_1 = New System.Windows.Forms.ToolStripMenuItem
+        Me.Tool_View_Sum_DayDenpyoUriSum_1 = New System.Windows.Forms.ToolStripMenuItem
+        Me.ToolStripSeparator1 = New System.Windows.Forms.ToolStripSeparator
+        Me.Tool_View_Nyukin = New System.Windows.Forms.ToolStripMenuItem
+        Me.Tool_Etc1 = New System.Windows.Forms.ToolStripSeparator
+        Me.Tool_Search = New System.Windows.Forms.ToolStripButton
+        Me.Tool_Etc2 = New System.Windows.Forms.ToolStripSeparator
+        Me.Tool_Save = New System.Windows.Forms.ToolStripButton
+        Me.Tool_New = New System.Windows.Forms.ToolStripDropDownButton
+        Me.Tool_New_Mitumori = New System.Windows.Forms.ToolStripMenuItem
+        Me.Tool_New_Nouhin = New System.Windows.Forms.ToolStripMenuItem
+        Me.Tool_New_Seikyu = New System.Windows.Forms.ToolStripMenuItem
         Me.NewMenuSeparator = New System.Windows.Forms.ToolStripSeparator
         Me.NewCustomerMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.NewSeparator = New System.Windows.Forms.ToolStripSeparator
         Me.NewItemSoloMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.NewSetMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.DropDownButton03 = New System.Windows.Forms.ToolStripDropDownButton
-        Me.MenuItem35 = New System.Windows.Forms.ToolStripMenuItem
-        Me.MenuItem36 = New System.Windows.Forms.ToolStripMenuItem
-        Me.MenuItem37 = New System.Windows.Forms.ToolStripMenuItem
-        Me.ToolButton03 = New System.Windows.Forms.ToolStripButton
-        Me.ToolButton04 = New System.Windows.Forms.ToolStripButton
-        Me.Separator10 = New System.Windows.Forms.ToolStripSeparator
+        Me.Tool_Copy = New System.Windows.Forms.ToolStripDropDownButton
+        Me.Tool_Copy_Mitumori = New System.Windows.Forms.ToolStripMenuItem
+        Me.Tool_Copy_Nouhin = New System.Windows.Forms.ToolStripMenuItem
+        Me.Tool_Copy_Seikyu = New System.Windows.Forms.ToolStripMenuItem
+        Me.Tool_Edit = New System.Windows.Forms.ToolStripButton
+        Me.Tool_Delete = New System.Windows.Forms.ToolStripButton
+        Me.Tool_Etc3 = New System.Windows.Forms.ToolStripSeparator
         Me.ButtonThree = New System.Windows.Forms.ToolStripButton
-        Me.ToolButton05 = New System.Windows.Forms.ToolStripButton
-        Me.Separator11 = New System.Windows.Forms.ToolStripSeparator
-        Me.DropDownButton04 = New System.Windows.Forms.ToolStripDropDownButton
-        Me.MenuItem38 = New System.Windows.Forms.ToolStripMenuItem
-        Me.MenuItem39 = New System.Windows.Forms.ToolStripMenuItem
-        Me.MenuItem40 = New System.Windows.Forms.ToolStripMenuItem
-        Me.MenuItem41 = New System.Windows.Forms.ToolStripMenuItem
+        Me.Tool_Print_Etc = New System.Windows.Forms.ToolStripButton
+        Me.Tool_Etc4 = New System.Windows.Forms.ToolStripSeparator
+        Me.Tool_Grid = New System.Windows.Forms.ToolStripDropDownButton
+        Me.Tool_Grid_SpaceInsert = New System.Windows.Forms.ToolStripMenuItem
+        Me.Tool_Grid_SpaceInsert_Up = New System.Windows.Forms.ToolStripMenuItem
+        Me.Tool_Grid_SpaceInsert_Down = New System.Windows.Forms.ToolStripMenuItem
+        Me.Tool_Grid_Delete = New System.Windows.Forms.ToolStripMenuItem
         Me.MenuItemThirty = New System.Windows.Forms.ToolStripMenuItem
-        Me.Separator12 = New System.Windows.Forms.ToolStripSeparator
-        Me.ToolButton06 = New System.Windows.Forms.ToolStripButton
+        Me.Tool_Etc5 = New System.Windows.Forms.ToolStripSeparator
+        Me.Tool_Company = New System.Windows.Forms.ToolStripButton
         Me.DropDownButton = New System.Windows.Forms.ToolStripDropDownButton
         Me.MenuItemOne = New System.Windows.Forms.ToolStripMenuItem
         Me.MenuItemTwo = New System.Windows.Forms.ToolStripMenuItem
@@ -161,30 +161,30 @@ Partial Class MainForm
         '
         'MenuStrip
         '
-        Me.MenuStrip.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.MenuItem13, Me.MenuItem15, Me.MenuItem20, Me.MenuItem23, Me.MenuItem06, Me.MenuItem02})
+        Me.MenuStrip.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FileMenu, Me.EditMenu, Me.ViewMenu, Me.ToolsMenu, Me.WindowsMenu, Me.HelpMenu})
         Me.MenuStrip.Location = New System.Drawing.Point(0, 0)
-        Me.MenuStrip.MdiWindowListItem = Me.MenuItem06
+        Me.MenuStrip.MdiWindowListItem = Me.WindowsMenu
         Me.MenuStrip.Name = "MenuStrip"
         Me.MenuStrip.Size = New System.Drawing.Size(993, 26)
         Me.MenuStrip.TabIndex = 5
         Me.MenuStrip.Text = "MenuStrip"
         '
-        'MenuItem13
+        'FileMenu
         '
-        Me.MenuItem13.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.MenuItem12, Me.Separator04, Me.MenuItemTwentyThree, Me.SeparatorEleven, Me.MenuItem14, Me.Separator02, Me.MenuItem09, Me.MenuItem08, Me.MenuItem11, Me.Separator03, Me.MenuItem10})
-        Me.MenuItem13.ImageTransparentColor = System.Drawing.SystemColors.ActiveBorder
-        Me.MenuItem13.Name = "FileMenu"
-        Me.MenuItem13.Size = New System.Drawing.Size(85, 22)
-        Me.MenuItem13.Text = "ファイル(&F)"
+        Me.FileMenu.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FileMenu_New, Me.ToolStripSeparator3, Me.MenuItemTwentyThree, Me.SeparatorEleven, Me.FileMenu_Save, Me.ToolStripSeparator4, Me.FileMenu_Print, Me.FileMenu_PrintPreview, Me.FileMenu_PrintSetup, Me.ToolStripSeparator5, Me.FileMenu_Exit})
+        Me.FileMenu.ImageTransparentColor = System.Drawing.SystemColors.ActiveBorder
+        Me.FileMenu.Name = "FileMenu"
+        Me.FileMenu.Size = New System.Drawing.Size(85, 22)
+        Me.FileMenu.Text = "ファイル(&F)"
         '
-        'MenuItem12
+        'FileMenu_New
         '
-        Me.MenuItem12.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.MenuItemSeventeen, Me.MenuItemEighteen, Me.MenuItemNineteen, Me.SeparatorNine, Me.MenuItemTwenty, Me.SeparatorTen, Me.MenuItemTwentyOne, Me.MenuItemTwentyTwo})
-        Me.MenuItem12.Image = CType(resources.GetObject("FileMenu_New.Image"), System.Drawing.Image)
-        Me.MenuItem12.ImageTransparentColor = System.Drawing.Color.Black
-        Me.MenuItem12.Name = "FileMenu_New"
-        Me.MenuItem12.Size = New System.Drawing.Size(226, 22)
-        Me.MenuItem12.Text = "新規作成(&N)"
+        Me.FileMenu_New.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.MenuItemSeventeen, Me.MenuItemEighteen, Me.MenuItemNineteen, Me.SeparatorNine, Me.MenuItemTwenty, Me.SeparatorTen, Me.MenuItemTwentyOne, Me.MenuItemTwentyTwo})
+        Me.FileMenu_New.Image = CType(resources.GetObject("FileMenu_New.Image"), System.Drawing.Image)
+        Me.FileMenu_New.ImageTransparentColor = System.Drawing.Color.Black
+        Me.FileMenu_New.Name = "FileMenu_New"
+        Me.FileMenu_New.Size = New System.Drawing.Size(226, 22)
+        Me.FileMenu_New.Text = "新規作成(&N)"
         '
         'MenuItemSeventeen
         '
@@ -238,10 +238,10 @@ Partial Class MainForm
         Me.MenuItemTwentyTwo.Size = New System.Drawing.Size(136, 22)
         Me.MenuItemTwentyTwo.Text = "セット商品"
         '
-        'Separator04
+        'ToolStripSeparator3
         '
-        Me.Separator04.Name = "ToolStripSeparator3"
-        Me.Separator04.Size = New System.Drawing.Size(223, 6)
+        Me.ToolStripSeparator3.Name = "ToolStripSeparator3"
+        Me.ToolStripSeparator3.Size = New System.Drawing.Size(223, 6)
         '
         'MenuItemTwentyThree
         '
@@ -278,105 +278,105 @@ Partial Class MainForm
         Me.SeparatorEleven.Name = "ToolStripSeparator18"
         Me.SeparatorEleven.Size = New System.Drawing.Size(223, 6)
         '
-        'MenuItem14
+        'FileMenu_Save
         '
-        Me.MenuItem14.Image = CType(resources.GetObject("FileMenu_Save.Image"), System.Drawing.Image)
-        Me.MenuItem14.ImageTransparentColor = System.Drawing.Color.Black
-        Me.MenuItem14.Name = "FileMenu_Save"
-        Me.MenuItem14.Size = New System.Drawing.Size(226, 22)
-        Me.MenuItem14.Text = "保存(&S)"
+        Me.FileMenu_Save.Image = CType(resources.GetObject("FileMenu_Save.Image"), System.Drawing.Image)
+        Me.FileMenu_Save.ImageTransparentColor = System.Drawing.Color.Black
+        Me.FileMenu_Save.Name = "FileMenu_Save"
+        Me.FileMenu_Save.Size = New System.Drawing.Size(226, 22)
+        Me.FileMenu_Save.Text = "保存(&S)"
         '
-        'Separator02
+        'ToolStripSeparator4
         '
-        Me.Separator02.Name = "ToolStripSeparator4"
-        Me.Separator02.Size = New System.Drawing.Size(223, 6)
+        Me.ToolStripSeparator4.Name = "ToolStripSeparator4"
+        Me.ToolStripSeparator4.Size = New System.Drawing.Size(223, 6)
         '
-        'MenuItem09
+        'FileMenu_Print
         '
-        Me.MenuItem09.Image = CType(resources.GetObject("FileMenu_Print.Image"), System.Drawing.Image)
-        Me.MenuItem09.ImageTransparentColor = System.Drawing.Color.Black
-        Me.MenuItem09.Name = "FileMenu_Print"
-        Me.MenuItem09.Size = New System.Drawing.Size(226, 22)
-        Me.MenuItem09.Text = "印刷(&P)"
+        Me.FileMenu_Print.Image = CType(resources.GetObject("FileMenu_Print.Image"), System.Drawing.Image)
+        Me.FileMenu_Print.ImageTransparentColor = System.Drawing.Color.Black
+        Me.FileMenu_Print.Name = "FileMenu_Print"
+        Me.FileMenu_Print.Size = New System.Drawing.Size(226, 22)
+        Me.FileMenu_Print.Text = "印刷(&P)"
         '
-        'MenuItem08
+        'FileMenu_PrintPreview
         '
-        Me.MenuItem08.Image = CType(resources.GetObject("FileMenu_PrintPreview.Image"), System.Drawing.Image)
-        Me.MenuItem08.ImageTransparentColor = System.Drawing.Color.Black
-        Me.MenuItem08.Name = "FileMenu_PrintPreview"
-        Me.MenuItem08.Size = New System.Drawing.Size(226, 22)
-        Me.MenuItem08.Text = "印刷プレビュー(&V)"
-        Me.MenuItem08.Visible = False
+        Me.FileMenu_PrintPreview.Image = CType(resources.GetObject("FileMenu_PrintPreview.Image"), System.Drawing.Image)
+        Me.FileMenu_PrintPreview.ImageTransparentColor = System.Drawing.Color.Black
+        Me.FileMenu_PrintPreview.Name = "FileMenu_PrintPreview"
+        Me.FileMenu_PrintPreview.Size = New System.Drawing.Size(226, 22)
+        Me.FileMenu_PrintPreview.Text = "印刷プレビュー(&V)"
+        Me.FileMenu_PrintPreview.Visible = False
         '
-        'MenuItem11
+        'FileMenu_PrintSetup
         '
-        Me.MenuItem11.Name = "FileMenu_PrintSetup"
-        Me.MenuItem11.Size = New System.Drawing.Size(226, 22)
-        Me.MenuItem11.Text = "印刷設定"
-        Me.MenuItem11.Visible = False
+        Me.FileMenu_PrintSetup.Name = "FileMenu_PrintSetup"
+        Me.FileMenu_PrintSetup.Size = New System.Drawing.Size(226, 22)
+        Me.FileMenu_PrintSetup.Text = "印刷設定"
+        Me.FileMenu_PrintSetup.Visible = False
         '
-        'Separator03
+        'ToolStripSeparator5
         '
-        Me.Separator03.Name = "ToolStripSeparator5"
-        Me.Separator03.Size = New System.Drawing.Size(223, 6)
+        Me.ToolStripSeparator5.Name = "ToolStripSeparator5"
+        Me.ToolStripSeparator5.Size = New System.Drawing.Size(223, 6)
         '
-        'MenuItem10
+        'FileMenu_Exit
         '
-        Me.MenuItem10.Image = CType(resources.GetObject("FileMenu_Exit.Image"), System.Drawing.Image)
-        Me.MenuItem10.Name = "FileMenu_Exit"
-        Me.MenuItem10.Size = New System.Drawing.Size(226, 22)
-        Me.MenuItem10.Text = "アプリケーションの終了(&X)"
+        Me.FileMenu_Exit.Image = CType(resources.GetObject("FileMenu_Exit.Image"), System.Drawing.Image)
+        Me.FileMenu_Exit.Name = "FileMenu_Exit"
+        Me.FileMenu_Exit.Size = New System.Drawing.Size(226, 22)
+        Me.FileMenu_Exit.Text = "アプリケーションの終了(&X)"
         '
-        'MenuItem15
+        'EditMenu
         '
-        Me.MenuItem15.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.MenuItem16, Me.MenuItem17, Me.MenuItem18, Me.Separator05, Me.MenuItem19, Me.SeparatorSix, Me.MenuItemFifteen, Me.SeparatorSeven, Me.MenuItemTwentySeven, Me.MenuItemSixteen, Me.SeparatorEight, Me.MenuItemSix})
-        Me.MenuItem15.Name = "EditMenu"
-        Me.MenuItem15.Size = New System.Drawing.Size(61, 22)
-        Me.MenuItem15.Text = "編集(&E)"
+        Me.EditMenu.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.EditMenu_Cut, Me.EditMenu_Copy, Me.EditMenu_Paste, Me.ToolStripSeparator7, Me.EditMenu_SelectAll, Me.SeparatorSix, Me.MenuItemFifteen, Me.SeparatorSeven, Me.MenuItemTwentySeven, Me.MenuItemSixteen, Me.SeparatorEight, Me.MenuItemSix})
+        Me.EditMenu.Name = "EditMenu"
+        Me.EditMenu.Size = New System.Drawing.Size(61, 22)
+        Me.EditMenu.Text = "編集(&E)"
         '
-        'MenuItem16
+        'EditMenu_Cut
         '
-        Me.MenuItem16.Image = CType(resources.GetObject("EditMenu_Cut.Image"), System.Drawing.Image)
-        Me.MenuItem16.ImageTransparentColor = System.Drawing.Color.Black
-        Me.MenuItem16.Name = "EditMenu_Cut"
-        Me.MenuItem16.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.X), System.Windows.Forms.Keys)
-        Me.MenuItem16.Size = New System.Drawing.Size(201, 22)
-        Me.MenuItem16.Text = "切り取り(&T)"
-        Me.MenuItem16.Visible = False
+        Me.EditMenu_Cut.Image = CType(resources.GetObject("EditMenu_Cut.Image"), System.Drawing.Image)
+        Me.EditMenu_Cut.ImageTransparentColor = System.Drawing.Color.Black
+        Me.EditMenu_Cut.Name = "EditMenu_Cut"
+        Me.EditMenu_Cut.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.X), System.Windows.Forms.Keys)
+        Me.EditMenu_Cut.Size = New System.Drawing.Size(201, 22)
+        Me.EditMenu_Cut.Text = "切り取り(&T)"
+        Me.EditMenu_Cut.Visible = False
         '
-        'MenuItem17
+        'EditMenu_Copy
         '
-        Me.MenuItem17.Image = CType(resources.GetObject("EditMenu_Copy.Image"), System.Drawing.Image)
-        Me.MenuItem17.ImageTransparentColor = System.Drawing.Color.Black
-        Me.MenuItem17.Name = "EditMenu_Copy"
-        Me.MenuItem17.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.C), System.Windows.Forms.Keys)
-        Me.MenuItem17.Size = New System.Drawing.Size(201, 22)
-        Me.MenuItem17.Text = "コピー(&C)"
-        Me.MenuItem17.Visible = False
+        Me.EditMenu_Copy.Image = CType(resources.GetObject("EditMenu_Copy.Image"), System.Drawing.Image)
+        Me.EditMenu_Copy.ImageTransparentColor = System.Drawing.Color.Black
+        Me.EditMenu_Copy.Name = "EditMenu_Copy"
+        Me.EditMenu_Copy.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.C), System.Windows.Forms.Keys)
+        Me.EditMenu_Copy.Size = New System.Drawing.Size(201, 22)
+        Me.EditMenu_Copy.Text = "コピー(&C)"
+        Me.EditMenu_Copy.Visible = False
         '
-        'MenuItem18
+        'EditMenu_Paste
         '
-        Me.MenuItem18.Image = CType(resources.GetObject("EditMenu_Paste.Image"), System.Drawing.Image)
-        Me.MenuItem18.ImageTransparentColor = System.Drawing.Color.Black
-        Me.MenuItem18.Name = "EditMenu_Paste"
-        Me.MenuItem18.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.V), System.Windows.Forms.Keys)
-        Me.MenuItem18.Size = New System.Drawing.Size(201, 22)
-        Me.MenuItem18.Text = "貼り付け(&P)"
-        Me.MenuItem18.Visible = False
+        Me.EditMenu_Paste.Image = CType(resources.GetObject("EditMenu_Paste.Image"), System.Drawing.Image)
+        Me.EditMenu_Paste.ImageTransparentColor = System.Drawing.Color.Black
+        Me.EditMenu_Paste.Name = "EditMenu_Paste"
+        Me.EditMenu_Paste.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.V), System.Windows.Forms.Keys)
+        Me.EditMenu_Paste.Size = New System.Drawing.Size(201, 22)
+        Me.EditMenu_Paste.Text = "貼り付け(&P)"
+        Me.EditMenu_Paste.Visible = False
         '
-        'Separator05
+        'ToolStripSeparator7
         '
-        Me.Separator05.Name = "ToolStripSeparator7"
-        Me.Separator05.Size = New System.Drawing.Size(198, 6)
-        Me.Separator05.Visible = False
+        Me.ToolStripSeparator7.Name = "ToolStripSeparator7"
+        Me.ToolStripSeparator7.Size = New System.Drawing.Size(198, 6)
+        Me.ToolStripSeparator7.Visible = False
         '
-        'MenuItem19
+        'EditMenu_SelectAll
         '
-        Me.MenuItem19.Name = "EditMenu_SelectAll"
-        Me.MenuItem19.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.A), System.Windows.Forms.Keys)
-        Me.MenuItem19.Size = New System.Drawing.Size(201, 22)
-        Me.MenuItem19.Text = "すべて選択(&A)"
-        Me.MenuItem19.Visible = False
+        Me.EditMenu_SelectAll.Name = "EditMenu_SelectAll"
+        Me.EditMenu_SelectAll.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.A), System.Windows.Forms.Keys)
+        Me.EditMenu_SelectAll.Size = New System.Drawing.Size(201, 22)
+        Me.EditMenu_SelectAll.Text = "すべて選択(&A)"
+        Me.EditMenu_SelectAll.Visible = False
         '
         'SeparatorSix
         '
@@ -464,12 +464,12 @@ Partial Class MainForm
         Me.MenuItemTwentyNine.Size = New System.Drawing.Size(151, 22)
         Me.MenuItemTwentyNine.Text = "行内容クリア"
         '
-        'MenuItem20
+        'ViewMenu
         '
-        Me.MenuItem20.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.MenuItemTwentyEight, Me.SeparatorTwelve, Me.MenuItem21, Me.MenuItem22, Me.MenuItemFour, Me.SeparatorFour, Me.MenuItemFive, Me.SeparatorFive, Me.MenuItemFourteen})
-        Me.MenuItem20.Name = "ViewMenu"
-        Me.MenuItem20.Size = New System.Drawing.Size(62, 22)
-        Me.MenuItem20.Text = "表示(&V)"
+        Me.ViewMenu.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.MenuItemTwentyEight, Me.SeparatorTwelve, Me.ViewMenu_Denpyo, Me.ViewMenu_Tokuisaki, Me.MenuItemFour, Me.SeparatorFour, Me.MenuItemFive, Me.SeparatorFive, Me.MenuItemFourteen})
+        Me.ViewMenu.Name = "ViewMenu"
+        Me.ViewMenu.Size = New System.Drawing.Size(62, 22)
+        Me.ViewMenu.Text = "表示(&V)"
         '
         'MenuItemTwentyEight
         '
@@ -482,19 +482,19 @@ Partial Class MainForm
         Me.SeparatorTwelve.Name = "ToolStripSeparator11"
         Me.SeparatorTwelve.Size = New System.Drawing.Size(152, 6)
         '
-        'MenuItem21
+        'ViewMenu_Denpyo
         '
-        Me.MenuItem21.Image = CType(resources.GetObject("ViewMenu_Denpyo.Image"), System.Drawing.Image)
-        Me.MenuItem21.Name = "ViewMenu_Denpyo"
-        Me.MenuItem21.Size = New System.Drawing.Size(155, 22)
-        Me.MenuItem21.Text = "伝票一覧(&D)"
+        Me.ViewMenu_Denpyo.Image = CType(resources.GetObject("ViewMenu_Denpyo.Image"), System.Drawing.Image)
+        Me.ViewMenu_Denpyo.Name = "ViewMenu_Denpyo"
+        Me.ViewMenu_Denpyo.Size = New System.Drawing.Size(155, 22)
+        Me.ViewMenu_Denpyo.Text = "伝票一覧(&D)"
         '
-        'MenuItem22
+        'ViewMenu_Tokuisaki
         '
-        Me.MenuItem22.Image = CType(resources.GetObject("ViewMenu_Tokuisaki.Image"), System.Drawing.Image)
-        Me.MenuItem22.Name = "ViewMenu_Tokuisaki"
-        Me.MenuItem22.Size = New System.Drawing.Size(155, 22)
-        Me.MenuItem22.Text = "得意先一覧(&T)"
+        Me.ViewMenu_Tokuisaki.Image = CType(resources.GetObject("ViewMenu_Tokuisaki.Image"), System.Drawing.Image)
+        Me.ViewMenu_Tokuisaki.Name = "ViewMenu_Tokuisaki"
+        Me.ViewMenu_Tokuisaki.Size = New System.Drawing.Size(155, 22)
+        Me.ViewMenu_Tokuisaki.Text = "得意先一覧(&T)"
         '
         'MenuItemFour
         '
@@ -545,12 +545,12 @@ Partial Class MainForm
         Me.MenuItemFourteen.Size = New System.Drawing.Size(155, 22)
         Me.MenuItemFourteen.Text = "入金確認表(&N)"
         '
-        'MenuItem23
+        'ToolsMenu
         '
-        Me.MenuItem23.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.MenuItemThirtyTwo, Me.MenuItemThirtyThree, Me.MenuItemThirtyFour, Me.SeparatorFourteen, Me.MenuItemThree, Me.SeparatorThree, Me.MenuItemThirtyFive, Me.SeparatorSixteen, Me.MenuItem07})
-        Me.MenuItem23.Name = "ToolsMenu"
-        Me.MenuItem23.Size = New System.Drawing.Size(74, 22)
-        Me.MenuItem23.Text = "ツール(&T)"
+        Me.ToolsMenu.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.MenuItemThirtyTwo, Me.MenuItemThirtyThree, Me.MenuItemThirtyFour, Me.SeparatorFourteen, Me.MenuItemThree, Me.SeparatorThree, Me.MenuItemThirtyFive, Me.SeparatorSixteen, Me.ToolsMenu_Options})
+        Me.ToolsMenu.Name = "ToolsMenu"
+        Me.ToolsMenu.Size = New System.Drawing.Size(74, 22)
+        Me.ToolsMenu.Text = "ツール(&T)"
         '
         'MenuItemThirtyTwo
         '
@@ -636,33 +636,33 @@ Partial Class MainForm
         Me.SeparatorSixteen.Name = "ToolStripSeparator21"
         Me.SeparatorSixteen.Size = New System.Drawing.Size(248, 6)
         '
-        'MenuItem07
+        'ToolsMenu_Options
         '
-        Me.MenuItem07.Image = CType(resources.GetObject("ToolsMenu_Options.Image"), System.Drawing.Image)
-        Me.MenuItem07.ImageTransparentColor = System.Drawing.Color.Black
-        Me.MenuItem07.Name = "ToolsMenu_Options"
-        Me.MenuItem07.Size = New System.Drawing.Size(251, 22)
-        Me.MenuItem07.Text = "自社情報(&C)"
+        Me.ToolsMenu_Options.Image = CType(resources.GetObject("ToolsMenu_Options.Image"), System.Drawing.Image)
+        Me.ToolsMenu_Options.ImageTransparentColor = System.Drawing.Color.Black
+        Me.ToolsMenu_Options.Name = "ToolsMenu_Options"
+        Me.ToolsMenu_Options.Size = New System.Drawing.Size(251, 22)
+        Me.ToolsMenu_Options.Text = "自社情報(&C)"
         '
-        'MenuItem06
+        'WindowsMenu
         '
-        Me.MenuItem06.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.MenuItem05})
-        Me.MenuItem06.Name = "WindowsMenu"
-        Me.MenuItem06.Size = New System.Drawing.Size(102, 22)
-        Me.MenuItem06.Text = "ウィンドウ(&W)"
+        Me.WindowsMenu.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.WindowsMenu_CloseAll})
+        Me.WindowsMenu.Name = "WindowsMenu"
+        Me.WindowsMenu.Size = New System.Drawing.Size(102, 22)
+        Me.WindowsMenu.Text = "ウィンドウ(&W)"
         '
-        'MenuItem05
+        'WindowsMenu_CloseAll
         '
-        Me.MenuItem05.Name = "WindowsMenu_CloseAll"
-        Me.MenuItem05.Size = New System.Drawing.Size(165, 22)
-        Me.MenuItem05.Text = "すべて閉じる(&L)"
+        Me.WindowsMenu_CloseAll.Name = "WindowsMenu_CloseAll"
+        Me.WindowsMenu_CloseAll.Size = New System.Drawing.Size(165, 22)
+        Me.WindowsMenu_CloseAll.Text = "すべて閉じる(&L)"
         '
-        'MenuItem02
+        'HelpMenu
         '
-        Me.MenuItem02.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.HelpMenuItem, Me.MenuItem01, Me.MenuItem03, Me.Separator01, Me.MenuItem04, Me.LicenseKeyMenuItem, Me.HomePageMenuItem})
-        Me.MenuItem02.Name = "HelpMenu"
-        Me.MenuItem02.Size = New System.Drawing.Size(75, 22)
-        Me.MenuItem02.Text = "ヘルプ(&H)"
+        Me.HelpMenu.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.HelpMenuItem, Me.ContentsToolStripMenuItem, Me.IndexToolStripMenuItem, Me.ToolStripSeparator8, Me.HelpMenu_About, Me.LicenseKeyMenuItem, Me.HomePageMenuItem})
+        Me.HelpMenu.Name = "HelpMenu"
+        Me.HelpMenu.Size = New System.Drawing.Size(75, 22)
+        Me.HelpMenu.Text = "ヘルプ(&H)"
         '
         'HelpMenuItem
         '
@@ -670,33 +670,33 @@ Partial Class MainForm
         Me.HelpMenuItem.Size = New System.Drawing.Size(190, 22)
         Me.HelpMenuItem.Text = "ヘルプ（&H）"
         '
-        'MenuItem01
+        'ContentsToolStripMenuItem
         '
-        Me.MenuItem01.Name = "ContentsToolStripMenuItem"
-        Me.MenuItem01.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.F1), System.Windows.Forms.Keys)
-        Me.MenuItem01.Size = New System.Drawing.Size(190, 22)
-        Me.MenuItem01.Text = "目次(&C)"
-        Me.MenuItem01.Visible = False
+        Me.ContentsToolStripMenuItem.Name = "ContentsToolStripMenuItem"
+        Me.ContentsToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.F1), System.Windows.Forms.Keys)
+        Me.ContentsToolStripMenuItem.Size = New System.Drawing.Size(190, 22)
+        Me.ContentsToolStripMenuItem.Text = "目次(&C)"
+        Me.ContentsToolStripMenuItem.Visible = False
         '
-        'MenuItem03
+        'IndexToolStripMenuItem
         '
-        Me.MenuItem03.Image = CType(resources.GetObject("IndexToolStripMenuItem.Image"), System.Drawing.Image)
-        Me.MenuItem03.ImageTransparentColor = System.Drawing.Color.Black
-        Me.MenuItem03.Name = "IndexToolStripMenuItem"
-        Me.MenuItem03.Size = New System.Drawing.Size(190, 22)
-        Me.MenuItem03.Text = "インデックス(&I)"
-        Me.MenuItem03.Visible = False
+        Me.IndexToolStripMenuItem.Image = CType(resources.GetObject("IndexToolStripMenuItem.Image"), System.Drawing.Image)
+        Me.IndexToolStripMenuItem.ImageTransparentColor = System.Drawing.Color.Black
+        Me.IndexToolStripMenuItem.Name = "IndexToolStripMenuItem"
+        Me.IndexToolStripMenuItem.Size = New System.Drawing.Size(190, 22)
+        Me.IndexToolStripMenuItem.Text = "インデックス(&I)"
+        Me.IndexToolStripMenuItem.Visible = False
         '
-        'Separator01
+        'ToolStripSeparator8
         '
-        Me.Separator01.Name = "ToolStripSeparator8"
-        Me.Separator01.Size = New System.Drawing.Size(187, 6)
+        Me.ToolStripSeparator8.Name = "ToolStripSeparator8"
+        Me.ToolStripSeparator8.Size = New System.Drawing.Size(187, 6)
         '
-        'MenuItem04
+        'HelpMenu_About
         '
-        Me.MenuItem04.Name = "HelpMenu_About"
-        Me.MenuItem04.Size = New System.Drawing.Size(190, 22)
-        Me.MenuItem04.Text = "バージョン情報(&A)..."
+        Me.HelpMenu_About.Name = "HelpMenu_About"
+        Me.HelpMenu_About.Size = New System.Drawing.Size(190, 22)
+        Me.HelpMenu_About.Text = "バージョン情報(&A)..."
         '
         'LicenseKeyMenuItem
         '
@@ -713,21 +713,21 @@ Partial Class MainForm
         'StatusStrip
         '
         Me.StatusStrip.Font = New System.Drawing.Font("MS UI Gothic", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.StatusStrip.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.StatusLabel01, Me.ProgressBar, Me.StatusLabel02, Me.StatusLabel03})
+        Me.StatusStrip.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripStatusLabel_L1, Me.ProgressBar, Me.ToolStripStatusLabel_R2, Me.ToolStripStatusLabel_R1})
         Me.StatusStrip.Location = New System.Drawing.Point(0, 402)
         Me.StatusStrip.Name = "StatusStrip"
         Me.StatusStrip.Size = New System.Drawing.Size(993, 22)
         Me.StatusStrip.TabIndex = 7
         Me.StatusStrip.Text = "StatusStrip"
         '
-        'StatusLabel01
+        'ToolStripStatusLabel_L1
         '
-        Me.StatusLabel01.Font = New System.Drawing.Font("MS UI Gothic", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.StatusLabel01.Name = "ToolStripStatusLabel_L1"
-        Me.StatusLabel01.Size = New System.Drawing.Size(852, 17)
-        Me.StatusLabel01.Spring = True
-        Me.StatusLabel01.Text = "状態"
-        Me.StatusLabel01.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.ToolStripStatusLabel_L1.Font = New System.Drawing.Font("MS UI Gothic", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.ToolStripStatusLabel_L1.Name = "ToolStripStatusLabel_L1"
+        Me.ToolStripStatusLabel_L1.Size = New System.Drawing.Size(852, 17)
+        Me.ToolStripStatusLabel_L1.Spring = True
+        Me.ToolStripStatusLabel_L1.Text = "状態"
+        Me.ToolStripStatusLabel_L1.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'ProgressBar
         '
@@ -736,25 +736,25 @@ Partial Class MainForm
         Me.ProgressBar.Step = 1
         Me.ProgressBar.Value = 50
         '
-        'StatusLabel02
+        'ToolStripStatusLabel_R2
         '
-        Me.StatusLabel02.Name = "ToolStripStatusLabel_R2"
-        Me.StatusLabel02.Size = New System.Drawing.Size(12, 17)
-        Me.StatusLabel02.Text = " "
-        Me.StatusLabel02.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.ToolStripStatusLabel_R2.Name = "ToolStripStatusLabel_R2"
+        Me.ToolStripStatusLabel_R2.Size = New System.Drawing.Size(12, 17)
+        Me.ToolStripStatusLabel_R2.Text = " "
+        Me.ToolStripStatusLabel_R2.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'StatusLabel03
+        'ToolStripStatusLabel_R1
         '
-        Me.StatusLabel03.Name = "ToolStripStatusLabel_R1"
-        Me.StatusLabel03.Size = New System.Drawing.Size(12, 17)
-        Me.StatusLabel03.Text = " "
-        Me.StatusLabel03.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.ToolStripStatusLabel_R1.Name = "ToolStripStatusLabel_R1"
+        Me.ToolStripStatusLabel_R1.Size = New System.Drawing.Size(12, 17)
+        Me.ToolStripStatusLabel_R1.Text = " "
+        Me.ToolStripStatusLabel_R1.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
         'ToolStrip
         '
         Me.ToolStrip.BackColor = System.Drawing.SystemColors.Control
         Me.ToolStrip.GripMargin = New System.Windows.Forms.Padding(0)
-        Me.ToolStrip.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.DropDownButton01, Me.Separator08, Me.ToolButton01, Me.Separator09, Me.ToolButton02, Me.DropDownButton02, Me.DropDownButton03, Me.ToolButton03, Me.ToolButton04, Me.Separator10, Me.ButtonThree, Me.ToolButton05, Me.Separator11, Me.DropDownButton04, Me.Separator12, Me.ToolButton06, Me.DropDownButton, Me.ButtonOne, Me.SeparatorOne, Me.ButtonTwo, Me.SeparatorTwo})
+        Me.ToolStrip.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.Tool_View, Me.Tool_Etc1, Me.Tool_Search, Me.Tool_Etc2, Me.Tool_Save, Me.Tool_New, Me.Tool_Copy, Me.Tool_Edit, Me.Tool_Delete, Me.Tool_Etc3, Me.ButtonThree, Me.Tool_Print_Etc, Me.Tool_Etc4, Me.Tool_Grid, Me.Tool_Etc5, Me.Tool_Company, Me.DropDownButton, Me.ButtonOne, Me.SeparatorOne, Me.ButtonTwo, Me.SeparatorTwo})
         Me.ToolStrip.Location = New System.Drawing.Point(0, 26)
         Me.ToolStrip.Name = "ToolStrip"
         Me.ToolStrip.Padding = New System.Windows.Forms.Padding(0)
@@ -762,14 +762,14 @@ Partial Class MainForm
         Me.ToolStrip.TabIndex = 23
         Me.ToolStrip.Text = "ToolStrip"
         '
-        'DropDownButton01
+        'Tool_View
         '
-        Me.DropDownButton01.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.MenuItemThirtyOne, Me.SeparatorThirteen, Me.MenuItem24, Me.MenuItem25, Me.MenuItem26, Me.Separator06, Me.MenuItem27, Me.Separator07, Me.MenuItem31})
-        Me.DropDownButton01.Image = CType(resources.GetObject("Tool_View.Image"), System.Drawing.Image)
-        Me.DropDownButton01.Name = "Tool_View"
-        Me.DropDownButton01.Size = New System.Drawing.Size(85, 38)
-        Me.DropDownButton01.Text = "一覧表示"
-        Me.DropDownButton01.ToolTipText = "一覧表示"
+        Me.Tool_View.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.MenuItemThirtyOne, Me.SeparatorThirteen, Me.Tool_View_Denpyo, Me.Tool_View_Tokuisaki, Me.Tool_View_Items, Me.ToolStripSeparator2, Me.Tool_View_Sum, Me.ToolStripSeparator1, Me.Tool_View_Nyukin})
+        Me.Tool_View.Image = CType(resources.GetObject("Tool_View.Image"), System.Drawing.Image)
+        Me.Tool_View.Name = "Tool_View"
+        Me.Tool_View.Size = New System.Drawing.Size(85, 38)
+        Me.Tool_View.Text = "一覧表示"
+        Me.Tool_View.ToolTipText = "一覧表示"
         '
         'MenuItemThirtyOne
         '
@@ -782,127 +782,127 @@ Partial Class MainForm
         Me.SeparatorThirteen.Name = "ToolStripSeparator19"
         Me.SeparatorThirteen.Size = New System.Drawing.Size(133, 6)
         '
-        'MenuItem24
+        'Tool_View_Denpyo
         '
-        Me.MenuItem24.Image = CType(resources.GetObject("Tool_View_Denpyo.Image"), System.Drawing.Image)
-        Me.MenuItem24.Name = "Tool_View_Denpyo"
-        Me.MenuItem24.Size = New System.Drawing.Size(136, 22)
-        Me.MenuItem24.Text = "伝票"
+        Me.Tool_View_Denpyo.Image = CType(resources.GetObject("Tool_View_Denpyo.Image"), System.Drawing.Image)
+        Me.Tool_View_Denpyo.Name = "Tool_View_Denpyo"
+        Me.Tool_View_Denpyo.Size = New System.Drawing.Size(136, 22)
+        Me.Tool_View_Denpyo.Text = "伝票"
         '
-        'MenuItem25
+        'Tool_View_Tokuisaki
         '
-        Me.MenuItem25.Image = CType(resources.GetObject("Tool_View_Tokuisaki.Image"), System.Drawing.Image)
-        Me.MenuItem25.Name = "Tool_View_Tokuisaki"
-        Me.MenuItem25.Size = New System.Drawing.Size(136, 22)
-        Me.MenuItem25.Text = "得意先"
+        Me.Tool_View_Tokuisaki.Image = CType(resources.GetObject("Tool_View_Tokuisaki.Image"), System.Drawing.Image)
+        Me.Tool_View_Tokuisaki.Name = "Tool_View_Tokuisaki"
+        Me.Tool_View_Tokuisaki.Size = New System.Drawing.Size(136, 22)
+        Me.Tool_View_Tokuisaki.Text = "得意先"
         '
-        'MenuItem26
+        'Tool_View_Items
         '
-        Me.MenuItem26.Image = CType(resources.GetObject("Tool_View_Items.Image"), System.Drawing.Image)
-        Me.MenuItem26.Name = "Tool_View_Items"
-        Me.MenuItem26.Size = New System.Drawing.Size(136, 22)
-        Me.MenuItem26.Text = "商品"
+        Me.Tool_View_Items.Image = CType(resources.GetObject("Tool_View_Items.Image"), System.Drawing.Image)
+        Me.Tool_View_Items.Name = "Tool_View_Items"
+        Me.Tool_View_Items.Size = New System.Drawing.Size(136, 22)
+        Me.Tool_View_Items.Text = "商品"
         '
-        'Separator06
+        'ToolStripSeparator2
         '
-        Me.Separator06.Name = "ToolStripSeparator2"
-        Me.Separator06.Size = New System.Drawing.Size(133, 6)
+        Me.ToolStripSeparator2.Name = "ToolStripSeparator2"
+        Me.ToolStripSeparator2.Size = New System.Drawing.Size(133, 6)
         '
-        'MenuItem27
+        'Tool_View_Sum
         '
-        Me.MenuItem27.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.MenuItem28, Me.MenuItem29, Me.MenuItem30})
-        Me.MenuItem27.Image = CType(resources.GetObject("Tool_View_Sum.Image"), System.Drawing.Image)
-        Me.MenuItem27.Name = "Tool_View_Sum"
-        Me.MenuItem27.Size = New System.Drawing.Size(136, 22)
-        Me.MenuItem27.Text = "集計表"
+        Me.Tool_View_Sum.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.Tool_View_Sum_TokuisakiUriSum_1, Me.Tool_View_Sum_DayUriSum_1, Me.Tool_View_Sum_DayDenpyoUriSum_1})
+        Me.Tool_View_Sum.Image = CType(resources.GetObject("Tool_View_Sum.Image"), System.Drawing.Image)
+        Me.Tool_View_Sum.Name = "Tool_View_Sum"
+        Me.Tool_View_Sum.Size = New System.Drawing.Size(136, 22)
+        Me.Tool_View_Sum.Text = "集計表"
         '
-        'MenuItem28
+        'Tool_View_Sum_TokuisakiUriSum_1
         '
-        Me.MenuItem28.Name = "Tool_View_Sum_TokuisakiUriSum_1"
-        Me.MenuItem28.Size = New System.Drawing.Size(184, 22)
-        Me.MenuItem28.Text = "得意先別売上集計表"
+        Me.Tool_View_Sum_TokuisakiUriSum_1.Name = "Tool_View_Sum_TokuisakiUriSum_1"
+        Me.Tool_View_Sum_TokuisakiUriSum_1.Size = New System.Drawing.Size(184, 22)
+        Me.Tool_View_Sum_TokuisakiUriSum_1.Text = "得意先別売上集計表"
         '
-        'MenuItem29
+        'Tool_View_Sum_DayUriSum_1
         '
-        Me.MenuItem29.Name = "Tool_View_Sum_DayUriSum_1"
-        Me.MenuItem29.Size = New System.Drawing.Size(184, 22)
-        Me.MenuItem29.Text = "日別売上集計表"
+        Me.Tool_View_Sum_DayUriSum_1.Name = "Tool_View_Sum_DayUriSum_1"
+        Me.Tool_View_Sum_DayUriSum_1.Size = New System.Drawing.Size(184, 22)
+        Me.Tool_View_Sum_DayUriSum_1.Text = "日別売上集計表"
         '
-        'MenuItem30
+        'Tool_View_Sum_DayDenpyoUriSum_1
         '
-        Me.MenuItem30.Name = "Tool_View_Sum_DayDenpyoUriSum_1"
-        Me.MenuItem30.Size = New System.Drawing.Size(184, 22)
-        Me.MenuItem30.Text = "日別売上明細表"
+        Me.Tool_View_Sum_DayDenpyoUriSum_1.Name = "Tool_View_Sum_DayDenpyoUriSum_1"
+        Me.Tool_View_Sum_DayDenpyoUriSum_1.Size = New System.Drawing.Size(184, 22)
+        Me.Tool_View_Sum_DayDenpyoUriSum_1.Text = "日別売上明細表"
         '
-        'Separator07
+        'ToolStripSeparator1
         '
-        Me.Separator07.Name = "ToolStripSeparator1"
-        Me.Separator07.Size = New System.Drawing.Size(133, 6)
+        Me.ToolStripSeparator1.Name = "ToolStripSeparator1"
+        Me.ToolStripSeparator1.Size = New System.Drawing.Size(133, 6)
         '
-        'MenuItem31
+        'Tool_View_Nyukin
         '
-        Me.MenuItem31.Name = "Tool_View_Nyukin"
-        Me.MenuItem31.Size = New System.Drawing.Size(136, 22)
-        Me.MenuItem31.Text = "入金確認表"
+        Me.Tool_View_Nyukin.Name = "Tool_View_Nyukin"
+        Me.Tool_View_Nyukin.Size = New System.Drawing.Size(136, 22)
+        Me.Tool_View_Nyukin.Text = "入金確認表"
         '
-        'Separator08
+        'Tool_Etc1
         '
-        Me.Separator08.Name = "Tool_Etc1"
-        Me.Separator08.Size = New System.Drawing.Size(6, 41)
+        Me.Tool_Etc1.Name = "Tool_Etc1"
+        Me.Tool_Etc1.Size = New System.Drawing.Size(6, 41)
         '
-        'ToolButton01
+        'Tool_Search
         '
-        Me.ToolButton01.Image = CType(resources.GetObject("Tool_Search.Image"), System.Drawing.Image)
-        Me.ToolButton01.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.ToolButton01.Name = "Tool_Search"
-        Me.ToolButton01.Size = New System.Drawing.Size(52, 38)
-        Me.ToolButton01.Text = "検索"
-        Me.ToolButton01.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.Tool_Search.Image = CType(resources.GetObject("Tool_Search.Image"), System.Drawing.Image)
+        Me.Tool_Search.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.Tool_Search.Name = "Tool_Search"
+        Me.Tool_Search.Size = New System.Drawing.Size(52, 38)
+        Me.Tool_Search.Text = "検索"
+        Me.Tool_Search.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'Separator09
+        'Tool_Etc2
         '
-        Me.Separator09.Name = "Tool_Etc2"
-        Me.Separator09.Size = New System.Drawing.Size(6, 41)
+        Me.Tool_Etc2.Name = "Tool_Etc2"
+        Me.Tool_Etc2.Size = New System.Drawing.Size(6, 41)
         '
-        'ToolButton02
+        'Tool_Save
         '
-        Me.ToolButton02.Image = CType(resources.GetObject("Tool_Save.Image"), System.Drawing.Image)
-        Me.ToolButton02.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.ToolButton02.Name = "Tool_Save"
-        Me.ToolButton02.Size = New System.Drawing.Size(52, 38)
-        Me.ToolButton02.Text = "保存"
+        Me.Tool_Save.Image = CType(resources.GetObject("Tool_Save.Image"), System.Drawing.Image)
+        Me.Tool_Save.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.Tool_Save.Name = "Tool_Save"
+        Me.Tool_Save.Size = New System.Drawing.Size(52, 38)
+        Me.Tool_Save.Text = "保存"
         '
-        'DropDownButton02
+        'Tool_New
         '
-        Me.DropDownButton02.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.MenuItem32, Me.MenuItem33, Me.MenuItem34, Me.NewMenuSeparator, Me.NewCustomerMenuItem, Me.NewSeparator, Me.NewItemSoloMenuItem, Me.NewSetMenuItem})
-        Me.DropDownButton02.Image = CType(resources.GetObject("Tool_New.Image"), System.Drawing.Image)
-        Me.DropDownButton02.Name = "Tool_New"
-        Me.DropDownButton02.Size = New System.Drawing.Size(69, 38)
-        Me.DropDownButton02.Text = "新規作成"
-        Me.DropDownButton02.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
+        Me.Tool_New.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.Tool_New_Mitumori, Me.Tool_New_Nouhin, Me.Tool_New_Seikyu, Me.NewMenuSeparator, Me.NewCustomerMenuItem, Me.NewSeparator, Me.NewItemSoloMenuItem, Me.NewSetMenuItem})
+        Me.Tool_New.Image = CType(resources.GetObject("Tool_New.Image"), System.Drawing.Image)
+        Me.Tool_New.Name = "Tool_New"
+        Me.Tool_New.Size = New System.Drawing.Size(69, 38)
+        Me.Tool_New.Text = "新規作成"
+        Me.Tool_New.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
         '
-        'MenuItem32
+        'Tool_New_Mitumori
         '
-        Me.MenuItem32.Image = CType(resources.GetObject("Tool_New_Mitumori.Image"), System.Drawing.Image)
-        Me.MenuItem32.ImageTransparentColor = System.Drawing.Color.Black
-        Me.MenuItem32.Name = "Tool_New_Mitumori"
-        Me.MenuItem32.Size = New System.Drawing.Size(136, 22)
-        Me.MenuItem32.Text = "見積書"
+        Me.Tool_New_Mitumori.Image = CType(resources.GetObject("Tool_New_Mitumori.Image"), System.Drawing.Image)
+        Me.Tool_New_Mitumori.ImageTransparentColor = System.Drawing.Color.Black
+        Me.Tool_New_Mitumori.Name = "Tool_New_Mitumori"
+        Me.Tool_New_Mitumori.Size = New System.Drawing.Size(136, 22)
+        Me.Tool_New_Mitumori.Text = "見積書"
         '
-        'MenuItem33
+        'Tool_New_Nouhin
         '
-        Me.MenuItem33.Image = CType(resources.GetObject("Tool_New_Nouhin.Image"), System.Drawing.Image)
-        Me.MenuItem33.Name = "Tool_New_Nouhin"
-        Me.MenuItem33.Size = New System.Drawing.Size(136, 22)
-        Me.MenuItem33.Text = "納品書"
+        Me.Tool_New_Nouhin.Image = CType(resources.GetObject("Tool_New_Nouhin.Image"), System.Drawing.Image)
+        Me.Tool_New_Nouhin.Name = "Tool_New_Nouhin"
+        Me.Tool_New_Nouhin.Size = New System.Drawing.Size(136, 22)
+        Me.Tool_New_Nouhin.Text = "納品書"
         '
-        'MenuItem34
+        'Tool_New_Seikyu
         '
-        Me.MenuItem34.Image = CType(resources.GetObject("Tool_New_Seikyu.Image"), System.Drawing.Image)
-        Me.MenuItem34.ImageTransparentColor = System.Drawing.Color.Black
-        Me.MenuItem34.Name = "Tool_New_Seikyu"
-        Me.MenuItem34.Size = New System.Drawing.Size(136, 22)
-        Me.MenuItem34.Text = "請求書"
+        Me.Tool_New_Seikyu.Image = CType(resources.GetObject("Tool_New_Seikyu.Image"), System.Drawing.Image)
+        Me.Tool_New_Seikyu.ImageTransparentColor = System.Drawing.Color.Black
+        Me.Tool_New_Seikyu.Name = "Tool_New_Seikyu"
+        Me.Tool_New_Seikyu.Size = New System.Drawing.Size(136, 22)
+        Me.Tool_New_Seikyu.Text = "請求書"
         '
         'NewMenuSeparator
         '
@@ -935,59 +935,59 @@ Partial Class MainForm
         Me.NewSetMenuItem.Size = New System.Drawing.Size(136, 22)
         Me.NewSetMenuItem.Text = "セット商品"
         '
-        'DropDownButton03
+        'Tool_Copy
         '
-        Me.DropDownButton03.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.MenuItem35, Me.MenuItem36, Me.MenuItem37})
-        Me.DropDownButton03.Image = CType(resources.GetObject("Tool_Copy.Image"), System.Drawing.Image)
-        Me.DropDownButton03.ImageTransparentColor = System.Drawing.Color.Black
-        Me.DropDownButton03.Name = "Tool_Copy"
-        Me.DropDownButton03.Size = New System.Drawing.Size(45, 38)
-        Me.DropDownButton03.Text = "複製"
-        Me.DropDownButton03.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
+        Me.Tool_Copy.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.Tool_Copy_Mitumori, Me.Tool_Copy_Nouhin, Me.Tool_Copy_Seikyu})
+        Me.Tool_Copy.Image = CType(resources.GetObject("Tool_Copy.Image"), System.Drawing.Image)
+        Me.Tool_Copy.ImageTransparentColor = System.Drawing.Color.Black
+        Me.Tool_Copy.Name = "Tool_Copy"
+        Me.Tool_Copy.Size = New System.Drawing.Size(45, 38)
+        Me.Tool_Copy.Text = "複製"
+        Me.Tool_Copy.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
         '
-        'MenuItem35
+        'Tool_Copy_Mitumori
         '
-        Me.MenuItem35.Image = CType(resources.GetObject("Tool_Copy_Mitumori.Image"), System.Drawing.Image)
-        Me.MenuItem35.ImageTransparentColor = System.Drawing.Color.Black
-        Me.MenuItem35.Name = "Tool_Copy_Mitumori"
-        Me.MenuItem35.Size = New System.Drawing.Size(112, 22)
-        Me.MenuItem35.Text = "見積書"
+        Me.Tool_Copy_Mitumori.Image = CType(resources.GetObject("Tool_Copy_Mitumori.Image"), System.Drawing.Image)
+        Me.Tool_Copy_Mitumori.ImageTransparentColor = System.Drawing.Color.Black
+        Me.Tool_Copy_Mitumori.Name = "Tool_Copy_Mitumori"
+        Me.Tool_Copy_Mitumori.Size = New System.Drawing.Size(112, 22)
+        Me.Tool_Copy_Mitumori.Text = "見積書"
         '
-        'MenuItem36
+        'Tool_Copy_Nouhin
         '
-        Me.MenuItem36.Image = CType(resources.GetObject("Tool_Copy_Nouhin.Image"), System.Drawing.Image)
-        Me.MenuItem36.Name = "Tool_Copy_Nouhin"
-        Me.MenuItem36.Size = New System.Drawing.Size(112, 22)
-        Me.MenuItem36.Text = "納品書"
+        Me.Tool_Copy_Nouhin.Image = CType(resources.GetObject("Tool_Copy_Nouhin.Image"), System.Drawing.Image)
+        Me.Tool_Copy_Nouhin.Name = "Tool_Copy_Nouhin"
+        Me.Tool_Copy_Nouhin.Size = New System.Drawing.Size(112, 22)
+        Me.Tool_Copy_Nouhin.Text = "納品書"
         '
-        'MenuItem37
+        'Tool_Copy_Seikyu
         '
-        Me.MenuItem37.Image = CType(resources.GetObject("Tool_Copy_Seikyu.Image"), System.Drawing.Image)
-        Me.MenuItem37.ImageTransparentColor = System.Drawing.Color.Black
-        Me.MenuItem37.Name = "Tool_Copy_Seikyu"
-        Me.MenuItem37.Size = New System.Drawing.Size(112, 22)
-        Me.MenuItem37.Text = "請求書"
+        Me.Tool_Copy_Seikyu.Image = CType(resources.GetObject("Tool_Copy_Seikyu.Image"), System.Drawing.Image)
+        Me.Tool_Copy_Seikyu.ImageTransparentColor = System.Drawing.Color.Black
+        Me.Tool_Copy_Seikyu.Name = "Tool_Copy_Seikyu"
+        Me.Tool_Copy_Seikyu.Size = New System.Drawing.Size(112, 22)
+        Me.Tool_Copy_Seikyu.Text = "請求書"
         '
-        'ToolButton03
+        'Tool_Edit
         '
-        Me.ToolButton03.Image = CType(resources.GetObject("Tool_Edit.Image"), System.Drawing.Image)
-        Me.ToolButton03.ImageTransparentColor = System.Drawing.Color.Black
-        Me.ToolButton03.Name = "Tool_Edit"
-        Me.ToolButton03.Size = New System.Drawing.Size(52, 38)
-        Me.ToolButton03.Text = "編集"
+        Me.Tool_Edit.Image = CType(resources.GetObject("Tool_Edit.Image"), System.Drawing.Image)
+        Me.Tool_Edit.ImageTransparentColor = System.Drawing.Color.Black
+        Me.Tool_Edit.Name = "Tool_Edit"
+        Me.Tool_Edit.Size = New System.Drawing.Size(52, 38)
+        Me.Tool_Edit.Text = "編集"
         '
-        'ToolButton04
+        'Tool_Delete
         '
-        Me.ToolButton04.Image = CType(resources.GetObject("Tool_Delete.Image"), System.Drawing.Image)
-        Me.ToolButton04.ImageTransparentColor = System.Drawing.Color.Black
-        Me.ToolButton04.Name = "Tool_Delete"
-        Me.ToolButton04.Size = New System.Drawing.Size(52, 38)
-        Me.ToolButton04.Text = "削除"
+        Me.Tool_Delete.Image = CType(resources.GetObject("Tool_Delete.Image"), System.Drawing.Image)
+        Me.Tool_Delete.ImageTransparentColor = System.Drawing.Color.Black
+        Me.Tool_Delete.Name = "Tool_Delete"
+        Me.Tool_Delete.Size = New System.Drawing.Size(52, 38)
+        Me.Tool_Delete.Text = "削除"
         '
-        'Separator10
+        'Tool_Etc3
         '
-        Me.Separator10.Name = "Tool_Etc3"
-        Me.Separator10.Size = New System.Drawing.Size(6, 41)
+        Me.Tool_Etc3.Name = "Tool_Etc3"
+        Me.Tool_Etc3.Size = New System.Drawing.Size(6, 41)
         '
         'ButtonThree
         '
@@ -998,60 +998,60 @@ Partial Class MainForm
         Me.ButtonThree.Text = "印刷"
         Me.ButtonThree.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
         '
-        'ToolButton05
+        'Tool_Print_Etc
         '
-        Me.ToolButton05.Image = CType(resources.GetObject("Tool_Print_Etc.Image"), System.Drawing.Image)
-        Me.ToolButton05.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.ToolButton05.Name = "Tool_Print_Etc"
-        Me.ToolButton05.Size = New System.Drawing.Size(36, 38)
-        Me.ToolButton05.Text = "印刷"
-        Me.ToolButton05.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
-        Me.ToolButton05.Visible = False
+        Me.Tool_Print_Etc.Image = CType(resources.GetObject("Tool_Print_Etc.Image"), System.Drawing.Image)
+        Me.Tool_Print_Etc.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.Tool_Print_Etc.Name = "Tool_Print_Etc"
+        Me.Tool_Print_Etc.Size = New System.Drawing.Size(36, 38)
+        Me.Tool_Print_Etc.Text = "印刷"
+        Me.Tool_Print_Etc.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
+        Me.Tool_Print_Etc.Visible = False
         '
-        'Separator11
+        'Tool_Etc4
         '
-        Me.Separator11.Name = "Tool_Etc4"
-        Me.Separator11.Size = New System.Drawing.Size(6, 41)
+        Me.Tool_Etc4.Name = "Tool_Etc4"
+        Me.Tool_Etc4.Size = New System.Drawing.Size(6, 41)
         '
-        'DropDownButton04
+        'Tool_Grid
         '
-        Me.DropDownButton04.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.MenuItem38, Me.MenuItem41, Me.MenuItemThirty})
-        Me.DropDownButton04.Image = CType(resources.GetObject("Tool_Grid.Image"), System.Drawing.Image)
-        Me.DropDownButton04.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.DropDownButton04.Name = "Tool_Grid"
-        Me.DropDownButton04.Size = New System.Drawing.Size(97, 38)
-        Me.DropDownButton04.Text = "明細行操作"
+        Me.Tool_Grid.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.Tool_Grid_SpaceInsert, Me.Tool_Grid_Delete, Me.MenuItemThirty})
+        Me.Tool_Grid.Image = CType(resources.GetObject("Tool_Grid.Image"), System.Drawing.Image)
+        Me.Tool_Grid.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.Tool_Grid.Name = "Tool_Grid"
+        Me.Tool_Grid.Size = New System.Drawing.Size(97, 38)
+        Me.Tool_Grid.Text = "明細行操作"
         '
-        'MenuItem38
+        'Tool_Grid_SpaceInsert
         '
-        Me.MenuItem38.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.MenuItem39, Me.MenuItem40})
-        Me.MenuItem38.Name = "Tool_Grid_SpaceInsert"
-        Me.MenuItem38.Size = New System.Drawing.Size(148, 22)
-        Me.MenuItem38.Text = "空白行挿入"
+        Me.Tool_Grid_SpaceInsert.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.Tool_Grid_SpaceInsert_Up, Me.Tool_Grid_SpaceInsert_Down})
+        Me.Tool_Grid_SpaceInsert.Name = "Tool_Grid_SpaceInsert"
+        Me.Tool_Grid_SpaceInsert.Size = New System.Drawing.Size(148, 22)
+        Me.Tool_Grid_SpaceInsert.Text = "空白行挿入"
         '
-        'MenuItem39
+        'Tool_Grid_SpaceInsert_Up
         '
-        Me.MenuItem39.Image = CType(resources.GetObject("Tool_Grid_SpaceInsert_Up.Image"), System.Drawing.Image)
-        Me.MenuItem39.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.MenuItem39.Name = "Tool_Grid_SpaceInsert_Up"
-        Me.MenuItem39.Size = New System.Drawing.Size(124, 22)
-        Me.MenuItem39.Text = "上に挿入"
+        Me.Tool_Grid_SpaceInsert_Up.Image = CType(resources.GetObject("Tool_Grid_SpaceInsert_Up.Image"), System.Drawing.Image)
+        Me.Tool_Grid_SpaceInsert_Up.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.Tool_Grid_SpaceInsert_Up.Name = "Tool_Grid_SpaceInsert_Up"
+        Me.Tool_Grid_SpaceInsert_Up.Size = New System.Drawing.Size(124, 22)
+        Me.Tool_Grid_SpaceInsert_Up.Text = "上に挿入"
         '
-        'MenuItem40
+        'Tool_Grid_SpaceInsert_Down
         '
-        Me.MenuItem40.Image = CType(resources.GetObject("Tool_Grid_SpaceInsert_Down.Image"), System.Drawing.Image)
-        Me.MenuItem40.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.MenuItem40.Name = "Tool_Grid_SpaceInsert_Down"
-        Me.MenuItem40.Size = New System.Drawing.Size(124, 22)
-        Me.MenuItem40.Text = "下に挿入"
+        Me.Tool_Grid_SpaceInsert_Down.Image = CType(resources.GetObject("Tool_Grid_SpaceInsert_Down.Image"), System.Drawing.Image)
+        Me.Tool_Grid_SpaceInsert_Down.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.Tool_Grid_SpaceInsert_Down.Name = "Tool_Grid_SpaceInsert_Down"
+        Me.Tool_Grid_SpaceInsert_Down.Size = New System.Drawing.Size(124, 22)
+        Me.Tool_Grid_SpaceInsert_Down.Text = "下に挿入"
         '
-        'MenuItem41
+        'Tool_Grid_Delete
         '
-        Me.MenuItem41.Image = CType(resources.GetObject("Tool_Grid_Delete.Image"), System.Drawing.Image)
-        Me.MenuItem41.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.MenuItem41.Name = "Tool_Grid_Delete"
-        Me.MenuItem41.Size = New System.Drawing.Size(148, 22)
-        Me.MenuItem41.Text = "行削除"
+        Me.Tool_Grid_Delete.Image = CType(resources.GetObject("Tool_Grid_Delete.Image"), System.Drawing.Image)
+        Me.Tool_Grid_Delete.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.Tool_Grid_Delete.Name = "Tool_Grid_Delete"
+        Me.Tool_Grid_Delete.Size = New System.Drawing.Size(148, 22)
+        Me.Tool_Grid_Delete.Text = "行削除"
         '
         'MenuItemThirty
         '
@@ -1059,18 +1059,18 @@ Partial Class MainForm
         Me.MenuItemThirty.Size = New System.Drawing.Size(148, 22)
         Me.MenuItemThirty.Text = "行内容クリア"
         '
-        'Separator12
+        'Tool_Etc5
         '
-        Me.Separator12.Name = "Tool_Etc5"
-        Me.Separator12.Size = New System.Drawing.Size(6, 41)
+        Me.Tool_Etc5.Name = "Tool_Etc5"
+        Me.Tool_Etc5.Size = New System.Drawing.Size(6, 41)
         '
-        'ToolButton06
+        'Tool_Company
         '
-        Me.ToolButton06.Image = CType(resources.GetObject("Tool_Company.Image"), System.Drawing.Image)
-        Me.ToolButton06.ImageTransparentColor = System.Drawing.Color.Black
-        Me.ToolButton06.Name = "Tool_Company"
-        Me.ToolButton06.Size = New System.Drawing.Size(76, 38)
-        Me.ToolButton06.Text = "自社情報"
+        Me.Tool_Company.Image = CType(resources.GetObject("Tool_Company.Image"), System.Drawing.Image)
+        Me.Tool_Company.ImageTransparentColor = System.Drawing.Color.Black
+        Me.Tool_Company.Name = "Tool_Company"
+        Me.Tool_Company.Size = New System.Drawing.Size(76, 38)
+        Me.Tool_Company.Text = "自社情報"
         '
         'DropDownButton
         '

@@ -102,57 +102,57 @@ Public Class MainMenuForm
     ''' handler so the toolbar looks the same whichever handler ran last.
     ''' </summary>
     Private Sub frm_Default_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
-        MainForm.Instance.DropDownButton01.Enabled = True
-        MainForm.Instance.ToolButton01.Enabled = False
-        MainForm.Instance.ToolButton02.Enabled = False
-        MainForm.Instance.DropDownButton02.Visible = True
-        MainForm.Instance.DropDownButton02.Enabled = True
-        MainForm.Instance.DropDownButton03.Enabled = False
-        MainForm.Instance.ToolButton03.Enabled = False
-        MainForm.Instance.ToolButton04.Enabled = False
+        MainForm.Instance.Tool_View.Enabled = True
+        MainForm.Instance.Tool_Search.Enabled = False
+        MainForm.Instance.Tool_Save.Enabled = False
+        MainForm.Instance.Tool_New.Visible = True
+        MainForm.Instance.Tool_New.Enabled = True
+        MainForm.Instance.Tool_Copy.Enabled = False
+        MainForm.Instance.Tool_Edit.Enabled = False
+        MainForm.Instance.Tool_Delete.Enabled = False
         MainForm.Instance.ButtonThree.Visible = False
         MainForm.Instance.ButtonThree.Enabled = False
-        MainForm.Instance.ToolButton05.Visible = True
-        MainForm.Instance.ToolButton05.Enabled = False
-        MainForm.Instance.DropDownButton04.Enabled = False
-        MainForm.Instance.ToolButton06.Enabled = True
+        MainForm.Instance.Tool_Print_Etc.Visible = True
+        MainForm.Instance.Tool_Print_Etc.Enabled = False
+        MainForm.Instance.Tool_Grid.Enabled = False
+        MainForm.Instance.Tool_Company.Enabled = True
         MainForm.Instance.MenuItemFifteen.Enabled = False
         MainForm.Instance.MenuItemTwentySeven.Enabled = False
         MainForm.Instance.MenuItemSixteen.Enabled = False
         MainForm.Instance.MenuItemSix.Enabled = False
-        MainForm.Instance.MenuItem14.Enabled = False
+        MainForm.Instance.FileMenu_Save.Enabled = False
         MainForm.Instance.MenuItemTwentyThree.Enabled = False
 
-        MainForm.Instance.StatusLabel01.Text = "処理を選択してください。"
-        MainForm.Instance.StatusLabel03.Text = ""
-        MainForm.Instance.StatusLabel02.Text = ""
+        MainForm.Instance.ToolStripStatusLabel_L1.Text = "処理を選択してください。"
+        MainForm.Instance.ToolStripStatusLabel_R1.Text = ""
+        MainForm.Instance.ToolStripStatusLabel_R2.Text = ""
     End Sub
     ''' <summary>
     ''' Leaves the toolbar in the same state as Activated but clears the status text. Visibility of
-    ''' ButtonThree and ToolButton05 is left as it is.
+    ''' ButtonThree and Tool_Print_Etc is left as it is.
     ''' </summary>
     Private Sub frm_Default_Deactivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Deactivate
-        MainForm.Instance.DropDownButton01.Enabled = True
-        MainForm.Instance.ToolButton01.Enabled = False
-        MainForm.Instance.ToolButton02.Enabled = False
-        MainForm.Instance.DropDownButton02.Visible = True
-        MainForm.Instance.DropDownButton02.Enabled = True
-        MainForm.Instance.DropDownButton03.Enabled = False
-        MainForm.Instance.ToolButton03.Enabled = False
-        MainForm.Instance.ToolButton04.Enabled = False
+        MainForm.Instance.Tool_View.Enabled = True
+        MainForm.Instance.Tool_Search.Enabled = False
+        MainForm.Instance.Tool_Save.Enabled = False
+        MainForm.Instance.Tool_New.Visible = True
+        MainForm.Instance.Tool_New.Enabled = True
+        MainForm.Instance.Tool_Copy.Enabled = False
+        MainForm.Instance.Tool_Edit.Enabled = False
+        MainForm.Instance.Tool_Delete.Enabled = False
         MainForm.Instance.ButtonThree.Enabled = False
-        MainForm.Instance.ToolButton05.Enabled = False
-        MainForm.Instance.DropDownButton04.Enabled = False
-        MainForm.Instance.ToolButton06.Enabled = True
+        MainForm.Instance.Tool_Print_Etc.Enabled = False
+        MainForm.Instance.Tool_Grid.Enabled = False
+        MainForm.Instance.Tool_Company.Enabled = True
         MainForm.Instance.MenuItemFifteen.Enabled = False
         MainForm.Instance.MenuItemTwentySeven.Enabled = False
         MainForm.Instance.MenuItemSixteen.Enabled = False
         MainForm.Instance.MenuItemSix.Enabled = False
-        MainForm.Instance.MenuItem14.Enabled = False
+        MainForm.Instance.FileMenu_Save.Enabled = False
         MainForm.Instance.MenuItemTwentyThree.Enabled = False
-        MainForm.Instance.StatusLabel01.Text = ""
-        MainForm.Instance.StatusLabel03.Text = ""
-        MainForm.Instance.StatusLabel02.Text = ""
+        MainForm.Instance.ToolStripStatusLabel_L1.Text = ""
+        MainForm.Instance.ToolStripStatusLabel_R1.Text = ""
+        MainForm.Instance.ToolStripStatusLabel_R2.Text = ""
     End Sub
     ''' <summary>
     ''' Rebuilds every footer label from the database. It is public so it can be rerun after data

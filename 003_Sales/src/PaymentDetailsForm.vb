@@ -101,7 +101,7 @@ Public Class PaymentDetailsForm
     End Sub
 
     Private Sub txt_TokuisakiCode_FocusChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_TokuisakiCode.GotFocus, txt_TokuisakiCode.LostFocus
-        MainForm.Instance.StatusLabel01.Text = If(txt_TokuisakiCode.Focused, "確認する得意先コードを入力してください。[検索]で得意先一覧から選べます。", "")
+        MainForm.Instance.ToolStripStatusLabel_L1.Text = If(txt_TokuisakiCode.Focused, "確認する得意先コードを入力してください。[検索]で得意先一覧から選べます。", "")
     End Sub
 
     ''' <summary>
@@ -121,7 +121,7 @@ Public Class PaymentDetailsForm
     ''' Opens the invoice (to change its paid flag) through the main window's 編集 (OpenSelectedSlip).
     ''' </summary>
     Private Sub lsv_Detail_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles lsv_Detail.DoubleClick
-        MainForm.Instance.ToolButton03.PerformClick()
+        MainForm.Instance.Tool_Edit.PerformClick()
     End Sub
 
     Private Sub Form_Deactivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Deactivate

@@ -83,30 +83,30 @@ Friend Module SalesSummary
     ''' </summary>
     Public Sub ShowToolbarState(ByVal active As Boolean, ByVal canOpen As Boolean, ByVal canPrint As Boolean)
         With MainForm.Instance
-            .DropDownButton01.Enabled = True
-            .ToolButton01.Enabled = active
+            .Tool_View.Enabled = True
+            .Tool_Search.Enabled = active
             .MenuItemFifteen.Enabled = active
-            .ToolButton02.Enabled = False
-            .MenuItem14.Enabled = False
-            .DropDownButton02.Visible = True
-            .DropDownButton02.Enabled = True
-            .DropDownButton03.Enabled = False
+            .Tool_Save.Enabled = False
+            .FileMenu_Save.Enabled = False
+            .Tool_New.Visible = True
+            .Tool_New.Enabled = True
+            .Tool_Copy.Enabled = False
             .MenuItemTwentyThree.Enabled = False
-            .ToolButton03.Enabled = active And canOpen
+            .Tool_Edit.Enabled = active And canOpen
             .MenuItemTwentySeven.Enabled = active And canOpen
-            .ToolButton04.Enabled = False
+            .Tool_Delete.Enabled = False
             .MenuItemSixteen.Enabled = False
             .ButtonThree.Visible = False
             .ButtonThree.Enabled = False
-            .ToolButton05.Visible = True
-            .ToolButton05.Enabled = active And canPrint
-            .MenuItem09.Enabled = active And canPrint
-            .DropDownButton04.Enabled = False
+            .Tool_Print_Etc.Visible = True
+            .Tool_Print_Etc.Enabled = active And canPrint
+            .FileMenu_Print.Enabled = active And canPrint
+            .Tool_Grid.Enabled = False
             .MenuItemSix.Enabled = False
-            .ToolButton06.Enabled = True
-            .StatusLabel01.Text = ""
-            .StatusLabel02.Text = ""
-            .StatusLabel03.Text = ""
+            .Tool_Company.Enabled = True
+            .ToolStripStatusLabel_L1.Text = ""
+            .ToolStripStatusLabel_R2.Text = ""
+            .ToolStripStatusLabel_R1.Text = ""
         End With
     End Sub
 

@@ -42,7 +42,7 @@ Public Class SummaryListForm
     End Sub
 
     Private Sub txt_TokuisakiCode_FocusChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_TokuisakiCode.GotFocus, txt_TokuisakiCode.LostFocus
-        MainForm.Instance.StatusLabel01.Text = If(txt_TokuisakiCode.Focused, "集計する得意先コードを入力してください。[検索]で得意先一覧から選べます。", "")
+        MainForm.Instance.ToolStripStatusLabel_L1.Text = If(txt_TokuisakiCode.Focused, "集計する得意先コードを入力してください。[検索]で得意先一覧から選べます。", "")
     End Sub
 
     ''' <summary>

@@ -106,7 +106,7 @@ Public Class DataFileTests
         Assert.True(Check(form, "good.csv", "101,山田 商店,東京都" & vbCrLf & "103,鈴木工業,""愛知県" & vbCrLf & "名古屋市""", titles))
         Click(form.RunButton)
         Assert.Equal("得意先登録数：2", main.MdiChildren.OfType(Of Sales.MainMenuForm)().Single().TokuisakiCountLabel.Text)
-        main.MenuItem22.PerformClick()
+        main.ViewMenu_Tokuisaki.PerformClick()
         Dim list = main.MdiChildren.OfType(Of Sales.CustomerDetailsForm)().Single()
         Assert.Equal({"山田 商店", "鈴木工業"}, list.CustomerListView.Items.Cast(Of ListViewItem)().Select(Function(i) i.SubItems(1).Text))
         Assert.Equal("愛知県" & vbCrLf & "名古屋市", DataHelpers.GetFirstColumnValue(main.DbConnection, "SELECT 住所1 FROM TM_得意先 ORDER BY SEQ DESC"))

@@ -11,27 +11,27 @@ Public Class MainWindowTests
     Public Shared Sub WindowsBody()
         Dim main = StartFresh()
         Dim menu = main.MdiChildren.OfType(Of Sales.MainMenuForm)().Single()
-        main.MenuItem22.PerformClick() : Pump()
+        main.ViewMenu_Tokuisaki.PerformClick() : Pump()
         Assert.Equal("frm_M02_TokuisakiDetails", main.ActiveMdiChild.Name)
         ' The first tab is the menu window's; the window menu lists both windows.
         main.TabStrip.Refresh()
         Raise(main.TabStrip, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 10, 15, 0))
         Pump()
         Assert.Same(menu, main.ActiveMdiChild)
-        main.MenuItem06.ShowDropDown() : Pump()
-        Dim listed = main.MenuItem06.DropDownItems.Cast(Of ToolStripItem)().Single(Function(i) i.Text.EndsWith("得意先一覧"))
+        main.WindowsMenu.ShowDropDown() : Pump()
+        Dim listed = main.WindowsMenu.DropDownItems.Cast(Of ToolStripItem)().Single(Function(i) i.Text.EndsWith("得意先一覧"))
         listed.PerformClick() : Pump()
         Assert.Equal("frm_M02_TokuisakiDetails", main.ActiveMdiChild.Name)
         ' 閉じる closes the active window only, すべて閉じる all of them.
         main.ButtonTwo.PerformClick() : Pump()
         Assert.Same(menu, main.MdiChildren.Single())
-        main.MenuItem05.PerformClick() : Pump()
+        main.WindowsMenu_CloseAll.PerformClick() : Pump()
         Assert.Empty(main.MdiChildren)
         ' With no window open, File›印刷 and (left on by a closed slip list) 検索 do nothing.
-        main.MenuItem09.PerformClick()
-        main.MenuItem21.PerformClick() : Pump()
+        main.FileMenu_Print.PerformClick()
+        main.ViewMenu_Denpyo.PerformClick() : Pump()
         main.ActiveMdiChild.Close() : Pump()
-        main.ToolButton01.PerformClick()
+        main.Tool_Search.PerformClick()
         Assert.Empty(main.MdiChildren)
     End Sub
 
@@ -47,21 +47,21 @@ Public Class MainWindowTests
         slip.txt_Title.Text = "工事一式"
         slip.ActiveControl = slip.txt_Title
         slip.txt_Title.SelectAll()
-        main.MenuItem16.PerformClick()
+        main.EditMenu_Cut.PerformClick()
         Assert.Equal("", slip.txt_Title.Text)
         slip.ActiveControl = slip.txt_Bikou1
-        main.MenuItem18.PerformClick()
+        main.EditMenu_Paste.PerformClick()
         Assert.Equal("工事一式", slip.txt_Bikou1.Text)
         Dim cell = CType(slip.Details_List1.Controls.Find("txt_ItemName_List_0", True).Single(), TextBox)
         cell.Text = "りんご"
         slip.ActiveControl = cell
         cell.SelectAll()
-        main.MenuItem17.PerformClick()
+        main.EditMenu_Copy.PerformClick()
         Assert.Equal("りんご", Clipboard.GetText())
         ' Pasted lines are joined: the CR LF pairs are dropped.
         Clipboard.SetText("赤" & vbCrLf & "青")
         cell.SelectAll()
-        main.MenuItem18.PerformClick()
+        main.EditMenu_Paste.PerformClick()
         Assert.Equal("赤青", cell.Text)
     End Sub
 
@@ -90,7 +90,7 @@ Public Class MainWindowTests
                                                version = String.Join(" ", f.Controls.Cast(Of Control)().Select(Function(c) c.Text))
                                                f.Close()
                                            End Sub)
-        main.MenuItem04.PerformClick()
+        main.HelpMenu_About.PerformClick()
         Assert.Contains("Version " & GetType(Sales.MainForm).Assembly.GetName().Version.ToString(), version)
 
         ' The home page: the browser (here a recorder named in BROWSER) is asked for the URL.
@@ -129,7 +129,7 @@ Public Class MainWindowTests
         Dim main = StartFresh()
         Messages.Clear()
         ' File›終了 does nothing while a window (here the menu window) is open.
-        main.MenuItem10.PerformClick() : Pump()
+        main.FileMenu_Exit.PerformClick() : Pump()
         Assert.Empty(Messages)
         ' 閉じる closes the menu window; with no window left it asks, and No keeps the program.
         main.ButtonTwo.PerformClick() : Pump()
@@ -138,7 +138,7 @@ Public Class MainWindowTests
         main.ButtonTwo.PerformClick() : Pump()
         Assert.Equal({"終了しますか？"}, Messages)
         Answer = DialogResult.Yes
-        main.MenuItem10.PerformClick() : Pump()
+        main.FileMenu_Exit.PerformClick() : Pump()
         Throw New Exception("the program is still running after 終了 was confirmed")
     End Sub
 
@@ -154,11 +154,11 @@ Public Class MainWindowTests
             New Object() {menu.NewQuotationButton, main.MenuItemSeventeen}, New Object() {menu.NewDeliveryButton, main.MenuItemEighteen},
             New Object() {menu.NewInvoiceButton, main.MenuItemNineteen}, New Object() {menu.NewCustomerButton, main.MenuItemTwenty},
             New Object() {menu.NewItemSingleButton, main.MenuItemTwentyOne}, New Object() {menu.NewItemSetButton, main.MenuItemTwentyTwo},
-            New Object() {menu.ViewDenpyoButton, main.MenuItem21}, New Object() {menu.ViewCustomerButton, main.MenuItem22},
+            New Object() {menu.ViewDenpyoButton, main.ViewMenu_Denpyo}, New Object() {menu.ViewCustomerButton, main.ViewMenu_Tokuisaki},
             New Object() {menu.ViewItemButton, main.MenuItemFour}, New Object() {menu.CustomerSalesSummaryButton, main.MenuItemEleven},
             New Object() {menu.DaySalesSummaryButton, main.MenuItemTwelve}, New Object() {menu.DaySalesDetailButton, main.MenuItemThirteen},
             New Object() {menu.DepositButton, main.MenuItemFourteen}, New Object() {menu.DbUtilButton, main.MenuItemThree},
-            New Object() {menu.CompanyInfoButton, main.MenuItem07}}
+            New Object() {menu.CompanyInfoButton, main.ToolsMenu_Options}}
         For Each pair In pairs
             Dim button = CType(pair(0), Control)
             Dim byButton = Opened(main, Sub() Raise(button, "OnClick", EventArgs.Empty))

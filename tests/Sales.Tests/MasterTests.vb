@@ -13,7 +13,7 @@ Public Class MasterTests
         AddCustomer(main, 2, "O'Neil 京都", "京都市中京区")
         Utilities.DataHelpers.TryExecuteNonQuery(main.DbConnection, "UPDATE TM_得意先 SET TEL = ? WHERE SEQ = ?", New Object() {"075-111-2222", 2})
         AddCustomer(main, 3, "京都物産", "京都市下京区")
-        main.MenuItem22.PerformClick() : Pump()
+        main.ViewMenu_Tokuisaki.PerformClick() : Pump()
         Dim list = CType(main.ActiveMdiChild, CustomerDetailsForm)
         Assert.Equal(3, list.CustomerListView.Items.Count)
         list.CodeFromTextBox.Text = "2"
@@ -21,7 +21,7 @@ Public Class MasterTests
         list.AddressTextBox.Text = "京都"
         list.SearchButton.PerformClick()
         Assert.Equal({"000002"}, list.CustomerListView.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text))
-        Assert.True(main.ToolButton05.Enabled)
+        Assert.True(main.Tool_Print_Etc.Enabled)
         ' The list prints on a landscape page, the TEL/FAX column at its right edge included.
         Dim printed = PrintList(main, "O'Neil")
         Assert.Contains("000002", printed)
@@ -30,12 +30,12 @@ Public Class MasterTests
         Assert.DoesNotContain("京都物産", printed)
         list.ClearButton.PerformClick()
         list.CustomerListView.Items(0).Selected = True
-        main.ToolButton04.PerformClick()
+        main.Tool_Delete.PerformClick()
         Assert.Equal(2L, Utilities.DataHelpers.GetLongScalar(main.DbConnection, "SELECT COUNT(*) FROM TM_得意先"))
         Assert.Equal(2, list.CustomerListView.Items.Count)
         ' Asked for again, the open list comes forward.
         main.MdiChildren.OfType(Of MainMenuForm)().Single().Activate()
-        main.MenuItem22.PerformClick() : Pump()
+        main.ViewMenu_Tokuisaki.PerformClick() : Pump()
         Assert.Same(list, main.ActiveMdiChild)
     End Sub
 
@@ -57,14 +57,14 @@ Public Class MasterTests
         Assert.Equal("東京都", Utilities.DataHelpers.GetFirstColumnValue(main.DbConnection, "SELECT 住所1 FROM TM_得意先"))
         Dim menu = main.MdiChildren.OfType(Of MainMenuForm)().Single()
         Assert.Equal("得意先登録数：1", menu.TokuisakiCountLabel.Text)
-        main.MenuItem22.PerformClick() : Pump()
+        main.ViewMenu_Tokuisaki.PerformClick() : Pump()
         Dim list = CType(main.ActiveMdiChild, CustomerDetailsForm)
         list.CustomerListView.Items(0).Selected = True
         WhenShown(Of CustomerDetailDialog)(Sub(f)
                                                f.NameTextBox.Text = "山田商事株式会社"
                                                f.OkButton.PerformClick()
                                            End Sub)
-        main.ToolButton03.PerformClick()
+        main.Tool_Edit.PerformClick()
         Assert.Equal("山田商事株式会社", list.CustomerListView.Items(0).SubItems(1).Text)
         Assert.Equal(1L, Utilities.DataHelpers.GetLongScalar(main.DbConnection, "SELECT COUNT(*) FROM TM_得意先 WHERE 更新日 IS NOT NULL"))
     End Sub
@@ -94,10 +94,10 @@ Public Class MasterTests
                                         f.PriceTextBox.Text = "120"
                                         f.OkButton.PerformClick()
                                     End Sub)
-        main.ToolButton03.PerformClick()
+        main.Tool_Edit.PerformClick()
         Assert.Equal("120", list.ItemListView.Items(1).SubItems(3).Text)
         list.ItemListView.Items(0).Selected = True
-        main.ToolButton04.PerformClick()
+        main.Tool_Delete.PerformClick()
         Assert.Equal({"000102"}, list.ItemListView.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text))
     End Sub
 
@@ -139,11 +139,11 @@ Public Class MasterTests
         editor.Details_List1(2, 1) = "化粧箱"
         editor.Details_List1(5, 1) = "200"
         ' 行削除 from the menu before any line was chosen: the first line goes.
-        main.MenuItem41.PerformClick()
+        main.Tool_Grid_Delete.PerformClick()
         editor.Details_List1(1, 1) = "102"
         editor.Details_List1.SetCurrentCell(1, 1)
-        main.ToolButton01.PerformClick()
-        main.ToolButton02.PerformClick()
+        main.Tool_Search.PerformClick()
+        main.Tool_Save.PerformClick()
         editor.Close() : Pump()
         editor = OpenSet(main)
         editor.SetCodeTextBox.Focus()
@@ -172,7 +172,7 @@ Public Class MasterTests
                                                             f.EstimateStartTextBox.Text = "100"
                                                             f.OkButton.PerformClick()
                                                         End Sub))
-        main.ToolButton06.PerformClick()
+        main.Tool_Company.PerformClick()
         Assert.Equal("見積書", title)
         Assert.Contains("数字で入力してください。", Messages)
         Dim row As New DataTable
@@ -181,7 +181,7 @@ Public Class MasterTests
         Assert.StartsWith("武蔵商会", main.MdiChildren.OfType(Of MainMenuForm)().Single().CompanyNameLabel.Text)
         ' Nothing of the dialog is left for the finalizers, which run as the program ends: 終了 ends it cleanly.
         main.ButtonTwo.PerformClick() : Pump()
-        main.MenuItem10.PerformClick() : Pump()
+        main.FileMenu_Exit.PerformClick() : Pump()
         Throw New Exception("the program is still running after 終了 was confirmed")
     End Sub
 
@@ -194,14 +194,14 @@ Public Class MasterTests
         Dim main = StartFresh()
         AddCustomer(main, 1, "大阪商店", "")
         AddCustomer(main, 2, "京都物産", "")
-        main.MenuItem21.PerformClick() : Pump()
+        main.ViewMenu_Denpyo.PerformClick() : Pump()
         Dim slips = CType(main.ActiveMdiChild, DenpyoDetailsForm)
         slips.CustomerCodeTextBox.Focus()
         WhenShown(Of CustomerDetailsForm)(Sub(picker)
                                               picker.CustomerListView.Items(1).Selected = True
                                               picker.SelectButton.PerformClick()
                                           End Sub)
-        main.ToolButton01.PerformClick()
+        main.Tool_Search.PerformClick()
         Assert.Equal("000002", slips.CustomerCodeTextBox.Text)
     End Sub
 
@@ -227,7 +227,7 @@ Public Class MasterTests
                                             preview.PrintButton.PerformClick()
                                             preview.Close()
                                         End Sub)
-        main.ToolButton05.PerformClick()
+        main.Tool_Print_Etc.PerformClick()
         Return PrintedText(since, marker)
     End Function
 

@@ -36,7 +36,7 @@ Public Class SlipTests
         Dim main = StartFresh()
         Dim slip = NewSlip(main, main.MenuItemEighteen)
         FillSlip(slip, "テスト商事")
-        main.ToolButton02.PerformClick()
+        main.Tool_Save.PerformClick()
         Dim header = Query(main, "SELECT * FROM TT_伝票H WHERE 伝票種=? AND 伝票番号=?", 2, 1)
         Assert.Equal({1360D, 1444D, 136D, 1580D}, {"課税対象額", "小計", "消費税", "合計金額"}.Select(Function(c) CDec(header.Rows(0)(c))))
         Dim lines = Query(main, "SELECT 品名, 課税フラグ FROM TT_伝票M WHERE 伝票種=? AND 伝票番号=? ORDER BY 明細番号", 2, 1)
@@ -46,7 +46,7 @@ Public Class SlipTests
         ' Saved again: the customer is not added twice, the created stamp stays, the update is stamped.
         Dim created = CDate(header.Rows(0)("追加日"))
         Threading.Thread.Sleep(1100)
-        main.ToolButton02.PerformClick()
+        main.Tool_Save.PerformClick()
         header = Query(main, "SELECT * FROM TT_伝票H WHERE 伝票種=?", 2)
         Assert.Equal(1, header.Rows.Count)
         Assert.Equal(created, CDate(header.Rows(0)("追加日")))
@@ -64,17 +64,17 @@ Public Class SlipTests
     Public Shared Sub SaveChecksBody()
         Dim main = StartFresh()
         Dim slip = NewSlip(main, main.MenuItemEighteen)
-        main.ToolButton02.PerformClick()
+        main.Tool_Save.PerformClick()
         Assert.Contains(Messages, Function(m) m.Contains("「得意先名」を入力する必要があります"))
         Assert.Equal(0, Query(main, "SELECT * FROM TT_伝票H").Rows.Count)
 
         FillSlip(slip, "A")
-        main.ToolButton02.PerformClick()
+        main.Tool_Save.PerformClick()
         ' A new slip given a number already saved: refused, and OK gives it the next free number.
         Dim second = NewSlip(main, main.MenuItemEighteen)
         FillSlip(second, "B")
         second.txt_DenpyoNo.Text = "1"
-        main.ToolButton02.PerformClick()
+        main.Tool_Save.PerformClick()
         Assert.Contains(Messages, Function(m) m.Contains("すでに同一伝票番号"))
         Assert.Equal("2", second.txt_DenpyoNo.Text)
         Assert.Equal("A", Query(main, "SELECT 得意先名 FROM TT_伝票H WHERE 伝票番号=?", 1).Rows(0)(0))
@@ -85,7 +85,7 @@ Public Class SlipTests
         Pump()
         slip.txt_Title.Text = "older"
         Answer = DialogResult.Cancel
-        main.ToolButton02.PerformClick()
+        main.Tool_Save.PerformClick()
         Assert.Contains(Messages, Function(m) m.Contains("更新日時の新しい伝票"))
         Assert.Equal("newer", Query(main, "SELECT 件名 FROM TT_伝票H WHERE 伝票番号=?", 1).Rows(0)(0))
     End Sub
@@ -99,7 +99,7 @@ Public Class SlipTests
         Dim main = StartFresh()
         Dim slip = NewSlip(main, main.MenuItemEighteen)
         FillSlip(slip, "テスト商事")
-        main.ToolButton02.PerformClick()
+        main.Tool_Save.PerformClick()
         slip.Close()
         Dim editor = OpenFromList(main, 0)
         Assert.Equal(2, editor.SyoriKubun)
@@ -108,7 +108,7 @@ Public Class SlipTests
         ' The start number set to 10: saving the older slip 1 leaves it there.
         Utilities.DataHelpers.TryExecuteNonQuery(main.DbConnection, "UPDATE TM_自社 SET 開始伝票番号_納品=? WHERE SEQ=?", New Object() {10, 1})
         editor.Details_List1(4, 0) = "4" : editor.Details_List1(7, 0) = "480"
-        main.ToolButton02.PerformClick()
+        main.Tool_Save.PerformClick()
         Assert.Equal(1712D, CDec(Query(main, "SELECT 合計金額 FROM TT_伝票H WHERE 伝票種=? AND 伝票番号=?", 2, 1).Rows(0)(0)))
         Assert.Same(editor, OpenFromList(main, 0))
         Assert.Equal(1, main.MdiChildren.OfType(Of DeliveryNoteForm)().Count())
@@ -122,7 +122,7 @@ Public Class SlipTests
         slip.Details_List1(4, 0) = "2.5"
         slip.Details_List1.SetCurrentCell(6, 0)
         Dim entered = {slip.Details_List1(4, 0), slip.Details_List1(7, 0)}
-        main.ToolButton02.PerformClick()
+        main.Tool_Save.PerformClick()
         slip.Close()
         DenpyoDetailsForm.Current.Close()
         ' A new slip with its number box emptied is open meanwhile.
@@ -134,7 +134,7 @@ Public Class SlipTests
         ' Saved again while the lines cannot be written (a trigger stands in for the failing file): the saved slip stays.
         Utilities.DataHelpers.TryExecuteNonQuery(main.DbConnection, "CREATE TRIGGER failing BEFORE INSERT ON TT_伝票M BEGIN SELECT RAISE(ABORT, 'full'); END")
         editor.Details_List1(3, 0) = "万年筆"
-        main.ToolButton02.PerformClick()
+        main.Tool_Save.PerformClick()
         Assert.Contains(Messages, Function(m) m.Contains("行番号:0"))
         Assert.Equal({"鉛筆"}, Query(main, "SELECT 品名 FROM TT_伝票M WHERE 伝票種=? AND 伝票番号=?", 2, 10).Rows.Cast(Of DataRow).Select(Function(r) r(0)))
     End Sub
@@ -148,13 +148,13 @@ Public Class SlipTests
         Dim main = StartFresh()
         Dim slip = NewSlip(main, main.MenuItemEighteen)
         FillSlip(slip, "テスト商事")
-        main.ToolButton02.PerformClick()
+        main.Tool_Save.PerformClick()
         slip.txt_Title.Text = "changed"
         main.MenuItemTwentySix.PerformClick()
         Assert.Contains(Messages, Function(m) m.Contains("編集中のデータを保存し"))
         Assert.Equal(1, main.MdiChildren.OfType(Of DeliveryNoteForm)().Count())
 
-        main.MenuItem21.PerformClick()
+        main.ViewMenu_Denpyo.PerformClick()
         Pump()
         ' With no row selected (the first is selected on opening), each copy does nothing.
         DenpyoDetailsForm.Current.DetailsListView.Items(0).Selected = False
@@ -173,7 +173,7 @@ Public Class SlipTests
         WhenShown(Of ReportPreviewForm)(Sub(preview) preview.Close())
         main.ButtonThree.PerformClick()
         Assert.Equal(2, Messages.Where(Function(m) m.Contains("編集中のデータを保存し")).Count())
-        main.ToolButton02.PerformClick()
+        main.Tool_Save.PerformClick()
         Assert.Equal(1580D, CDec(Query(main, "SELECT 合計金額 FROM TT_伝票H WHERE 伝票種=? AND 伝票番号=?", 3, 1).Rows(0)(0)))
     End Sub
 
@@ -215,12 +215,12 @@ Public Class SlipTests
             FillSlip(slip, customer)
             slip.dtp_DenpyoDate.Value = If(customer = "B", #1/10/2020#, #2/20/2021#)
             If slip.txt_DenpyoNo.Text = "3" Then slip.txt_TokuisakiCode.Text = "000001"
-            main.ToolButton02.PerformClick()
+            main.Tool_Save.PerformClick()
         Next
         ' A customer with no name, and a slip of it, list too.
         Utilities.DataHelpers.TryExecuteNonQuery(main.DbConnection, "INSERT INTO TM_得意先 (SEQ, 得意先名) VALUES (?, NULL)", New Object() {9})
         Utilities.DataHelpers.TryExecuteNonQuery(main.DbConnection, "INSERT INTO TT_伝票H (伝票種, 伝票番号, 日付, 得意先コード) VALUES (?, ?, ?, ?)", New Object() {1, 1, #1/5/2020#, 9})
-        main.MenuItem21.PerformClick()
+        main.ViewMenu_Denpyo.PerformClick()
         Pump()
         Dim list = DenpyoDetailsForm.Current
         Assert.Equal(4, list.CustomerListView.Items.Count)
@@ -248,12 +248,12 @@ Public Class SlipTests
         Dim main = StartFresh()
         Dim slip = NewSlip(main, main.MenuItemEighteen)
         FillSlip(slip, "テスト商事")
-        main.ToolButton02.PerformClick()
-        main.MenuItem21.PerformClick()
+        main.Tool_Save.PerformClick()
+        main.ViewMenu_Denpyo.PerformClick()
         Pump()
         DenpyoDetailsForm.Current.DetailsListView.Focus()
         DenpyoDetailsForm.Current.DetailsListView.Items(0).Selected = True
-        main.ToolButton04.PerformClick()
+        main.Tool_Delete.PerformClick()
         Assert.Contains(Messages, Function(m) m.Contains("以下の伝票を削除します"))
         Assert.Equal(0, Query(main, "SELECT * FROM TT_伝票H").Rows.Count + Query(main, "SELECT * FROM TT_伝票M").Rows.Count)
     End Sub
@@ -266,15 +266,15 @@ Public Class SlipTests
     Public Shared Sub DeleteCustomerBody()
         Dim main = StartFresh()
         FillSlip(NewSlip(main, main.MenuItemEighteen), "A")
-        main.ToolButton02.PerformClick()
+        main.Tool_Save.PerformClick()
         FillSlip(NewSlip(main, main.MenuItemNineteen), "B")
-        main.ToolButton02.PerformClick()
-        main.MenuItem21.PerformClick()
+        main.Tool_Save.PerformClick()
+        main.ViewMenu_Denpyo.PerformClick()
         Pump()
         Dim list = DenpyoDetailsForm.Current
         list.CustomerListView.Items.Cast(Of ListViewItem).First(Function(i) i.Text = "A").Selected = True
         list.CustomerListView.Focus()
-        main.ToolButton04.PerformClick()
+        main.Tool_Delete.PerformClick()
         Assert.Equal({"B"}, Query(main, "SELECT 得意先名 FROM TM_得意先").Rows.Cast(Of DataRow).Select(Function(r) r(0)))
         Assert.Equal(0, Query(main, "SELECT * FROM TT_伝票M WHERE 伝票種=?", 2).Rows.Count)
         Assert.Equal(3, Query(main, "SELECT * FROM TT_伝票M WHERE 伝票種=?", 3).Rows.Count)
@@ -294,7 +294,7 @@ Public Class SlipTests
         For row As Integer = 3 To 19
             slip.Details_List1(3, row) = "品" & row
         Next
-        main.ToolButton02.PerformClick()
+        main.Tool_Save.PerformClick()
         Dim folder = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
         IO.Directory.CreateDirectory(folder)
         Dim before = IO.Directory.GetFiles(folder)
@@ -305,7 +305,7 @@ Public Class SlipTests
                                         End Sub)
         ' Printed through File›印刷 once the editor is active again after another window.
         main.MdiChildren.OfType(Of MainMenuForm)().Single().Activate() : slip.Activate() : Pump()
-        main.MenuItem09.PerformClick()
+        main.FileMenu_Print.PerformClick()
         ' The 20 lines take two pages; printed after the preview, both come out, each with the mark.
         Dim printed As String = Nothing
         For wait As Integer = 1 To 60
@@ -315,7 +315,7 @@ Public Class SlipTests
         Next
         Assert.NotNull(printed)
         ' In the slip list with no row selected, 印刷 shows no preview (of the slip printed before).
-        main.MenuItem21.PerformClick() : Pump()
+        main.ViewMenu_Denpyo.PerformClick() : Pump()
         DenpyoDetailsForm.Current.DetailsListView.Items(0).Selected = False
         Dim previewed As Boolean = False
         WhenShown(Of ReportPreviewForm)(Sub(preview)
@@ -345,10 +345,10 @@ Public Class SlipTests
                                           End Sub)
         main.MenuItemFifteen.PerformClick()
         Assert.Equal({"000005", "見本商店", "御中"}, {slip.txt_TokuisakiCode.Text, slip.txt_TokuisakiName.Text, slip.cmb_Keisyo.Text})
-        Assert.True(main.ToolButton02.Enabled)
+        Assert.True(main.Tool_Save.Enabled)
         slip.Details_List1.SetCurrentCell(2, 0)
         slip.Details_List1(2, 0) = "12"
-        main.ToolButton01.PerformClick()
+        main.Tool_Search.PerformClick()
         Assert.Equal({"ノート", "冊", "150", "非課税"}, {3, 5, 6, 8}.Select(Function(c) slip.Details_List1(c, 0)))
     End Sub
 
@@ -376,11 +376,11 @@ Public Class SlipTests
 
     ''' <summary>Opens the row-th slip of the slip list with 編集.</summary>
     Private Shared Function OpenFromList(ByVal main As MainForm, ByVal row As Integer) As DeliveryNoteForm
-        main.MenuItem21.PerformClick()
+        main.ViewMenu_Denpyo.PerformClick()
         Pump()
         Assert.IsType(Of DenpyoDetailsForm)(main.ActiveMdiChild)
         DenpyoDetailsForm.Current.DetailsListView.Items(row).Selected = True
-        main.ToolButton03.PerformClick()
+        main.Tool_Edit.PerformClick()
         Pump()
         Return CType(main.ActiveMdiChild, DeliveryNoteForm)
     End Function

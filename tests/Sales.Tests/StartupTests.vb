@@ -14,7 +14,7 @@ Public Class StartupTests
         Assert.Contains(Messages, Function(m) m.Contains("自社名が登録されていません"))
         Dim menu = main.MdiChildren.OfType(Of Sales.MainMenuForm)().Single()
         Assert.Contains("(0001)", menu.CompanyNameLabel.Text)
-        Assert.True(main.MenuItem21.Enabled)
+        Assert.True(main.ViewMenu_Denpyo.Enabled)
     End Sub
 
     <Fact>

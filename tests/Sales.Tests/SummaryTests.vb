@@ -26,7 +26,7 @@ Public Class SummaryTests
         CType(main.ActiveMdiChild, DeliveryNoteForm).txt_DenpyoNo.Text = ""
         slips.Activate() : Pump()
         slips.lsv_Detail.Items(1).Selected = True
-        main.ToolButton03.PerformClick() : Pump()
+        main.Tool_Edit.PerformClick() : Pump()
         Dim editor = CType(main.ActiveMdiChild, DeliveryNoteForm)
         Assert.Equal({"3", "2", "SumBeta"}, {CStr(editor.DenpyoKbn), editor.txt_DenpyoNo.Text.Trim(), editor.txt_TokuisakiName.Text})
     End Sub
@@ -48,16 +48,16 @@ Public Class SummaryTests
         Dim search = payments.ResizeBorderContainer1
         Dim opened = search.Height
         payments.ActiveControl = payments.lsv_Detail
-        main.ToolButton01.PerformClick()
+        main.Tool_Search.PerformClick()
         Assert.InRange(search.Height, 1, search.BorderDetails.HeaderDetails.Height + 2)
-        main.ToolButton01.PerformClick()
+        main.Tool_Search.PerformClick()
         Assert.Equal(opened, search.Height)
         ' 編集 opens the invoice also while a new invoice with its number box emptied is open.
         main.MenuItemNineteen.PerformClick() : Pump()
         CType(main.ActiveMdiChild, DeliveryNoteForm).txt_DenpyoNo.Text = ""
         payments.Activate() : Pump()
         payments.lsv_Detail.Items(0).Selected = True
-        main.ToolButton03.PerformClick() : Pump()
+        main.Tool_Edit.PerformClick() : Pump()
         Dim editor = CType(main.ActiveMdiChild, DeliveryNoteForm)
         Assert.Equal({"PayAlpha", "済"}, {editor.txt_TokuisakiName.Text, editor.cmb_Nyukin.Text})
     End Sub
@@ -146,7 +146,7 @@ Public Class SummaryTests
                                             f.PrintButton.PerformClick()
                                             f.Close()
                                         End Sub)
-        main.ToolButton05.PerformClick()
+        main.Tool_Print_Etc.PerformClick()
         Return PrintedText(since, marker)
     End Function
 End Class
