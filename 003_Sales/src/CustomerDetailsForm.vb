@@ -193,21 +193,21 @@ Public Class CustomerDetailsForm
     Friend Shared Sub SetListToolState(ByVal active As Boolean)
         With MainForm.Instance
             .Tool_Search.Enabled = active
-            .MenuItemFifteen.Enabled = active
+            .EditMenu_Search.Enabled = active
             .Tool_Edit.Enabled = active
-            .MenuItemTwentySeven.Enabled = active
+            .EditMenu_Edit.Enabled = active
             .Tool_Delete.Enabled = active
-            .MenuItemSixteen.Enabled = active
+            .EditMenu_Delete.Enabled = active
             .Tool_Print_Etc.Visible = True
             .Tool_Print_Etc.Enabled = active
             .FileMenu_Print.Enabled = active
-            .ButtonThree.Visible = False
+            .Tool_Print_Denpyo.Visible = False
             .Tool_Save.Enabled = False
             .FileMenu_Save.Enabled = False
             .Tool_Copy.Enabled = False
-            .MenuItemTwentyThree.Enabled = False
+            .FileMenu_Copy.Enabled = False
             .Tool_Grid.Enabled = False
-            .MenuItemSix.Enabled = False
+            .EditMenu_Grid.Enabled = False
         End With
     End Sub
 

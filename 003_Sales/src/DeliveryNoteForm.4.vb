@@ -654,31 +654,31 @@ Partial Public Class DeliveryNoteForm
         MainForm.Instance.FileMenu_Save.Enabled = True
         MainForm.Instance.Tool_New.Visible = True
         MainForm.Instance.Tool_New.Enabled = True
-        MainForm.Instance.MenuItemTwentySeven.Enabled = False
-        MainForm.Instance.MenuItemSixteen.Enabled = True
+        MainForm.Instance.EditMenu_Edit.Enabled = False
+        MainForm.Instance.EditMenu_Delete.Enabled = True
         MainForm.Instance.Tool_Print_Etc.Visible = False
 
-        MainForm.Instance.ButtonThree.Visible = True
-        MainForm.Instance.ButtonThree.Enabled = True
+        MainForm.Instance.Tool_Print_Denpyo.Visible = True
+        MainForm.Instance.Tool_Print_Denpyo.Enabled = True
         MainForm.Instance.FileMenu_Print.Enabled = True
-        MainForm.Instance.MenuItemFifteen.Enabled = True
+        MainForm.Instance.EditMenu_Search.Enabled = True
         MainForm.Instance.Tool_Company.Enabled = True
-        MainForm.Instance.ButtonOne.Enabled = True
+        MainForm.Instance.Tool_DB_Util.Enabled = True
 
         If SyoriKubun = 1 Then
             MainForm.Instance.Tool_Copy.Enabled = False
-            MainForm.Instance.MenuItemTwentyThree.Enabled = False
+            MainForm.Instance.FileMenu_Copy.Enabled = False
             MainForm.Instance.Tool_Edit.Enabled = False
             MainForm.Instance.Tool_Delete.Enabled = False
-            MainForm.Instance.MenuItemTwentySeven.Enabled = False
-            MainForm.Instance.MenuItemSixteen.Enabled = False
+            MainForm.Instance.EditMenu_Edit.Enabled = False
+            MainForm.Instance.EditMenu_Delete.Enabled = False
         Else
             MainForm.Instance.Tool_Copy.Enabled = True
-            MainForm.Instance.MenuItemTwentyThree.Enabled = True
+            MainForm.Instance.FileMenu_Copy.Enabled = True
             MainForm.Instance.Tool_Edit.Enabled = False
             MainForm.Instance.Tool_Delete.Enabled = True
-            MainForm.Instance.MenuItemTwentySeven.Enabled = False
-            MainForm.Instance.MenuItemSixteen.Enabled = True
+            MainForm.Instance.EditMenu_Edit.Enabled = False
+            MainForm.Instance.EditMenu_Delete.Enabled = True
         End If
 
         MainForm.Instance.ToolStripStatusLabel_L1.Text = _headerText
@@ -730,18 +730,18 @@ Partial Public Class DeliveryNoteForm
         MainForm.Instance.Tool_New.Enabled = True
 
         MainForm.Instance.Tool_Copy.Enabled = False
-        MainForm.Instance.MenuItemTwentyThree.Enabled = False
+        MainForm.Instance.FileMenu_Copy.Enabled = False
         MainForm.Instance.Tool_Edit.Enabled = False
         MainForm.Instance.Tool_Delete.Enabled = False
-        MainForm.Instance.MenuItemTwentySeven.Enabled = False
-        MainForm.Instance.MenuItemSixteen.Enabled = False
+        MainForm.Instance.EditMenu_Edit.Enabled = False
+        MainForm.Instance.EditMenu_Delete.Enabled = False
 
-        MainForm.Instance.ButtonThree.Visible = True
-        MainForm.Instance.ButtonThree.Enabled = False
+        MainForm.Instance.Tool_Print_Denpyo.Visible = True
+        MainForm.Instance.Tool_Print_Denpyo.Enabled = False
         MainForm.Instance.Tool_Print_Etc.Visible = False
         MainForm.Instance.FileMenu_Print.Enabled = False
         MainForm.Instance.Tool_Grid.Enabled = False
-        MainForm.Instance.MenuItemSix.Enabled = False
+        MainForm.Instance.EditMenu_Grid.Enabled = False
         MainForm.Instance.Tool_Company.Enabled = True
 
         MainForm.Instance.ToolStripStatusLabel_L1.Text = _headerText
@@ -757,7 +757,7 @@ Partial Public Class DeliveryNoteForm
         _headerText = Details_List1.StatusText
         MainForm.Instance.ToolStripStatusLabel_L1.Text = _headerText
         MainForm.Instance.Tool_Grid.Enabled = Details_List1.ToolLineProcEnabled
-        MainForm.Instance.MenuItemSix.Enabled = Details_List1.ToolLineProcEnabled
+        MainForm.Instance.EditMenu_Grid.Enabled = Details_List1.ToolLineProcEnabled
         MainForm.Instance.Tool_Search.Enabled = (Column = 2)
     End Sub
 

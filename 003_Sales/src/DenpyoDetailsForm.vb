@@ -778,19 +778,19 @@ Public Class DenpyoDetailsForm
             MainForm.Instance.Tool_Copy.Enabled = True
             MainForm.Instance.Tool_Edit.Enabled = True
             MainForm.Instance.Tool_Delete.Enabled = True
-            MainForm.Instance.ButtonThree.Enabled = True
-            MainForm.Instance.MenuItemTwentyThree.Enabled = True
-            MainForm.Instance.MenuItemTwentySeven.Enabled = True
-            MainForm.Instance.MenuItemSixteen.Enabled = True
+            MainForm.Instance.Tool_Print_Denpyo.Enabled = True
+            MainForm.Instance.FileMenu_Copy.Enabled = True
+            MainForm.Instance.EditMenu_Edit.Enabled = True
+            MainForm.Instance.EditMenu_Delete.Enabled = True
             MainForm.Instance.FileMenu_Print.Enabled = True
         Else
             MainForm.Instance.Tool_Copy.Enabled = False
             MainForm.Instance.Tool_Edit.Enabled = False
             MainForm.Instance.Tool_Delete.Enabled = False
-            MainForm.Instance.ButtonThree.Enabled = False
-            MainForm.Instance.MenuItemTwentyThree.Enabled = False
-            MainForm.Instance.MenuItemTwentySeven.Enabled = False
-            MainForm.Instance.MenuItemSixteen.Enabled = False
+            MainForm.Instance.Tool_Print_Denpyo.Enabled = False
+            MainForm.Instance.FileMenu_Copy.Enabled = False
+            MainForm.Instance.EditMenu_Edit.Enabled = False
+            MainForm.Instance.EditMenu_Delete.Enabled = False
             MainForm.Instance.FileMenu_Print.Enabled = False
         End If
 
@@ -924,22 +924,22 @@ Public Class DenpyoDetailsForm
     Private Sub Form_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         MainForm.Instance.Tool_View.Enabled = True
         MainForm.Instance.Tool_Search.Enabled = True
-        MainForm.Instance.MenuItemFifteen.Enabled = True
+        MainForm.Instance.EditMenu_Search.Enabled = True
         MainForm.Instance.Tool_Save.Enabled = False
         MainForm.Instance.FileMenu_Save.Enabled = False
         MainForm.Instance.Tool_New.Visible = True
         MainForm.Instance.Tool_New.Enabled = True
         MainForm.Instance.Tool_Copy.Enabled = True
-        MainForm.Instance.MenuItemTwentyThree.Enabled = True
+        MainForm.Instance.FileMenu_Copy.Enabled = True
         MainForm.Instance.Tool_Edit.Enabled = True
         MainForm.Instance.Tool_Delete.Enabled = True
-        MainForm.Instance.MenuItemTwentySeven.Enabled = True
-        MainForm.Instance.MenuItemSixteen.Enabled = True
-        MainForm.Instance.ButtonThree.Visible = True
-        MainForm.Instance.ButtonThree.Enabled = True
+        MainForm.Instance.EditMenu_Edit.Enabled = True
+        MainForm.Instance.EditMenu_Delete.Enabled = True
+        MainForm.Instance.Tool_Print_Denpyo.Visible = True
+        MainForm.Instance.Tool_Print_Denpyo.Enabled = True
         MainForm.Instance.Tool_Print_Etc.Visible = False
         MainForm.Instance.Tool_Grid.Enabled = False
-        MainForm.Instance.MenuItemSix.Enabled = False
+        MainForm.Instance.EditMenu_Grid.Enabled = False
         MainForm.Instance.Tool_Company.Enabled = True
         MainForm.Instance.ToolStripStatusLabel_L1.Text = strMsgArea
         MainForm.Instance.ToolStripStatusLabel_R1.Text = ""
@@ -948,66 +948,66 @@ Public Class DenpyoDetailsForm
         ' The main window's slip actions are enabled only while the detail list has rows.
         If DetailsListView.Items.Count = 0 Then
             MainForm.Instance.Tool_Copy.Enabled = False
-            MainForm.Instance.MenuItemTwentyThree.Enabled = False
+            MainForm.Instance.FileMenu_Copy.Enabled = False
             MainForm.Instance.Tool_Edit.Enabled = False
             MainForm.Instance.Tool_Delete.Enabled = False
-            MainForm.Instance.MenuItemTwentySeven.Enabled = False
-            MainForm.Instance.MenuItemSixteen.Enabled = False
-            MainForm.Instance.ButtonThree.Enabled = False
+            MainForm.Instance.EditMenu_Edit.Enabled = False
+            MainForm.Instance.EditMenu_Delete.Enabled = False
+            MainForm.Instance.Tool_Print_Denpyo.Enabled = False
         Else
             MainForm.Instance.Tool_Copy.Enabled = True
-            MainForm.Instance.MenuItemTwentyThree.Enabled = True
+            MainForm.Instance.FileMenu_Copy.Enabled = True
             MainForm.Instance.Tool_Edit.Enabled = True
             MainForm.Instance.Tool_Delete.Enabled = True
-            MainForm.Instance.MenuItemTwentySeven.Enabled = True
-            MainForm.Instance.MenuItemSixteen.Enabled = True
-            MainForm.Instance.ButtonThree.Enabled = True
+            MainForm.Instance.EditMenu_Edit.Enabled = True
+            MainForm.Instance.EditMenu_Delete.Enabled = True
+            MainForm.Instance.Tool_Print_Denpyo.Enabled = True
 
             If DetailsListView.SelectedItems Is Nothing Then
                 MainForm.Instance.Tool_Copy.Enabled = False
-                MainForm.Instance.MenuItemTwentyThree.Enabled = False
+                MainForm.Instance.FileMenu_Copy.Enabled = False
                 MainForm.Instance.Tool_Edit.Enabled = False
                 MainForm.Instance.Tool_Delete.Enabled = False
-                MainForm.Instance.MenuItemTwentySeven.Enabled = False
-                MainForm.Instance.MenuItemSixteen.Enabled = False
-                MainForm.Instance.ButtonThree.Enabled = False
+                MainForm.Instance.EditMenu_Edit.Enabled = False
+                MainForm.Instance.EditMenu_Delete.Enabled = False
+                MainForm.Instance.Tool_Print_Denpyo.Enabled = False
             Else
                 MainForm.Instance.Tool_Copy.Enabled = True
-                MainForm.Instance.MenuItemTwentyThree.Enabled = True
+                MainForm.Instance.FileMenu_Copy.Enabled = True
                 MainForm.Instance.Tool_Edit.Enabled = True
                 MainForm.Instance.Tool_Delete.Enabled = True
-                MainForm.Instance.MenuItemTwentySeven.Enabled = True
-                MainForm.Instance.MenuItemSixteen.Enabled = True
-                MainForm.Instance.ButtonThree.Enabled = True
+                MainForm.Instance.EditMenu_Edit.Enabled = True
+                MainForm.Instance.EditMenu_Delete.Enabled = True
+                MainForm.Instance.Tool_Print_Denpyo.Enabled = True
             End If
         End If
     End Sub
 
     ''' <summary>
     ''' Leaving this form disables the main window's slip actions and shows Tool_Print_Etc in place of
-    ''' ButtonThree.
+    ''' Tool_Print_Denpyo.
     ''' </summary>
     Private Sub Form_Deactivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Deactivate
         MainForm.Instance.Tool_View.Enabled = True
         MainForm.Instance.Tool_Search.Enabled = False
-        MainForm.Instance.MenuItemFifteen.Enabled = False
+        MainForm.Instance.EditMenu_Search.Enabled = False
         MainForm.Instance.Tool_Save.Enabled = False
         MainForm.Instance.FileMenu_Save.Enabled = False
         MainForm.Instance.Tool_New.Visible = True
         MainForm.Instance.Tool_New.Enabled = True
         MainForm.Instance.Tool_Copy.Enabled = False
-        MainForm.Instance.MenuItemTwentyThree.Enabled = False
+        MainForm.Instance.FileMenu_Copy.Enabled = False
         MainForm.Instance.Tool_Edit.Enabled = False
         MainForm.Instance.Tool_Delete.Enabled = False
-        MainForm.Instance.MenuItemTwentySeven.Enabled = False
-        MainForm.Instance.MenuItemSixteen.Enabled = False
-        MainForm.Instance.ButtonThree.Visible = False
-        MainForm.Instance.ButtonThree.Enabled = False
+        MainForm.Instance.EditMenu_Edit.Enabled = False
+        MainForm.Instance.EditMenu_Delete.Enabled = False
+        MainForm.Instance.Tool_Print_Denpyo.Visible = False
+        MainForm.Instance.Tool_Print_Denpyo.Enabled = False
         MainForm.Instance.Tool_Print_Etc.Visible = True
         MainForm.Instance.Tool_Print_Etc.Enabled = False
         MainForm.Instance.FileMenu_Print.Enabled = False
         MainForm.Instance.Tool_Grid.Enabled = False
-        MainForm.Instance.MenuItemSix.Enabled = False
+        MainForm.Instance.EditMenu_Grid.Enabled = False
         MainForm.Instance.Tool_Company.Enabled = True
         MainForm.Instance.ToolStripStatusLabel_L1.Text = strMsgArea
         MainForm.Instance.ToolStripStatusLabel_R1.Text = ""
@@ -1059,7 +1059,7 @@ Public Class DenpyoDetailsForm
         MainForm.Instance.Tool_Copy.Enabled = False
         MainForm.Instance.Tool_Edit.Enabled = False
         MainForm.Instance.Tool_Delete.Enabled = False
-        MainForm.Instance.ButtonThree.Enabled = False
+        MainForm.Instance.Tool_Print_Denpyo.Enabled = False
 
         ' With nothing selected, the detail list stays empty and the count label is cleared.
         ' EndUpdate is still called to match BeginUpdate above.
@@ -1162,19 +1162,19 @@ Public Class DenpyoDetailsForm
             MainForm.Instance.Tool_Copy.Enabled = True
             MainForm.Instance.Tool_Edit.Enabled = True
             MainForm.Instance.Tool_Delete.Enabled = True
-            MainForm.Instance.ButtonThree.Enabled = True
-            MainForm.Instance.MenuItemTwentyThree.Enabled = True
-            MainForm.Instance.MenuItemTwentySeven.Enabled = True
-            MainForm.Instance.MenuItemSixteen.Enabled = True
+            MainForm.Instance.Tool_Print_Denpyo.Enabled = True
+            MainForm.Instance.FileMenu_Copy.Enabled = True
+            MainForm.Instance.EditMenu_Edit.Enabled = True
+            MainForm.Instance.EditMenu_Delete.Enabled = True
             MainForm.Instance.FileMenu_Print.Enabled = True
         Else
             MainForm.Instance.Tool_Copy.Enabled = False
             MainForm.Instance.Tool_Edit.Enabled = False
             MainForm.Instance.Tool_Delete.Enabled = False
-            MainForm.Instance.ButtonThree.Enabled = False
-            MainForm.Instance.MenuItemTwentyThree.Enabled = False
-            MainForm.Instance.MenuItemTwentySeven.Enabled = False
-            MainForm.Instance.MenuItemSixteen.Enabled = False
+            MainForm.Instance.Tool_Print_Denpyo.Enabled = False
+            MainForm.Instance.FileMenu_Copy.Enabled = False
+            MainForm.Instance.EditMenu_Edit.Enabled = False
+            MainForm.Instance.EditMenu_Delete.Enabled = False
             MainForm.Instance.FileMenu_Print.Enabled = False
         End If
 
@@ -1276,19 +1276,19 @@ Public Class DenpyoDetailsForm
             MainForm.Instance.Tool_Copy.Enabled = True
             MainForm.Instance.Tool_Edit.Enabled = True
             MainForm.Instance.Tool_Delete.Enabled = True
-            MainForm.Instance.ButtonThree.Enabled = True
-            MainForm.Instance.MenuItemTwentyThree.Enabled = True
-            MainForm.Instance.MenuItemTwentySeven.Enabled = True
-            MainForm.Instance.MenuItemSixteen.Enabled = True
+            MainForm.Instance.Tool_Print_Denpyo.Enabled = True
+            MainForm.Instance.FileMenu_Copy.Enabled = True
+            MainForm.Instance.EditMenu_Edit.Enabled = True
+            MainForm.Instance.EditMenu_Delete.Enabled = True
             MainForm.Instance.FileMenu_Print.Enabled = True
         Else
             MainForm.Instance.Tool_Copy.Enabled = False
             MainForm.Instance.Tool_Edit.Enabled = False
             MainForm.Instance.Tool_Delete.Enabled = False
-            MainForm.Instance.ButtonThree.Enabled = False
-            MainForm.Instance.MenuItemTwentyThree.Enabled = False
-            MainForm.Instance.MenuItemTwentySeven.Enabled = False
-            MainForm.Instance.MenuItemSixteen.Enabled = False
+            MainForm.Instance.Tool_Print_Denpyo.Enabled = False
+            MainForm.Instance.FileMenu_Copy.Enabled = False
+            MainForm.Instance.EditMenu_Edit.Enabled = False
+            MainForm.Instance.EditMenu_Delete.Enabled = False
             MainForm.Instance.FileMenu_Print.Enabled = False
         End If
 
@@ -1636,13 +1636,13 @@ Public Class DenpyoDetailsForm
         DetailCreatedLabel.Text = ""
 
         MainForm.Instance.Tool_Copy.Enabled = False
-        MainForm.Instance.MenuItemTwentyThree.Enabled = False
+        MainForm.Instance.FileMenu_Copy.Enabled = False
         MainForm.Instance.Tool_Edit.Enabled = False
         MainForm.Instance.Tool_Delete.Enabled = False
-        MainForm.Instance.ButtonThree.Enabled = False
+        MainForm.Instance.Tool_Print_Denpyo.Enabled = False
         MainForm.Instance.FileMenu_Print.Enabled = False
-        MainForm.Instance.MenuItemTwentySeven.Enabled = False
-        MainForm.Instance.MenuItemSixteen.Enabled = False
+        MainForm.Instance.EditMenu_Edit.Enabled = False
+        MainForm.Instance.EditMenu_Delete.Enabled = False
 
         ' SelectedIndexChanged also fires when the selection is removed. The buttons disabled
         ' above then stay off.
@@ -1717,13 +1717,13 @@ Public Class DenpyoDetailsForm
         '項目の設定
         Me.WindowState = FormWindowState.Maximized
         MainForm.Instance.Tool_Copy.Enabled = True
-        MainForm.Instance.MenuItemTwentyThree.Enabled = True
+        MainForm.Instance.FileMenu_Copy.Enabled = True
         MainForm.Instance.Tool_Edit.Enabled = True
         MainForm.Instance.Tool_Delete.Enabled = True
-        MainForm.Instance.ButtonThree.Enabled = True
+        MainForm.Instance.Tool_Print_Denpyo.Enabled = True
         MainForm.Instance.FileMenu_Print.Enabled = True
-        MainForm.Instance.MenuItemTwentySeven.Enabled = True
-        MainForm.Instance.MenuItemSixteen.Enabled = True
+        MainForm.Instance.EditMenu_Edit.Enabled = True
+        MainForm.Instance.EditMenu_Delete.Enabled = True
 
     End Sub
 

@@ -185,18 +185,18 @@ Public Class ItemDetailSetInfoForm
     Private Sub SetToolState(ByVal active As Boolean)
         With MainForm.Instance
             .Tool_Search.Enabled = active
-            .MenuItemFifteen.Enabled = active
+            .EditMenu_Search.Enabled = active
             .Tool_Save.Enabled = active
             .FileMenu_Save.Enabled = active
             .Tool_Delete.Enabled = active
-            .MenuItemSixteen.Enabled = active
+            .EditMenu_Delete.Enabled = active
             .Tool_Grid.Enabled = active
-            .MenuItemSix.Enabled = active
+            .EditMenu_Grid.Enabled = active
             .Tool_Edit.Enabled = False
-            .MenuItemTwentySeven.Enabled = False
+            .EditMenu_Edit.Enabled = False
             .Tool_Print_Etc.Enabled = False
             .FileMenu_Print.Enabled = False
-            .ButtonThree.Visible = False
+            .Tool_Print_Denpyo.Visible = False
         End With
     End Sub
 

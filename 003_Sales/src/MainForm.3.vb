@@ -10,7 +10,7 @@ Partial Public Class MainForm
 #Region "メンバー宣言"
 
 
-    Friend WithEvents FirstToolsSeparator As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator23 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents ImportSetMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents HelpMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ContextHelp As System.Windows.Forms.HelpProvider
@@ -732,22 +732,22 @@ Partial Public Class MainForm
             Call CheckCompanyName()
 
             If IsInitializing = True Then
-                MenuItemSix.Enabled = True
+                EditMenu_Grid.Enabled = True
                 FileMenu_Print.Enabled = True
                 FileMenu_Save.Enabled = True
-                MenuItemTwentyThree.Enabled = True
-                MenuItemFifteen.Enabled = True
-                MenuItemTwentySeven.Enabled = True
-                MenuItemSixteen.Enabled = True
-                MenuItemSix.Enabled = True
-                MenuItemTwentyEight.Enabled = True
+                FileMenu_Copy.Enabled = True
+                EditMenu_Search.Enabled = True
+                EditMenu_Edit.Enabled = True
+                EditMenu_Delete.Enabled = True
+                EditMenu_Grid.Enabled = True
+                ViewMenu_Menu.Enabled = True
                 ViewMenu_Denpyo.Enabled = True
                 ViewMenu_Tokuisaki.Enabled = True
-                MenuItemFour.Enabled = True
-                MenuItemFive.Enabled = True
-                MenuItemFourteen.Enabled = True
-                MenuItemThree.Enabled = True
-                MenuItemThirtyFive.Enabled = True
+                ViewMenu_Item.Enabled = True
+                ViewMenu_Sum.Enabled = True
+                ViewMenu_Nyukin.Enabled = True
+                ToolsMenu_DB_Util.Enabled = True
+                ToolsMenu_Import.Enabled = True
                 ToolsMenu_Options.Enabled = True
 
 
@@ -774,29 +774,29 @@ Partial Public Class MainForm
             Tool_Copy.Enabled = False
             Tool_Edit.Enabled = False
             Tool_Delete.Enabled = False
-            ButtonThree.Enabled = False
+            Tool_Print_Denpyo.Enabled = False
             Tool_Print_Etc.Enabled = False
             Tool_Grid.Enabled = False
-            ButtonOne.Enabled = False
+            Tool_DB_Util.Enabled = False
             Tool_Company.Enabled = False
             Tool_View.Enabled = False
 
-            MenuItemSix.Enabled = False
+            EditMenu_Grid.Enabled = False
             FileMenu_Print.Enabled = False
             FileMenu_Save.Enabled = False
-            MenuItemTwentyThree.Enabled = False
-            MenuItemFifteen.Enabled = False
-            MenuItemTwentySeven.Enabled = False
-            MenuItemSixteen.Enabled = False
-            MenuItemSix.Enabled = False
-            MenuItemTwentyEight.Enabled = False
+            FileMenu_Copy.Enabled = False
+            EditMenu_Search.Enabled = False
+            EditMenu_Edit.Enabled = False
+            EditMenu_Delete.Enabled = False
+            EditMenu_Grid.Enabled = False
+            ViewMenu_Menu.Enabled = False
             ViewMenu_Denpyo.Enabled = False
             ViewMenu_Tokuisaki.Enabled = False
-            MenuItemFour.Enabled = False
-            MenuItemFive.Enabled = False
-            MenuItemFourteen.Enabled = False
-            MenuItemThree.Enabled = False
-            MenuItemThirtyFive.Enabled = False
+            ViewMenu_Item.Enabled = False
+            ViewMenu_Sum.Enabled = False
+            ViewMenu_Nyukin.Enabled = False
+            ToolsMenu_DB_Util.Enabled = False
+            ToolsMenu_Import.Enabled = False
             ToolsMenu_Options.Enabled = False
 
         End If
@@ -854,7 +854,7 @@ Partial Public Class MainForm
     '//
     '//
     '//********************************************************************
-    Public Sub ShowMenuWindow(ByVal sender As System.Object, ByVal e As EventArgs) Handles MenuItemThirtyOne.Click
+    Public Sub ShowMenuWindow(ByVal sender As System.Object, ByVal e As EventArgs) Handles Tool_View_Menu.Click
 
         For Each form_Loopc As Form In Me.MdiChildren
 

@@ -453,7 +453,7 @@ Partial Public Class MainForm
     '
     '******************************************************************
 
-    Private Sub ShowAboutBox(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonOne.Click
+    Private Sub ShowAboutBox(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Tool_DB_Util.Click
 
         ' Shown modally with neither Owner nor MdiParent, so it blocks the main window until
         ' closed.
@@ -567,7 +567,7 @@ Partial Public Class MainForm
     '
     '******************************************************************
 
-    Private Sub ReviseActiveChild(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItemThirty.Click
+    Private Sub ReviseActiveChild(ByVal sender As Object, ByVal e As System.EventArgs) Handles Tool_Grid_Clear.Click
         ' Calls ItemDownCopy on the item set-info window, or clears the line in the slip editor.
         ' Other windows ignore it.
         Select Case Me.ActiveMdiChild.Name

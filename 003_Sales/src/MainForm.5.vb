@@ -397,7 +397,7 @@ Partial Public Class MainForm
     ''' Exits the program only when no child is open and the user answers Yes. Otherwise it closes
     ''' just the active child.
     ''' </summary>
-    Private Sub HandleExitRequest(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonTwo.Click
+    Private Sub HandleExitRequest(ByVal sender As Object, ByVal e As System.EventArgs) Handles Tool_Window_Close.Click
         If Me.MdiChildren.Length = 0 Then
             ' End stops the process at once without raising FormClosing on this form or its
             ' children.
@@ -463,7 +463,7 @@ Partial Public Class MainForm
     ''' Prints the slip selected in the list or open in the editor through a modal preview. It stops
     ''' early when no printer is installed or the editor has IsConfirmed set.
     ''' </summary>
-    Private Sub PrintDenpyo(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonThree.Click
+    Private Sub PrintDenpyo(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Tool_Print_Denpyo.Click
         'プリンターの数分配列を生成
         Dim cntPrinter As Integer = 0
         ' Printers are counted only to detect the case of none installed. The console output has

@@ -219,43 +219,43 @@ Partial Public Class MainForm
     ''' These menu handlers pass a new Object and EventArgs, so the called routines never see the
     ''' real menu item as sender.
     ''' </summary>
-    Public Sub MenuNewEstimateSlip_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemSeventeen.Click
+    Public Sub MenuNewEstimateSlip_Click(ByVal sender As Object, ByVal e As EventArgs) Handles FileMenu_New_Mitumori.Click
         NewEstimateSlip(New Object, New EventArgs)
     End Sub
-    Public Sub MenuNewDeliveryNote_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemEighteen.Click
+    Public Sub MenuNewDeliveryNote_Click(ByVal sender As Object, ByVal e As EventArgs) Handles FileMenu_New_Nouhin.Click
         NewDeliveryNote(New Object, New EventArgs)
     End Sub
-    Public Sub MenuNewInvoice_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemNineteen.Click
+    Public Sub MenuNewInvoice_Click(ByVal sender As Object, ByVal e As EventArgs) Handles FileMenu_New_Seikyu.Click
         NewInvoice(New Object, New EventArgs)
     End Sub
-    Public Sub MenuCustomerDetailDialog_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemTwenty.Click
+    Public Sub MenuCustomerDetailDialog_Click(ByVal sender As Object, ByVal e As EventArgs) Handles FileMenu_New_Tokuisaki.Click
         ShowCustomerDetailDialog(New Object, New EventArgs)
     End Sub
-    Public Sub MenuOptions_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemTwentyOne.Click
+    Public Sub MenuOptions_Click(ByVal sender As Object, ByVal e As EventArgs) Handles FileMenu_New_Item_Soro.Click
         ShowOptionsDialog(New Object, New EventArgs)
     End Sub
-    Public Sub MenuItemDetail_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemTwentyTwo.Click
+    Public Sub MenuItemDetail_Click(ByVal sender As Object, ByVal e As EventArgs) Handles FileMenu_New_Item_Set.Click
         OpenItemDetail(New Object, New EventArgs)
     End Sub
-    Private Sub MenuFunctionKey_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemFifteen.Click
+    Private Sub MenuFunctionKey_Click(ByVal sender As Object, ByVal e As EventArgs) Handles EditMenu_Search.Click
         HandleFunctionKey(New Object, New EventArgs)
     End Sub
-    Private Sub MenuEditSelectedEntry_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemSixteen.Click
+    Private Sub MenuEditSelectedEntry_Click(ByVal sender As Object, ByVal e As EventArgs) Handles EditMenu_Delete.Click
         EditSelectedEntry(New Object, New EventArgs)
     End Sub
-    Private Sub MenuApplyChanges_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemEight.Click
+    Private Sub MenuApplyChanges_Click(ByVal sender As Object, ByVal e As EventArgs) Handles EditMenu_Grid_SpaceInsert_Up.Click
         ApplyActiveChildChanges(New Object, New EventArgs)
     End Sub
-    Private Sub MenuPrintActiveChild_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemNine.Click
+    Private Sub MenuPrintActiveChild_Click(ByVal sender As Object, ByVal e As EventArgs) Handles EditMenu_Grid_SpaceInsert_Down.Click
         PrintActiveChild(New Object, New EventArgs)
     End Sub
-    Private Sub MenuExportActiveChild_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemTen.Click
+    Private Sub MenuExportActiveChild_Click(ByVal sender As Object, ByVal e As EventArgs) Handles EditMenu_Grid_Delete.Click
         ExportActiveChild(New Object, New EventArgs)
     End Sub
-    Private Sub MenuReviseActiveChild_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemTwentyNine.Click
+    Private Sub MenuReviseActiveChild_Click(ByVal sender As Object, ByVal e As EventArgs) Handles EditMenu_Grid_Clear.Click
         ReviseActiveChild(New Object, New EventArgs)
     End Sub
-    Private Sub MenuShowMenuWindow_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemTwentyEight.Click
+    Private Sub MenuShowMenuWindow_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ViewMenu_Menu.Click
         ShowMenuWindow(New Object, New EventArgs)
     End Sub
     Public Sub MenuShowSlipDetails_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ViewMenu_Denpyo.Click
@@ -264,34 +264,34 @@ Partial Public Class MainForm
     Public Sub MenuCustomerDetails_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ViewMenu_Tokuisaki.Click
         OpenCustomerDetails(New Object, New EventArgs)
     End Sub
-    Public Sub MenuItemDetails_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemFour.Click
+    Public Sub MenuItemDetails_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ViewMenu_Item.Click
         OpenItemDetails(New Object, New EventArgs)
     End Sub
-    Public Sub MenuReceiptDetails_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemFourteen.Click
+    Public Sub MenuReceiptDetails_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ViewMenu_Nyukin.Click
         OpenReceiptDetails(New Object, New EventArgs)
     End Sub
-    Public Sub MenuCustomerSalesSummary_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemEleven.Click
+    Public Sub MenuCustomerSalesSummary_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ViewMenu_Sum_TokuisakiUriSum_1.Click
         OpenCustomerSalesSummary(New Object, New EventArgs)
     End Sub
-    Public Sub MenuDailySalesSummary_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemTwelve.Click
+    Public Sub MenuDailySalesSummary_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ViewMenu_Sum_DayUriSum_1.Click
         OpenDailySalesSummary(New Object, New EventArgs)
     End Sub
-    Public Sub MenuDailySlipSalesSummary_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemThirteen.Click
+    Public Sub MenuDailySlipSalesSummary_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ViewMenu_Sum_DayDenpyoUriSum_1.Click
         OpenDailySlipSalesSummary(New Object, New EventArgs)
     End Sub
-    Private Sub MenuCopyAsEstimate_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemTwentyFour.Click
+    Private Sub MenuCopyAsEstimate_Click(ByVal sender As Object, ByVal e As EventArgs) Handles FileMenu_Copy_Mitumori.Click
         CopyAsEstimate(New Object, New EventArgs)
     End Sub
-    Private Sub MenuCopyAsDeliveryNote_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemTwentyFive.Click
+    Private Sub MenuCopyAsDeliveryNote_Click(ByVal sender As Object, ByVal e As EventArgs) Handles FileMenu_Copy_Nouhin.Click
         CopyAsDeliveryNote(New Object, New EventArgs)
     End Sub
-    Private Sub MenuCopyAsInvoice_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemTwentySix.Click
+    Private Sub MenuCopyAsInvoice_Click(ByVal sender As Object, ByVal e As EventArgs) Handles FileMenu_Copy_Seikyu.Click
         CopyAsInvoice(New Object, New EventArgs)
     End Sub
-    Private Sub MenuOpenSelectedSlip_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemTwentySeven.Click
+    Private Sub MenuOpenSelectedSlip_Click(ByVal sender As Object, ByVal e As EventArgs) Handles EditMenu_Edit.Click
         OpenSelectedSlip(New Object, New EventArgs)
     End Sub
-    Public Sub MenuAboutBox_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemThree.Click
+    Public Sub MenuAboutBox_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ToolsMenu_DB_Util.Click
         ShowAboutBox(New Object, New EventArgs)
     End Sub
     Public Sub MenuCompanyInfo_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ToolsMenu_Options.Click
@@ -343,23 +343,23 @@ Partial Public Class MainForm
         Dim dlg As New SystemInfoForm
         dlg.ShowDialog()
     End Sub
-    Private Sub MenuNewDatabase_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemThirtyTwo.Click
+    Private Sub MenuNewDatabase_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ToolsMenu_CreateDB.Click
         Dim dlg As New NewDatabaseForm
         dlg.ShowDialog()
     End Sub
-    Public Sub MenuDatabaseSelect_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemThirtyThree.Click
+    Public Sub MenuDatabaseSelect_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ToolsMenu_ConnectDB.Click
         Dim dlg As New DatabaseSelectForm
         dlg.ShowDialog()
     End Sub
-    Private Sub MenuDatabaseDrop_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemThirtyFour.Click
+    Private Sub MenuDatabaseDrop_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ToolsMenu_DropDB.Click
         Dim dlg As New DatabaseDropForm
         dlg.ShowDialog()
     End Sub
-    Private Sub MenuBalanceList_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemThirtySix.Click	'売掛・買掛残高一覧
+    Private Sub MenuBalanceList_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ToolsMenu_Import_MNSV.Click	'売掛・買掛残高一覧
         Dim dlg As New frm_S21_UrikakeZandaka
         dlg.ShowDialog()
     End Sub
-    Private Sub MenuImportCustomers_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemThirtyEight.Click, MenuItemOne.Click	'テキストデータインポート
+    Private Sub MenuImportCustomers_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ToolsMenu_Import_Text_Tokuisaki.Click, Tool_Import_Tokuisaki.Click	'テキストデータインポート
         ' ImportKind 1 is customers, 2 is single items and 3 is item sets, matching the window
         ' titles.
         Dim importForm As DataImportForm
@@ -388,7 +388,7 @@ Partial Public Class MainForm
         importForm.WindowState = FormWindowState.Maximized
 
     End Sub
-    Private Sub MenuImportItems_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemThirtySeven.Click, MenuItemTwo.Click 'テキストデータインポート
+    Private Sub MenuImportItems_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ToolsMenu_Import_Text_Item.Click, Tool_Import_Item.Click 'テキストデータインポート
         Dim importForm As DataImportForm
         Dim child As Form
 

@@ -11,20 +11,20 @@ Partial Class MainForm
         Me.MenuStrip = New System.Windows.Forms.MenuStrip
         Me.FileMenu = New System.Windows.Forms.ToolStripMenuItem
         Me.FileMenu_New = New System.Windows.Forms.ToolStripMenuItem
-        Me.MenuItemSeventeen = New System.Windows.Forms.ToolStripMenuItem
-        Me.MenuItemEighteen = New System.Windows.Forms.ToolStripMenuItem
-        Me.MenuItemNineteen = New System.Windows.Forms.ToolStripMenuItem
-        Me.SeparatorNine = New System.Windows.Forms.ToolStripSeparator
-        Me.MenuItemTwenty = New System.Windows.Forms.ToolStripMenuItem
-        Me.SeparatorTen = New System.Windows.Forms.ToolStripSeparator
-        Me.MenuItemTwentyOne = New System.Windows.Forms.ToolStripMenuItem
-        Me.MenuItemTwentyTwo = New System.Windows.Forms.ToolStripMenuItem
+        Me.FileMenu_New_Mitumori = New System.Windows.Forms.ToolStripMenuItem
+        Me.FileMenu_New_Nouhin = New System.Windows.Forms.ToolStripMenuItem
+        Me.FileMenu_New_Seikyu = New System.Windows.Forms.ToolStripMenuItem
+        Me.ToolStripSeparator16 = New System.Windows.Forms.ToolStripSeparator
+        Me.FileMenu_New_Tokuisaki = New System.Windows.Forms.ToolStripMenuItem
+        Me.ToolStripSeparator17 = New System.Windows.Forms.ToolStripSeparator
+        Me.FileMenu_New_Item_Soro = New System.Windows.Forms.ToolStripMenuItem
+        Me.FileMenu_New_Item_Set = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripSeparator3 = New System.Windows.Forms.ToolStripSeparator
-        Me.MenuItemTwentyThree = New System.Windows.Forms.ToolStripMenuItem
-        Me.MenuItemTwentyFour = New System.Windows.Forms.ToolStripMenuItem
-        Me.MenuItemTwentyFive = New System.Windows.Forms.ToolStripMenuItem
-        Me.MenuItemTwentySix = New System.Windows.Forms.ToolStripMenuItem
-        Me.SeparatorEleven = New System.Windows.Forms.ToolStripSeparator
+        Me.FileMenu_Copy = New System.Windows.Forms.ToolStripMenuItem
+        Me.FileMenu_Copy_Mitumori = New System.Windows.Forms.ToolStripMenuItem
+        Me.FileMenu_Copy_Nouhin = New System.Windows.Forms.ToolStripMenuItem
+        Me.FileMenu_Copy_Seikyu = New System.Windows.Forms.ToolStripMenuItem
+        Me.ToolStripSeparator18 = New System.Windows.Forms.ToolStripSeparator
         Me.FileMenu_Save = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripSeparator4 = New System.Windows.Forms.ToolStripSeparator
         Me.FileMenu_Print = New System.Windows.Forms.ToolStripMenuItem
@@ -38,46 +38,46 @@ Partial Class MainForm
         Me.EditMenu_Paste = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripSeparator7 = New System.Windows.Forms.ToolStripSeparator
         Me.EditMenu_SelectAll = New System.Windows.Forms.ToolStripMenuItem
-        Me.SeparatorSix = New System.Windows.Forms.ToolStripSeparator
-        Me.MenuItemFifteen = New System.Windows.Forms.ToolStripMenuItem
-        Me.SeparatorSeven = New System.Windows.Forms.ToolStripSeparator
-        Me.MenuItemTwentySeven = New System.Windows.Forms.ToolStripMenuItem
-        Me.MenuItemSixteen = New System.Windows.Forms.ToolStripMenuItem
-        Me.SeparatorEight = New System.Windows.Forms.ToolStripSeparator
-        Me.MenuItemSix = New System.Windows.Forms.ToolStripMenuItem
-        Me.MenuItemSeven = New System.Windows.Forms.ToolStripMenuItem
-        Me.MenuItemEight = New System.Windows.Forms.ToolStripMenuItem
-        Me.MenuItemNine = New System.Windows.Forms.ToolStripMenuItem
-        Me.MenuItemTen = New System.Windows.Forms.ToolStripMenuItem
-        Me.MenuItemTwentyNine = New System.Windows.Forms.ToolStripMenuItem
+        Me.ToolStripSeparator6 = New System.Windows.Forms.ToolStripSeparator
+        Me.EditMenu_Search = New System.Windows.Forms.ToolStripMenuItem
+        Me.ToolStripSeparator14 = New System.Windows.Forms.ToolStripSeparator
+        Me.EditMenu_Edit = New System.Windows.Forms.ToolStripMenuItem
+        Me.EditMenu_Delete = New System.Windows.Forms.ToolStripMenuItem
+        Me.ToolStripSeparator15 = New System.Windows.Forms.ToolStripSeparator
+        Me.EditMenu_Grid = New System.Windows.Forms.ToolStripMenuItem
+        Me.EditMenu_Grid_SpaceInsert = New System.Windows.Forms.ToolStripMenuItem
+        Me.EditMenu_Grid_SpaceInsert_Up = New System.Windows.Forms.ToolStripMenuItem
+        Me.EditMenu_Grid_SpaceInsert_Down = New System.Windows.Forms.ToolStripMenuItem
+        Me.EditMenu_Grid_Delete = New System.Windows.Forms.ToolStripMenuItem
+        Me.EditMenu_Grid_Clear = New System.Windows.Forms.ToolStripMenuItem
         Me.ViewMenu = New System.Windows.Forms.ToolStripMenuItem
-        Me.MenuItemTwentyEight = New System.Windows.Forms.ToolStripMenuItem
-        Me.SeparatorTwelve = New System.Windows.Forms.ToolStripSeparator
+        Me.ViewMenu_Menu = New System.Windows.Forms.ToolStripMenuItem
+        Me.ToolStripSeparator11 = New System.Windows.Forms.ToolStripSeparator
         Me.ViewMenu_Denpyo = New System.Windows.Forms.ToolStripMenuItem
         Me.ViewMenu_Tokuisaki = New System.Windows.Forms.ToolStripMenuItem
-        Me.MenuItemFour = New System.Windows.Forms.ToolStripMenuItem
-        Me.SeparatorFour = New System.Windows.Forms.ToolStripSeparator
-        Me.MenuItemFive = New System.Windows.Forms.ToolStripMenuItem
-        Me.MenuItemEleven = New System.Windows.Forms.ToolStripMenuItem
-        Me.MenuItemTwelve = New System.Windows.Forms.ToolStripMenuItem
-        Me.MenuItemThirteen = New System.Windows.Forms.ToolStripMenuItem
-        Me.SeparatorFive = New System.Windows.Forms.ToolStripSeparator
-        Me.MenuItemFourteen = New System.Windows.Forms.ToolStripMenuItem
+        Me.ViewMenu_Item = New System.Windows.Forms.ToolStripMenuItem
+        Me.ToolStripSeparator12 = New System.Windows.Forms.ToolStripSeparator
+        Me.ViewMenu_Sum = New System.Windows.Forms.ToolStripMenuItem
+        Me.ViewMenu_Sum_TokuisakiUriSum_1 = New System.Windows.Forms.ToolStripMenuItem
+        Me.ViewMenu_Sum_DayUriSum_1 = New System.Windows.Forms.ToolStripMenuItem
+        Me.ViewMenu_Sum_DayDenpyoUriSum_1 = New System.Windows.Forms.ToolStripMenuItem
+        Me.ToolStripSeparator13 = New System.Windows.Forms.ToolStripSeparator
+        Me.ViewMenu_Nyukin = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolsMenu = New System.Windows.Forms.ToolStripMenuItem
-        Me.MenuItemThirtyTwo = New System.Windows.Forms.ToolStripMenuItem
-        Me.MenuItemThirtyThree = New System.Windows.Forms.ToolStripMenuItem
-        Me.MenuItemThirtyFour = New System.Windows.Forms.ToolStripMenuItem
-        Me.SeparatorFourteen = New System.Windows.Forms.ToolStripSeparator
-        Me.MenuItemThree = New System.Windows.Forms.ToolStripMenuItem
-        Me.SeparatorThree = New System.Windows.Forms.ToolStripSeparator
-        Me.MenuItemThirtyFive = New System.Windows.Forms.ToolStripMenuItem
-        Me.MenuItemThirtySix = New System.Windows.Forms.ToolStripMenuItem
-        Me.SeparatorFifteen = New System.Windows.Forms.ToolStripSeparator
-        Me.MenuItemThirtyEight = New System.Windows.Forms.ToolStripMenuItem
-        Me.FirstToolsSeparator = New System.Windows.Forms.ToolStripSeparator
-        Me.MenuItemThirtySeven = New System.Windows.Forms.ToolStripMenuItem
+        Me.ToolsMenu_CreateDB = New System.Windows.Forms.ToolStripMenuItem
+        Me.ToolsMenu_ConnectDB = New System.Windows.Forms.ToolStripMenuItem
+        Me.ToolsMenu_DropDB = New System.Windows.Forms.ToolStripMenuItem
+        Me.ToolStripSeparator20 = New System.Windows.Forms.ToolStripSeparator
+        Me.ToolsMenu_DB_Util = New System.Windows.Forms.ToolStripMenuItem
+        Me.ToolStripSeparator10 = New System.Windows.Forms.ToolStripSeparator
+        Me.ToolsMenu_Import = New System.Windows.Forms.ToolStripMenuItem
+        Me.ToolsMenu_Import_MNSV = New System.Windows.Forms.ToolStripMenuItem
+        Me.ToolStripSeparator22 = New System.Windows.Forms.ToolStripSeparator
+        Me.ToolsMenu_Import_Text_Tokuisaki = New System.Windows.Forms.ToolStripMenuItem
+        Me.ToolStripSeparator23 = New System.Windows.Forms.ToolStripSeparator
+        Me.ToolsMenu_Import_Text_Item = New System.Windows.Forms.ToolStripMenuItem
         Me.ImportSetMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.SeparatorSixteen = New System.Windows.Forms.ToolStripSeparator
+        Me.ToolStripSeparator21 = New System.Windows.Forms.ToolStripSeparator
         Me.ToolsMenu_Options = New System.Windows.Forms.ToolStripMenuItem
         Me.WindowsMenu = New System.Windows.Forms.ToolStripMenuItem
         Me.WindowsMenu_CloseAll = New System.Windows.Forms.ToolStripMenuItem
@@ -96,8 +96,8 @@ Partial Class MainForm
         Me.ToolStripStatusLabel_R1 = New System.Windows.Forms.ToolStripStatusLabel
         Me.ToolStrip = New System.Windows.Forms.ToolStrip
         Me.Tool_View = New System.Windows.Forms.ToolStripDropDownButton
-        Me.MenuItemThirtyOne = New System.Windows.Forms.ToolStripMenuItem
-        Me.SeparatorThirteen = New System.Windows.Forms.ToolStripSeparator
+        Me.Tool_View_Menu = New System.Windows.Forms.ToolStripMenuItem
+        Me.ToolStripSeparator19 = New System.Windows.Forms.ToolStripSeparator
         Me.Tool_View_Denpyo = New System.Windows.Forms.ToolStripMenuItem
         Me.Tool_View_Tokuisaki = New System.Windows.Forms.ToolStripMenuItem
         Me.Tool_View_Items = New System.Windows.Forms.ToolStripMenuItem
@@ -128,7 +128,7 @@ Partial Class MainForm
         Me.Tool_Edit = New System.Windows.Forms.ToolStripButton
         Me.Tool_Delete = New System.Windows.Forms.ToolStripButton
         Me.Tool_Etc3 = New System.Windows.Forms.ToolStripSeparator
-        Me.ButtonThree = New System.Windows.Forms.ToolStripButton
+        Me.Tool_Print_Denpyo = New System.Windows.Forms.ToolStripButton
         Me.Tool_Print_Etc = New System.Windows.Forms.ToolStripButton
         Me.Tool_Etc4 = New System.Windows.Forms.ToolStripSeparator
         Me.Tool_Grid = New System.Windows.Forms.ToolStripDropDownButton
@@ -136,16 +136,16 @@ Partial Class MainForm
         Me.Tool_Grid_SpaceInsert_Up = New System.Windows.Forms.ToolStripMenuItem
         Me.Tool_Grid_SpaceInsert_Down = New System.Windows.Forms.ToolStripMenuItem
         Me.Tool_Grid_Delete = New System.Windows.Forms.ToolStripMenuItem
-        Me.MenuItemThirty = New System.Windows.Forms.ToolStripMenuItem
+        Me.Tool_Grid_Clear = New System.Windows.Forms.ToolStripMenuItem
         Me.Tool_Etc5 = New System.Windows.Forms.ToolStripSeparator
         Me.Tool_Company = New System.Windows.Forms.ToolStripButton
-        Me.DropDownButton = New System.Windows.Forms.ToolStripDropDownButton
-        Me.MenuItemOne = New System.Windows.Forms.ToolStripMenuItem
-        Me.MenuItemTwo = New System.Windows.Forms.ToolStripMenuItem
-        Me.ButtonOne = New System.Windows.Forms.ToolStripButton
-        Me.SeparatorOne = New System.Windows.Forms.ToolStripSeparator
-        Me.ButtonTwo = New System.Windows.Forms.ToolStripButton
-        Me.SeparatorTwo = New System.Windows.Forms.ToolStripSeparator
+        Me.Tool_Import = New System.Windows.Forms.ToolStripDropDownButton
+        Me.Tool_Import_Tokuisaki = New System.Windows.Forms.ToolStripMenuItem
+        Me.Tool_Import_Item = New System.Windows.Forms.ToolStripMenuItem
+        Me.Tool_DB_Util = New System.Windows.Forms.ToolStripButton
+        Me.Tool_Etc6 = New System.Windows.Forms.ToolStripSeparator
+        Me.Tool_Window_Close = New System.Windows.Forms.ToolStripButton
+        Me.ToolStripSeparator9 = New System.Windows.Forms.ToolStripSeparator
         Me.TabStrip = New MdiTabStrip.MdiTabStrip
         Me.PrintDocumentOne = New System.Drawing.Printing.PrintDocument
         Me.PrintControl = New Musashi.RprtNET.PrintControl
@@ -171,7 +171,7 @@ Partial Class MainForm
         '
         'FileMenu
         '
-        Me.FileMenu.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FileMenu_New, Me.ToolStripSeparator3, Me.MenuItemTwentyThree, Me.SeparatorEleven, Me.FileMenu_Save, Me.ToolStripSeparator4, Me.FileMenu_Print, Me.FileMenu_PrintPreview, Me.FileMenu_PrintSetup, Me.ToolStripSeparator5, Me.FileMenu_Exit})
+        Me.FileMenu.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FileMenu_New, Me.ToolStripSeparator3, Me.FileMenu_Copy, Me.ToolStripSeparator18, Me.FileMenu_Save, Me.ToolStripSeparator4, Me.FileMenu_Print, Me.FileMenu_PrintPreview, Me.FileMenu_PrintSetup, Me.ToolStripSeparator5, Me.FileMenu_Exit})
         Me.FileMenu.ImageTransparentColor = System.Drawing.SystemColors.ActiveBorder
         Me.FileMenu.Name = "FileMenu"
         Me.FileMenu.Size = New System.Drawing.Size(85, 22)
@@ -179,104 +179,104 @@ Partial Class MainForm
         '
         'FileMenu_New
         '
-        Me.FileMenu_New.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.MenuItemSeventeen, Me.MenuItemEighteen, Me.MenuItemNineteen, Me.SeparatorNine, Me.MenuItemTwenty, Me.SeparatorTen, Me.MenuItemTwentyOne, Me.MenuItemTwentyTwo})
+        Me.FileMenu_New.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FileMenu_New_Mitumori, Me.FileMenu_New_Nouhin, Me.FileMenu_New_Seikyu, Me.ToolStripSeparator16, Me.FileMenu_New_Tokuisaki, Me.ToolStripSeparator17, Me.FileMenu_New_Item_Soro, Me.FileMenu_New_Item_Set})
         Me.FileMenu_New.Image = CType(resources.GetObject("FileMenu_New.Image"), System.Drawing.Image)
         Me.FileMenu_New.ImageTransparentColor = System.Drawing.Color.Black
         Me.FileMenu_New.Name = "FileMenu_New"
         Me.FileMenu_New.Size = New System.Drawing.Size(226, 22)
         Me.FileMenu_New.Text = "新規作成(&N)"
         '
-        'MenuItemSeventeen
+        'FileMenu_New_Mitumori
         '
-        Me.MenuItemSeventeen.Image = CType(resources.GetObject("FileMenu_New_Mitumori.Image"), System.Drawing.Image)
-        Me.MenuItemSeventeen.Name = "FileMenu_New_Mitumori"
-        Me.MenuItemSeventeen.Size = New System.Drawing.Size(136, 22)
-        Me.MenuItemSeventeen.Text = "見積書"
+        Me.FileMenu_New_Mitumori.Image = CType(resources.GetObject("FileMenu_New_Mitumori.Image"), System.Drawing.Image)
+        Me.FileMenu_New_Mitumori.Name = "FileMenu_New_Mitumori"
+        Me.FileMenu_New_Mitumori.Size = New System.Drawing.Size(136, 22)
+        Me.FileMenu_New_Mitumori.Text = "見積書"
         '
-        'MenuItemEighteen
+        'FileMenu_New_Nouhin
         '
-        Me.MenuItemEighteen.Image = CType(resources.GetObject("FileMenu_New_Nouhin.Image"), System.Drawing.Image)
-        Me.MenuItemEighteen.Name = "FileMenu_New_Nouhin"
-        Me.MenuItemEighteen.Size = New System.Drawing.Size(136, 22)
-        Me.MenuItemEighteen.Text = "納品書"
+        Me.FileMenu_New_Nouhin.Image = CType(resources.GetObject("FileMenu_New_Nouhin.Image"), System.Drawing.Image)
+        Me.FileMenu_New_Nouhin.Name = "FileMenu_New_Nouhin"
+        Me.FileMenu_New_Nouhin.Size = New System.Drawing.Size(136, 22)
+        Me.FileMenu_New_Nouhin.Text = "納品書"
         '
-        'MenuItemNineteen
+        'FileMenu_New_Seikyu
         '
-        Me.MenuItemNineteen.Image = CType(resources.GetObject("FileMenu_New_Seikyu.Image"), System.Drawing.Image)
-        Me.MenuItemNineteen.Name = "FileMenu_New_Seikyu"
-        Me.MenuItemNineteen.Size = New System.Drawing.Size(136, 22)
-        Me.MenuItemNineteen.Text = "請求書"
+        Me.FileMenu_New_Seikyu.Image = CType(resources.GetObject("FileMenu_New_Seikyu.Image"), System.Drawing.Image)
+        Me.FileMenu_New_Seikyu.Name = "FileMenu_New_Seikyu"
+        Me.FileMenu_New_Seikyu.Size = New System.Drawing.Size(136, 22)
+        Me.FileMenu_New_Seikyu.Text = "請求書"
         '
-        'SeparatorNine
+        'ToolStripSeparator16
         '
-        Me.SeparatorNine.Name = "ToolStripSeparator16"
-        Me.SeparatorNine.Size = New System.Drawing.Size(133, 6)
+        Me.ToolStripSeparator16.Name = "ToolStripSeparator16"
+        Me.ToolStripSeparator16.Size = New System.Drawing.Size(133, 6)
         '
-        'MenuItemTwenty
+        'FileMenu_New_Tokuisaki
         '
-        Me.MenuItemTwenty.Image = CType(resources.GetObject("FileMenu_New_Tokuisaki.Image"), System.Drawing.Image)
-        Me.MenuItemTwenty.Name = "FileMenu_New_Tokuisaki"
-        Me.MenuItemTwenty.Size = New System.Drawing.Size(136, 22)
-        Me.MenuItemTwenty.Text = "得意先"
+        Me.FileMenu_New_Tokuisaki.Image = CType(resources.GetObject("FileMenu_New_Tokuisaki.Image"), System.Drawing.Image)
+        Me.FileMenu_New_Tokuisaki.Name = "FileMenu_New_Tokuisaki"
+        Me.FileMenu_New_Tokuisaki.Size = New System.Drawing.Size(136, 22)
+        Me.FileMenu_New_Tokuisaki.Text = "得意先"
         '
-        'SeparatorTen
+        'ToolStripSeparator17
         '
-        Me.SeparatorTen.Name = "ToolStripSeparator17"
-        Me.SeparatorTen.Size = New System.Drawing.Size(133, 6)
+        Me.ToolStripSeparator17.Name = "ToolStripSeparator17"
+        Me.ToolStripSeparator17.Size = New System.Drawing.Size(133, 6)
         '
-        'MenuItemTwentyOne
+        'FileMenu_New_Item_Soro
         '
-        Me.MenuItemTwentyOne.Image = CType(resources.GetObject("FileMenu_New_Item_Soro.Image"), System.Drawing.Image)
-        Me.MenuItemTwentyOne.Name = "FileMenu_New_Item_Soro"
-        Me.MenuItemTwentyOne.Size = New System.Drawing.Size(136, 22)
-        Me.MenuItemTwentyOne.Text = "商品"
+        Me.FileMenu_New_Item_Soro.Image = CType(resources.GetObject("FileMenu_New_Item_Soro.Image"), System.Drawing.Image)
+        Me.FileMenu_New_Item_Soro.Name = "FileMenu_New_Item_Soro"
+        Me.FileMenu_New_Item_Soro.Size = New System.Drawing.Size(136, 22)
+        Me.FileMenu_New_Item_Soro.Text = "商品"
         '
-        'MenuItemTwentyTwo
+        'FileMenu_New_Item_Set
         '
-        Me.MenuItemTwentyTwo.Image = CType(resources.GetObject("FileMenu_New_Item_Set.Image"), System.Drawing.Image)
-        Me.MenuItemTwentyTwo.Name = "FileMenu_New_Item_Set"
-        Me.MenuItemTwentyTwo.Size = New System.Drawing.Size(136, 22)
-        Me.MenuItemTwentyTwo.Text = "セット商品"
+        Me.FileMenu_New_Item_Set.Image = CType(resources.GetObject("FileMenu_New_Item_Set.Image"), System.Drawing.Image)
+        Me.FileMenu_New_Item_Set.Name = "FileMenu_New_Item_Set"
+        Me.FileMenu_New_Item_Set.Size = New System.Drawing.Size(136, 22)
+        Me.FileMenu_New_Item_Set.Text = "セット商品"
         '
         'ToolStripSeparator3
         '
         Me.ToolStripSeparator3.Name = "ToolStripSeparator3"
         Me.ToolStripSeparator3.Size = New System.Drawing.Size(223, 6)
         '
-        'MenuItemTwentyThree
+        'FileMenu_Copy
         '
-        Me.MenuItemTwentyThree.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.MenuItemTwentyFour, Me.MenuItemTwentyFive, Me.MenuItemTwentySix})
-        Me.MenuItemTwentyThree.Image = CType(resources.GetObject("FileMenu_Copy.Image"), System.Drawing.Image)
-        Me.MenuItemTwentyThree.ImageTransparentColor = System.Drawing.Color.Black
-        Me.MenuItemTwentyThree.Name = "FileMenu_Copy"
-        Me.MenuItemTwentyThree.Size = New System.Drawing.Size(226, 22)
-        Me.MenuItemTwentyThree.Text = "複製(&C)"
+        Me.FileMenu_Copy.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FileMenu_Copy_Mitumori, Me.FileMenu_Copy_Nouhin, Me.FileMenu_Copy_Seikyu})
+        Me.FileMenu_Copy.Image = CType(resources.GetObject("FileMenu_Copy.Image"), System.Drawing.Image)
+        Me.FileMenu_Copy.ImageTransparentColor = System.Drawing.Color.Black
+        Me.FileMenu_Copy.Name = "FileMenu_Copy"
+        Me.FileMenu_Copy.Size = New System.Drawing.Size(226, 22)
+        Me.FileMenu_Copy.Text = "複製(&C)"
         '
-        'MenuItemTwentyFour
+        'FileMenu_Copy_Mitumori
         '
-        Me.MenuItemTwentyFour.Image = CType(resources.GetObject("FileMenu_Copy_Mitumori.Image"), System.Drawing.Image)
-        Me.MenuItemTwentyFour.Name = "FileMenu_Copy_Mitumori"
-        Me.MenuItemTwentyFour.Size = New System.Drawing.Size(132, 22)
-        Me.MenuItemTwentyFour.Text = "見積書(&M)"
+        Me.FileMenu_Copy_Mitumori.Image = CType(resources.GetObject("FileMenu_Copy_Mitumori.Image"), System.Drawing.Image)
+        Me.FileMenu_Copy_Mitumori.Name = "FileMenu_Copy_Mitumori"
+        Me.FileMenu_Copy_Mitumori.Size = New System.Drawing.Size(132, 22)
+        Me.FileMenu_Copy_Mitumori.Text = "見積書(&M)"
         '
-        'MenuItemTwentyFive
+        'FileMenu_Copy_Nouhin
         '
-        Me.MenuItemTwentyFive.Image = CType(resources.GetObject("FileMenu_Copy_Nouhin.Image"), System.Drawing.Image)
-        Me.MenuItemTwentyFive.Name = "FileMenu_Copy_Nouhin"
-        Me.MenuItemTwentyFive.Size = New System.Drawing.Size(132, 22)
-        Me.MenuItemTwentyFive.Text = "納品書(&N)"
+        Me.FileMenu_Copy_Nouhin.Image = CType(resources.GetObject("FileMenu_Copy_Nouhin.Image"), System.Drawing.Image)
+        Me.FileMenu_Copy_Nouhin.Name = "FileMenu_Copy_Nouhin"
+        Me.FileMenu_Copy_Nouhin.Size = New System.Drawing.Size(132, 22)
+        Me.FileMenu_Copy_Nouhin.Text = "納品書(&N)"
         '
-        'MenuItemTwentySix
+        'FileMenu_Copy_Seikyu
         '
-        Me.MenuItemTwentySix.Image = CType(resources.GetObject("FileMenu_Copy_Seikyu.Image"), System.Drawing.Image)
-        Me.MenuItemTwentySix.Name = "FileMenu_Copy_Seikyu"
-        Me.MenuItemTwentySix.Size = New System.Drawing.Size(132, 22)
-        Me.MenuItemTwentySix.Text = "請求書(&S)"
+        Me.FileMenu_Copy_Seikyu.Image = CType(resources.GetObject("FileMenu_Copy_Seikyu.Image"), System.Drawing.Image)
+        Me.FileMenu_Copy_Seikyu.Name = "FileMenu_Copy_Seikyu"
+        Me.FileMenu_Copy_Seikyu.Size = New System.Drawing.Size(132, 22)
+        Me.FileMenu_Copy_Seikyu.Text = "請求書(&S)"
         '
-        'SeparatorEleven
+        'ToolStripSeparator18
         '
-        Me.SeparatorEleven.Name = "ToolStripSeparator18"
-        Me.SeparatorEleven.Size = New System.Drawing.Size(223, 6)
+        Me.ToolStripSeparator18.Name = "ToolStripSeparator18"
+        Me.ToolStripSeparator18.Size = New System.Drawing.Size(223, 6)
         '
         'FileMenu_Save
         '
@@ -329,7 +329,7 @@ Partial Class MainForm
         '
         'EditMenu
         '
-        Me.EditMenu.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.EditMenu_Cut, Me.EditMenu_Copy, Me.EditMenu_Paste, Me.ToolStripSeparator7, Me.EditMenu_SelectAll, Me.SeparatorSix, Me.MenuItemFifteen, Me.SeparatorSeven, Me.MenuItemTwentySeven, Me.MenuItemSixteen, Me.SeparatorEight, Me.MenuItemSix})
+        Me.EditMenu.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.EditMenu_Cut, Me.EditMenu_Copy, Me.EditMenu_Paste, Me.ToolStripSeparator7, Me.EditMenu_SelectAll, Me.ToolStripSeparator6, Me.EditMenu_Search, Me.ToolStripSeparator14, Me.EditMenu_Edit, Me.EditMenu_Delete, Me.ToolStripSeparator15, Me.EditMenu_Grid})
         Me.EditMenu.Name = "EditMenu"
         Me.EditMenu.Size = New System.Drawing.Size(61, 22)
         Me.EditMenu.Text = "編集(&E)"
@@ -378,109 +378,109 @@ Partial Class MainForm
         Me.EditMenu_SelectAll.Text = "すべて選択(&A)"
         Me.EditMenu_SelectAll.Visible = False
         '
-        'SeparatorSix
+        'ToolStripSeparator6
         '
-        Me.SeparatorSix.Name = "ToolStripSeparator6"
-        Me.SeparatorSix.Size = New System.Drawing.Size(198, 6)
-        Me.SeparatorSix.Visible = False
+        Me.ToolStripSeparator6.Name = "ToolStripSeparator6"
+        Me.ToolStripSeparator6.Size = New System.Drawing.Size(198, 6)
+        Me.ToolStripSeparator6.Visible = False
         '
-        'MenuItemFifteen
+        'EditMenu_Search
         '
-        Me.MenuItemFifteen.Image = CType(resources.GetObject("EditMenu_Search.Image"), System.Drawing.Image)
-        Me.MenuItemFifteen.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.MenuItemFifteen.Name = "EditMenu_Search"
-        Me.MenuItemFifteen.Size = New System.Drawing.Size(201, 22)
-        Me.MenuItemFifteen.Text = "検索(&S)"
+        Me.EditMenu_Search.Image = CType(resources.GetObject("EditMenu_Search.Image"), System.Drawing.Image)
+        Me.EditMenu_Search.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.EditMenu_Search.Name = "EditMenu_Search"
+        Me.EditMenu_Search.Size = New System.Drawing.Size(201, 22)
+        Me.EditMenu_Search.Text = "検索(&S)"
         '
-        'SeparatorSeven
+        'ToolStripSeparator14
         '
-        Me.SeparatorSeven.Name = "ToolStripSeparator14"
-        Me.SeparatorSeven.Size = New System.Drawing.Size(198, 6)
+        Me.ToolStripSeparator14.Name = "ToolStripSeparator14"
+        Me.ToolStripSeparator14.Size = New System.Drawing.Size(198, 6)
         '
-        'MenuItemTwentySeven
+        'EditMenu_Edit
         '
-        Me.MenuItemTwentySeven.Image = CType(resources.GetObject("EditMenu_Edit.Image"), System.Drawing.Image)
-        Me.MenuItemTwentySeven.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.MenuItemTwentySeven.Name = "EditMenu_Edit"
-        Me.MenuItemTwentySeven.Size = New System.Drawing.Size(201, 22)
-        Me.MenuItemTwentySeven.Text = "編集(&E)"
+        Me.EditMenu_Edit.Image = CType(resources.GetObject("EditMenu_Edit.Image"), System.Drawing.Image)
+        Me.EditMenu_Edit.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.EditMenu_Edit.Name = "EditMenu_Edit"
+        Me.EditMenu_Edit.Size = New System.Drawing.Size(201, 22)
+        Me.EditMenu_Edit.Text = "編集(&E)"
         '
-        'MenuItemSixteen
+        'EditMenu_Delete
         '
-        Me.MenuItemSixteen.Image = CType(resources.GetObject("EditMenu_Delete.Image"), System.Drawing.Image)
-        Me.MenuItemSixteen.ImageTransparentColor = System.Drawing.Color.Black
-        Me.MenuItemSixteen.Name = "EditMenu_Delete"
-        Me.MenuItemSixteen.Size = New System.Drawing.Size(201, 22)
-        Me.MenuItemSixteen.Text = "削除(&D)"
+        Me.EditMenu_Delete.Image = CType(resources.GetObject("EditMenu_Delete.Image"), System.Drawing.Image)
+        Me.EditMenu_Delete.ImageTransparentColor = System.Drawing.Color.Black
+        Me.EditMenu_Delete.Name = "EditMenu_Delete"
+        Me.EditMenu_Delete.Size = New System.Drawing.Size(201, 22)
+        Me.EditMenu_Delete.Text = "削除(&D)"
         '
-        'SeparatorEight
+        'ToolStripSeparator15
         '
-        Me.SeparatorEight.Name = "ToolStripSeparator15"
-        Me.SeparatorEight.Size = New System.Drawing.Size(198, 6)
+        Me.ToolStripSeparator15.Name = "ToolStripSeparator15"
+        Me.ToolStripSeparator15.Size = New System.Drawing.Size(198, 6)
         '
-        'MenuItemSix
+        'EditMenu_Grid
         '
-        Me.MenuItemSix.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.MenuItemSeven, Me.MenuItemTen, Me.MenuItemTwentyNine})
-        Me.MenuItemSix.Image = CType(resources.GetObject("EditMenu_Grid.Image"), System.Drawing.Image)
-        Me.MenuItemSix.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.MenuItemSix.Name = "EditMenu_Grid"
-        Me.MenuItemSix.Size = New System.Drawing.Size(201, 22)
-        Me.MenuItemSix.Text = "明細行操作(&D)"
+        Me.EditMenu_Grid.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.EditMenu_Grid_SpaceInsert, Me.EditMenu_Grid_Delete, Me.EditMenu_Grid_Clear})
+        Me.EditMenu_Grid.Image = CType(resources.GetObject("EditMenu_Grid.Image"), System.Drawing.Image)
+        Me.EditMenu_Grid.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.EditMenu_Grid.Name = "EditMenu_Grid"
+        Me.EditMenu_Grid.Size = New System.Drawing.Size(201, 22)
+        Me.EditMenu_Grid.Text = "明細行操作(&D)"
         '
-        'MenuItemSeven
+        'EditMenu_Grid_SpaceInsert
         '
-        Me.MenuItemSeven.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.MenuItemEight, Me.MenuItemNine})
-        Me.MenuItemSeven.Name = "EditMenu_Grid_SpaceInsert"
-        Me.MenuItemSeven.Size = New System.Drawing.Size(151, 22)
-        Me.MenuItemSeven.Text = "空白行挿入(&I)"
+        Me.EditMenu_Grid_SpaceInsert.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.EditMenu_Grid_SpaceInsert_Up, Me.EditMenu_Grid_SpaceInsert_Down})
+        Me.EditMenu_Grid_SpaceInsert.Name = "EditMenu_Grid_SpaceInsert"
+        Me.EditMenu_Grid_SpaceInsert.Size = New System.Drawing.Size(151, 22)
+        Me.EditMenu_Grid_SpaceInsert.Text = "空白行挿入(&I)"
         '
-        'MenuItemEight
+        'EditMenu_Grid_SpaceInsert_Up
         '
-        Me.MenuItemEight.Image = CType(resources.GetObject("EditMenu_Grid_SpaceInsert_Up.Image"), System.Drawing.Image)
-        Me.MenuItemEight.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.MenuItemEight.Name = "EditMenu_Grid_SpaceInsert_Up"
-        Me.MenuItemEight.Size = New System.Drawing.Size(143, 22)
-        Me.MenuItemEight.Text = "上に挿入(&U)"
+        Me.EditMenu_Grid_SpaceInsert_Up.Image = CType(resources.GetObject("EditMenu_Grid_SpaceInsert_Up.Image"), System.Drawing.Image)
+        Me.EditMenu_Grid_SpaceInsert_Up.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.EditMenu_Grid_SpaceInsert_Up.Name = "EditMenu_Grid_SpaceInsert_Up"
+        Me.EditMenu_Grid_SpaceInsert_Up.Size = New System.Drawing.Size(143, 22)
+        Me.EditMenu_Grid_SpaceInsert_Up.Text = "上に挿入(&U)"
         '
-        'MenuItemNine
+        'EditMenu_Grid_SpaceInsert_Down
         '
-        Me.MenuItemNine.Image = CType(resources.GetObject("EditMenu_Grid_SpaceInsert_Down.Image"), System.Drawing.Image)
-        Me.MenuItemNine.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.MenuItemNine.Name = "EditMenu_Grid_SpaceInsert_Down"
-        Me.MenuItemNine.Size = New System.Drawing.Size(143, 22)
-        Me.MenuItemNine.Text = "下に挿入(&D)"
+        Me.EditMenu_Grid_SpaceInsert_Down.Image = CType(resources.GetObject("EditMenu_Grid_SpaceInsert_Down.Image"), System.Drawing.Image)
+        Me.EditMenu_Grid_SpaceInsert_Down.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.EditMenu_Grid_SpaceInsert_Down.Name = "EditMenu_Grid_SpaceInsert_Down"
+        Me.EditMenu_Grid_SpaceInsert_Down.Size = New System.Drawing.Size(143, 22)
+        Me.EditMenu_Grid_SpaceInsert_Down.Text = "下に挿入(&D)"
         '
-        'MenuItemTen
+        'EditMenu_Grid_Delete
         '
-        Me.MenuItemTen.Image = CType(resources.GetObject("EditMenu_Grid_Delete.Image"), System.Drawing.Image)
-        Me.MenuItemTen.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.MenuItemTen.Name = "EditMenu_Grid_Delete"
-        Me.MenuItemTen.Size = New System.Drawing.Size(151, 22)
-        Me.MenuItemTen.Text = "行削除(&D)"
+        Me.EditMenu_Grid_Delete.Image = CType(resources.GetObject("EditMenu_Grid_Delete.Image"), System.Drawing.Image)
+        Me.EditMenu_Grid_Delete.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.EditMenu_Grid_Delete.Name = "EditMenu_Grid_Delete"
+        Me.EditMenu_Grid_Delete.Size = New System.Drawing.Size(151, 22)
+        Me.EditMenu_Grid_Delete.Text = "行削除(&D)"
         '
-        'MenuItemTwentyNine
+        'EditMenu_Grid_Clear
         '
-        Me.MenuItemTwentyNine.Name = "EditMenu_Grid_Clear"
-        Me.MenuItemTwentyNine.Size = New System.Drawing.Size(151, 22)
-        Me.MenuItemTwentyNine.Text = "行内容クリア"
+        Me.EditMenu_Grid_Clear.Name = "EditMenu_Grid_Clear"
+        Me.EditMenu_Grid_Clear.Size = New System.Drawing.Size(151, 22)
+        Me.EditMenu_Grid_Clear.Text = "行内容クリア"
         '
         'ViewMenu
         '
-        Me.ViewMenu.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.MenuItemTwentyEight, Me.SeparatorTwelve, Me.ViewMenu_Denpyo, Me.ViewMenu_Tokuisaki, Me.MenuItemFour, Me.SeparatorFour, Me.MenuItemFive, Me.SeparatorFive, Me.MenuItemFourteen})
+        Me.ViewMenu.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ViewMenu_Menu, Me.ToolStripSeparator11, Me.ViewMenu_Denpyo, Me.ViewMenu_Tokuisaki, Me.ViewMenu_Item, Me.ToolStripSeparator12, Me.ViewMenu_Sum, Me.ToolStripSeparator13, Me.ViewMenu_Nyukin})
         Me.ViewMenu.Name = "ViewMenu"
         Me.ViewMenu.Size = New System.Drawing.Size(62, 22)
         Me.ViewMenu.Text = "表示(&V)"
         '
-        'MenuItemTwentyEight
+        'ViewMenu_Menu
         '
-        Me.MenuItemTwentyEight.Name = "ViewMenu_Menu"
-        Me.MenuItemTwentyEight.Size = New System.Drawing.Size(155, 22)
-        Me.MenuItemTwentyEight.Text = "メニュー"
+        Me.ViewMenu_Menu.Name = "ViewMenu_Menu"
+        Me.ViewMenu_Menu.Size = New System.Drawing.Size(155, 22)
+        Me.ViewMenu_Menu.Text = "メニュー"
         '
-        'SeparatorTwelve
+        'ToolStripSeparator11
         '
-        Me.SeparatorTwelve.Name = "ToolStripSeparator11"
-        Me.SeparatorTwelve.Size = New System.Drawing.Size(152, 6)
+        Me.ToolStripSeparator11.Name = "ToolStripSeparator11"
+        Me.ToolStripSeparator11.Size = New System.Drawing.Size(152, 6)
         '
         'ViewMenu_Denpyo
         '
@@ -496,133 +496,133 @@ Partial Class MainForm
         Me.ViewMenu_Tokuisaki.Size = New System.Drawing.Size(155, 22)
         Me.ViewMenu_Tokuisaki.Text = "得意先一覧(&T)"
         '
-        'MenuItemFour
+        'ViewMenu_Item
         '
-        Me.MenuItemFour.Image = CType(resources.GetObject("ViewMenu_Item.Image"), System.Drawing.Image)
-        Me.MenuItemFour.Name = "ViewMenu_Item"
-        Me.MenuItemFour.Size = New System.Drawing.Size(155, 22)
-        Me.MenuItemFour.Text = "商品一覧(&I)"
+        Me.ViewMenu_Item.Image = CType(resources.GetObject("ViewMenu_Item.Image"), System.Drawing.Image)
+        Me.ViewMenu_Item.Name = "ViewMenu_Item"
+        Me.ViewMenu_Item.Size = New System.Drawing.Size(155, 22)
+        Me.ViewMenu_Item.Text = "商品一覧(&I)"
         '
-        'SeparatorFour
+        'ToolStripSeparator12
         '
-        Me.SeparatorFour.Name = "ToolStripSeparator12"
-        Me.SeparatorFour.Size = New System.Drawing.Size(152, 6)
+        Me.ToolStripSeparator12.Name = "ToolStripSeparator12"
+        Me.ToolStripSeparator12.Size = New System.Drawing.Size(152, 6)
         '
-        'MenuItemFive
+        'ViewMenu_Sum
         '
-        Me.MenuItemFive.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.MenuItemEleven, Me.MenuItemTwelve, Me.MenuItemThirteen})
-        Me.MenuItemFive.Image = CType(resources.GetObject("ViewMenu_Sum.Image"), System.Drawing.Image)
-        Me.MenuItemFive.Name = "ViewMenu_Sum"
-        Me.MenuItemFive.Size = New System.Drawing.Size(155, 22)
-        Me.MenuItemFive.Text = "集計表(&S)"
+        Me.ViewMenu_Sum.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ViewMenu_Sum_TokuisakiUriSum_1, Me.ViewMenu_Sum_DayUriSum_1, Me.ViewMenu_Sum_DayDenpyoUriSum_1})
+        Me.ViewMenu_Sum.Image = CType(resources.GetObject("ViewMenu_Sum.Image"), System.Drawing.Image)
+        Me.ViewMenu_Sum.Name = "ViewMenu_Sum"
+        Me.ViewMenu_Sum.Size = New System.Drawing.Size(155, 22)
+        Me.ViewMenu_Sum.Text = "集計表(&S)"
         '
-        'MenuItemEleven
+        'ViewMenu_Sum_TokuisakiUriSum_1
         '
-        Me.MenuItemEleven.Name = "ViewMenu_Sum_TokuisakiUriSum_1"
-        Me.MenuItemEleven.Size = New System.Drawing.Size(202, 22)
-        Me.MenuItemEleven.Text = "得意先別売上集計表(&T)"
+        Me.ViewMenu_Sum_TokuisakiUriSum_1.Name = "ViewMenu_Sum_TokuisakiUriSum_1"
+        Me.ViewMenu_Sum_TokuisakiUriSum_1.Size = New System.Drawing.Size(202, 22)
+        Me.ViewMenu_Sum_TokuisakiUriSum_1.Text = "得意先別売上集計表(&T)"
         '
-        'MenuItemTwelve
+        'ViewMenu_Sum_DayUriSum_1
         '
-        Me.MenuItemTwelve.Name = "ViewMenu_Sum_DayUriSum_1"
-        Me.MenuItemTwelve.Size = New System.Drawing.Size(202, 22)
-        Me.MenuItemTwelve.Text = "日別売上集計表(&S)"
+        Me.ViewMenu_Sum_DayUriSum_1.Name = "ViewMenu_Sum_DayUriSum_1"
+        Me.ViewMenu_Sum_DayUriSum_1.Size = New System.Drawing.Size(202, 22)
+        Me.ViewMenu_Sum_DayUriSum_1.Text = "日別売上集計表(&S)"
         '
-        'MenuItemThirteen
+        'ViewMenu_Sum_DayDenpyoUriSum_1
         '
-        Me.MenuItemThirteen.Name = "ViewMenu_Sum_DayDenpyoUriSum_1"
-        Me.MenuItemThirteen.Size = New System.Drawing.Size(202, 22)
-        Me.MenuItemThirteen.Text = "日別売上明細表(&M)"
+        Me.ViewMenu_Sum_DayDenpyoUriSum_1.Name = "ViewMenu_Sum_DayDenpyoUriSum_1"
+        Me.ViewMenu_Sum_DayDenpyoUriSum_1.Size = New System.Drawing.Size(202, 22)
+        Me.ViewMenu_Sum_DayDenpyoUriSum_1.Text = "日別売上明細表(&M)"
         '
-        'SeparatorFive
+        'ToolStripSeparator13
         '
-        Me.SeparatorFive.Name = "ToolStripSeparator13"
-        Me.SeparatorFive.Size = New System.Drawing.Size(152, 6)
+        Me.ToolStripSeparator13.Name = "ToolStripSeparator13"
+        Me.ToolStripSeparator13.Size = New System.Drawing.Size(152, 6)
         '
-        'MenuItemFourteen
+        'ViewMenu_Nyukin
         '
-        Me.MenuItemFourteen.Name = "ViewMenu_Nyukin"
-        Me.MenuItemFourteen.Size = New System.Drawing.Size(155, 22)
-        Me.MenuItemFourteen.Text = "入金確認表(&N)"
+        Me.ViewMenu_Nyukin.Name = "ViewMenu_Nyukin"
+        Me.ViewMenu_Nyukin.Size = New System.Drawing.Size(155, 22)
+        Me.ViewMenu_Nyukin.Text = "入金確認表(&N)"
         '
         'ToolsMenu
         '
-        Me.ToolsMenu.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.MenuItemThirtyTwo, Me.MenuItemThirtyThree, Me.MenuItemThirtyFour, Me.SeparatorFourteen, Me.MenuItemThree, Me.SeparatorThree, Me.MenuItemThirtyFive, Me.SeparatorSixteen, Me.ToolsMenu_Options})
+        Me.ToolsMenu.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolsMenu_CreateDB, Me.ToolsMenu_ConnectDB, Me.ToolsMenu_DropDB, Me.ToolStripSeparator20, Me.ToolsMenu_DB_Util, Me.ToolStripSeparator10, Me.ToolsMenu_Import, Me.ToolStripSeparator21, Me.ToolsMenu_Options})
         Me.ToolsMenu.Name = "ToolsMenu"
         Me.ToolsMenu.Size = New System.Drawing.Size(74, 22)
         Me.ToolsMenu.Text = "ツール(&T)"
         '
-        'MenuItemThirtyTwo
+        'ToolsMenu_CreateDB
         '
-        Me.MenuItemThirtyTwo.Image = CType(resources.GetObject("ToolsMenu_CreateDB.Image"), System.Drawing.Image)
-        Me.MenuItemThirtyTwo.Name = "ToolsMenu_CreateDB"
-        Me.MenuItemThirtyTwo.Size = New System.Drawing.Size(251, 22)
-        Me.MenuItemThirtyTwo.Text = "新規データベース作成(&C)"
+        Me.ToolsMenu_CreateDB.Image = CType(resources.GetObject("ToolsMenu_CreateDB.Image"), System.Drawing.Image)
+        Me.ToolsMenu_CreateDB.Name = "ToolsMenu_CreateDB"
+        Me.ToolsMenu_CreateDB.Size = New System.Drawing.Size(251, 22)
+        Me.ToolsMenu_CreateDB.Text = "新規データベース作成(&C)"
         '
-        'MenuItemThirtyThree
+        'ToolsMenu_ConnectDB
         '
-        Me.MenuItemThirtyThree.Name = "ToolsMenu_ConnectDB"
-        Me.MenuItemThirtyThree.Size = New System.Drawing.Size(251, 22)
-        Me.MenuItemThirtyThree.Text = "接続データベース変更(&N)"
+        Me.ToolsMenu_ConnectDB.Name = "ToolsMenu_ConnectDB"
+        Me.ToolsMenu_ConnectDB.Size = New System.Drawing.Size(251, 22)
+        Me.ToolsMenu_ConnectDB.Text = "接続データベース変更(&N)"
         '
-        'MenuItemThirtyFour
+        'ToolsMenu_DropDB
         '
-        Me.MenuItemThirtyFour.Image = CType(resources.GetObject("ToolsMenu_DropDB.Image"), System.Drawing.Image)
-        Me.MenuItemThirtyFour.Name = "ToolsMenu_DropDB"
-        Me.MenuItemThirtyFour.Size = New System.Drawing.Size(251, 22)
-        Me.MenuItemThirtyFour.Text = "データベース削除"
+        Me.ToolsMenu_DropDB.Image = CType(resources.GetObject("ToolsMenu_DropDB.Image"), System.Drawing.Image)
+        Me.ToolsMenu_DropDB.Name = "ToolsMenu_DropDB"
+        Me.ToolsMenu_DropDB.Size = New System.Drawing.Size(251, 22)
+        Me.ToolsMenu_DropDB.Text = "データベース削除"
         '
-        'SeparatorFourteen
+        'ToolStripSeparator20
         '
-        Me.SeparatorFourteen.Name = "ToolStripSeparator20"
-        Me.SeparatorFourteen.Size = New System.Drawing.Size(248, 6)
+        Me.ToolStripSeparator20.Name = "ToolStripSeparator20"
+        Me.ToolStripSeparator20.Size = New System.Drawing.Size(248, 6)
         '
-        'MenuItemThree
+        'ToolsMenu_DB_Util
         '
-        Me.MenuItemThree.Image = CType(resources.GetObject("ToolsMenu_DB_Util.Image"), System.Drawing.Image)
-        Me.MenuItemThree.Name = "ToolsMenu_DB_Util"
-        Me.MenuItemThree.Size = New System.Drawing.Size(251, 22)
-        Me.MenuItemThree.Text = "データベースユーティリティ(&D)"
+        Me.ToolsMenu_DB_Util.Image = CType(resources.GetObject("ToolsMenu_DB_Util.Image"), System.Drawing.Image)
+        Me.ToolsMenu_DB_Util.Name = "ToolsMenu_DB_Util"
+        Me.ToolsMenu_DB_Util.Size = New System.Drawing.Size(251, 22)
+        Me.ToolsMenu_DB_Util.Text = "データベースユーティリティ(&D)"
         '
-        'SeparatorThree
+        'ToolStripSeparator10
         '
-        Me.SeparatorThree.Name = "ToolStripSeparator10"
-        Me.SeparatorThree.Size = New System.Drawing.Size(248, 6)
+        Me.ToolStripSeparator10.Name = "ToolStripSeparator10"
+        Me.ToolStripSeparator10.Size = New System.Drawing.Size(248, 6)
         '
-        'MenuItemThirtyFive
+        'ToolsMenu_Import
         '
-        Me.MenuItemThirtyFive.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.MenuItemThirtySix, Me.SeparatorFifteen, Me.MenuItemThirtyEight, Me.FirstToolsSeparator, Me.MenuItemThirtySeven, Me.ImportSetMenuItem})
-        Me.MenuItemThirtyFive.Name = "ToolsMenu_Import"
-        Me.MenuItemThirtyFive.Size = New System.Drawing.Size(251, 22)
-        Me.MenuItemThirtyFive.Text = "外部データインポート"
+        Me.ToolsMenu_Import.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolsMenu_Import_MNSV, Me.ToolStripSeparator22, Me.ToolsMenu_Import_Text_Tokuisaki, Me.ToolStripSeparator23, Me.ToolsMenu_Import_Text_Item, Me.ImportSetMenuItem})
+        Me.ToolsMenu_Import.Name = "ToolsMenu_Import"
+        Me.ToolsMenu_Import.Size = New System.Drawing.Size(251, 22)
+        Me.ToolsMenu_Import.Text = "外部データインポート"
         '
-        'MenuItemThirtySix
+        'ToolsMenu_Import_MNSV
         '
-        Me.MenuItemThirtySix.Name = "ToolsMenu_Import_MNSV"
-        Me.MenuItemThirtySix.Size = New System.Drawing.Size(388, 22)
-        Me.MenuItemThirtySix.Text = "販売ちゃんからインポート"
+        Me.ToolsMenu_Import_MNSV.Name = "ToolsMenu_Import_MNSV"
+        Me.ToolsMenu_Import_MNSV.Size = New System.Drawing.Size(388, 22)
+        Me.ToolsMenu_Import_MNSV.Text = "販売ちゃんからインポート"
         '
-        'SeparatorFifteen
+        'ToolStripSeparator22
         '
-        Me.SeparatorFifteen.Name = "ToolStripSeparator22"
-        Me.SeparatorFifteen.Size = New System.Drawing.Size(385, 6)
+        Me.ToolStripSeparator22.Name = "ToolStripSeparator22"
+        Me.ToolStripSeparator22.Size = New System.Drawing.Size(385, 6)
         '
-        'MenuItemThirtyEight
+        'ToolsMenu_Import_Text_Tokuisaki
         '
-        Me.MenuItemThirtyEight.Name = "ToolsMenu_Import_Text_Tokuisaki"
-        Me.MenuItemThirtyEight.Size = New System.Drawing.Size(388, 22)
-        Me.MenuItemThirtyEight.Text = "テキストファイルから得意先データのインポート"
+        Me.ToolsMenu_Import_Text_Tokuisaki.Name = "ToolsMenu_Import_Text_Tokuisaki"
+        Me.ToolsMenu_Import_Text_Tokuisaki.Size = New System.Drawing.Size(388, 22)
+        Me.ToolsMenu_Import_Text_Tokuisaki.Text = "テキストファイルから得意先データのインポート"
         '
-        'FirstToolsSeparator
+        'ToolStripSeparator23
         '
-        Me.FirstToolsSeparator.Name = "ToolStripSeparator23"
-        Me.FirstToolsSeparator.Size = New System.Drawing.Size(385, 6)
+        Me.ToolStripSeparator23.Name = "ToolStripSeparator23"
+        Me.ToolStripSeparator23.Size = New System.Drawing.Size(385, 6)
         '
-        'MenuItemThirtySeven
+        'ToolsMenu_Import_Text_Item
         '
-        Me.MenuItemThirtySeven.Name = "ToolsMenu_Import_Text_Item"
-        Me.MenuItemThirtySeven.Size = New System.Drawing.Size(388, 22)
-        Me.MenuItemThirtySeven.Text = "テキストファイルから商品データ（単品）のインポート"
+        Me.ToolsMenu_Import_Text_Item.Name = "ToolsMenu_Import_Text_Item"
+        Me.ToolsMenu_Import_Text_Item.Size = New System.Drawing.Size(388, 22)
+        Me.ToolsMenu_Import_Text_Item.Text = "テキストファイルから商品データ（単品）のインポート"
         '
         'ImportSetMenuItem
         '
@@ -631,10 +631,10 @@ Partial Class MainForm
         Me.ImportSetMenuItem.Text = "テキストファイルから商品データ（セット）のインポート"
         Me.ImportSetMenuItem.Visible = False
         '
-        'SeparatorSixteen
+        'ToolStripSeparator21
         '
-        Me.SeparatorSixteen.Name = "ToolStripSeparator21"
-        Me.SeparatorSixteen.Size = New System.Drawing.Size(248, 6)
+        Me.ToolStripSeparator21.Name = "ToolStripSeparator21"
+        Me.ToolStripSeparator21.Size = New System.Drawing.Size(248, 6)
         '
         'ToolsMenu_Options
         '
@@ -754,7 +754,7 @@ Partial Class MainForm
         '
         Me.ToolStrip.BackColor = System.Drawing.SystemColors.Control
         Me.ToolStrip.GripMargin = New System.Windows.Forms.Padding(0)
-        Me.ToolStrip.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.Tool_View, Me.Tool_Etc1, Me.Tool_Search, Me.Tool_Etc2, Me.Tool_Save, Me.Tool_New, Me.Tool_Copy, Me.Tool_Edit, Me.Tool_Delete, Me.Tool_Etc3, Me.ButtonThree, Me.Tool_Print_Etc, Me.Tool_Etc4, Me.Tool_Grid, Me.Tool_Etc5, Me.Tool_Company, Me.DropDownButton, Me.ButtonOne, Me.SeparatorOne, Me.ButtonTwo, Me.SeparatorTwo})
+        Me.ToolStrip.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.Tool_View, Me.Tool_Etc1, Me.Tool_Search, Me.Tool_Etc2, Me.Tool_Save, Me.Tool_New, Me.Tool_Copy, Me.Tool_Edit, Me.Tool_Delete, Me.Tool_Etc3, Me.Tool_Print_Denpyo, Me.Tool_Print_Etc, Me.Tool_Etc4, Me.Tool_Grid, Me.Tool_Etc5, Me.Tool_Company, Me.Tool_Import, Me.Tool_DB_Util, Me.Tool_Etc6, Me.Tool_Window_Close, Me.ToolStripSeparator9})
         Me.ToolStrip.Location = New System.Drawing.Point(0, 26)
         Me.ToolStrip.Name = "ToolStrip"
         Me.ToolStrip.Padding = New System.Windows.Forms.Padding(0)
@@ -764,23 +764,23 @@ Partial Class MainForm
         '
         'Tool_View
         '
-        Me.Tool_View.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.MenuItemThirtyOne, Me.SeparatorThirteen, Me.Tool_View_Denpyo, Me.Tool_View_Tokuisaki, Me.Tool_View_Items, Me.ToolStripSeparator2, Me.Tool_View_Sum, Me.ToolStripSeparator1, Me.Tool_View_Nyukin})
+        Me.Tool_View.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.Tool_View_Menu, Me.ToolStripSeparator19, Me.Tool_View_Denpyo, Me.Tool_View_Tokuisaki, Me.Tool_View_Items, Me.ToolStripSeparator2, Me.Tool_View_Sum, Me.ToolStripSeparator1, Me.Tool_View_Nyukin})
         Me.Tool_View.Image = CType(resources.GetObject("Tool_View.Image"), System.Drawing.Image)
         Me.Tool_View.Name = "Tool_View"
         Me.Tool_View.Size = New System.Drawing.Size(85, 38)
         Me.Tool_View.Text = "一覧表示"
         Me.Tool_View.ToolTipText = "一覧表示"
         '
-        'MenuItemThirtyOne
+        'Tool_View_Menu
         '
-        Me.MenuItemThirtyOne.Name = "Tool_View_Menu"
-        Me.MenuItemThirtyOne.Size = New System.Drawing.Size(136, 22)
-        Me.MenuItemThirtyOne.Text = "メニュー"
+        Me.Tool_View_Menu.Name = "Tool_View_Menu"
+        Me.Tool_View_Menu.Size = New System.Drawing.Size(136, 22)
+        Me.Tool_View_Menu.Text = "メニュー"
         '
-        'SeparatorThirteen
+        'ToolStripSeparator19
         '
-        Me.SeparatorThirteen.Name = "ToolStripSeparator19"
-        Me.SeparatorThirteen.Size = New System.Drawing.Size(133, 6)
+        Me.ToolStripSeparator19.Name = "ToolStripSeparator19"
+        Me.ToolStripSeparator19.Size = New System.Drawing.Size(133, 6)
         '
         'Tool_View_Denpyo
         '
@@ -989,14 +989,14 @@ Partial Class MainForm
         Me.Tool_Etc3.Name = "Tool_Etc3"
         Me.Tool_Etc3.Size = New System.Drawing.Size(6, 41)
         '
-        'ButtonThree
+        'Tool_Print_Denpyo
         '
-        Me.ButtonThree.Image = CType(resources.GetObject("Tool_Print_Denpyo.Image"), System.Drawing.Image)
-        Me.ButtonThree.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.ButtonThree.Name = "Tool_Print_Denpyo"
-        Me.ButtonThree.Size = New System.Drawing.Size(36, 38)
-        Me.ButtonThree.Text = "印刷"
-        Me.ButtonThree.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
+        Me.Tool_Print_Denpyo.Image = CType(resources.GetObject("Tool_Print_Denpyo.Image"), System.Drawing.Image)
+        Me.Tool_Print_Denpyo.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.Tool_Print_Denpyo.Name = "Tool_Print_Denpyo"
+        Me.Tool_Print_Denpyo.Size = New System.Drawing.Size(36, 38)
+        Me.Tool_Print_Denpyo.Text = "印刷"
+        Me.Tool_Print_Denpyo.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
         '
         'Tool_Print_Etc
         '
@@ -1015,7 +1015,7 @@ Partial Class MainForm
         '
         'Tool_Grid
         '
-        Me.Tool_Grid.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.Tool_Grid_SpaceInsert, Me.Tool_Grid_Delete, Me.MenuItemThirty})
+        Me.Tool_Grid.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.Tool_Grid_SpaceInsert, Me.Tool_Grid_Delete, Me.Tool_Grid_Clear})
         Me.Tool_Grid.Image = CType(resources.GetObject("Tool_Grid.Image"), System.Drawing.Image)
         Me.Tool_Grid.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.Tool_Grid.Name = "Tool_Grid"
@@ -1053,11 +1053,11 @@ Partial Class MainForm
         Me.Tool_Grid_Delete.Size = New System.Drawing.Size(148, 22)
         Me.Tool_Grid_Delete.Text = "行削除"
         '
-        'MenuItemThirty
+        'Tool_Grid_Clear
         '
-        Me.MenuItemThirty.Name = "Tool_Grid_Clear"
-        Me.MenuItemThirty.Size = New System.Drawing.Size(148, 22)
-        Me.MenuItemThirty.Text = "行内容クリア"
+        Me.Tool_Grid_Clear.Name = "Tool_Grid_Clear"
+        Me.Tool_Grid_Clear.Size = New System.Drawing.Size(148, 22)
+        Me.Tool_Grid_Clear.Text = "行内容クリア"
         '
         'Tool_Etc5
         '
@@ -1072,56 +1072,56 @@ Partial Class MainForm
         Me.Tool_Company.Size = New System.Drawing.Size(76, 38)
         Me.Tool_Company.Text = "自社情報"
         '
-        'DropDownButton
+        'Tool_Import
         '
-        Me.DropDownButton.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.MenuItemOne, Me.MenuItemTwo})
-        Me.DropDownButton.Image = CType(resources.GetObject("Tool_Import.Image"), System.Drawing.Image)
-        Me.DropDownButton.ImageTransparentColor = System.Drawing.Color.White
-        Me.DropDownButton.Name = "Tool_Import"
-        Me.DropDownButton.Size = New System.Drawing.Size(97, 38)
-        Me.DropDownButton.Text = "インポート"
-        Me.DropDownButton.Visible = False
+        Me.Tool_Import.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.Tool_Import_Tokuisaki, Me.Tool_Import_Item})
+        Me.Tool_Import.Image = CType(resources.GetObject("Tool_Import.Image"), System.Drawing.Image)
+        Me.Tool_Import.ImageTransparentColor = System.Drawing.Color.White
+        Me.Tool_Import.Name = "Tool_Import"
+        Me.Tool_Import.Size = New System.Drawing.Size(97, 38)
+        Me.Tool_Import.Text = "インポート"
+        Me.Tool_Import.Visible = False
         '
-        'MenuItemOne
+        'Tool_Import_Tokuisaki
         '
-        Me.MenuItemOne.Name = "Tool_Import_Tokuisaki"
-        Me.MenuItemOne.Size = New System.Drawing.Size(148, 22)
-        Me.MenuItemOne.Text = "得意先データ"
+        Me.Tool_Import_Tokuisaki.Name = "Tool_Import_Tokuisaki"
+        Me.Tool_Import_Tokuisaki.Size = New System.Drawing.Size(148, 22)
+        Me.Tool_Import_Tokuisaki.Text = "得意先データ"
         '
-        'MenuItemTwo
+        'Tool_Import_Item
         '
-        Me.MenuItemTwo.Enabled = False
-        Me.MenuItemTwo.Name = "Tool_Import_Item"
-        Me.MenuItemTwo.Size = New System.Drawing.Size(148, 22)
-        Me.MenuItemTwo.Text = "商品データ"
+        Me.Tool_Import_Item.Enabled = False
+        Me.Tool_Import_Item.Name = "Tool_Import_Item"
+        Me.Tool_Import_Item.Size = New System.Drawing.Size(148, 22)
+        Me.Tool_Import_Item.Text = "商品データ"
         '
-        'ButtonOne
+        'Tool_DB_Util
         '
-        Me.ButtonOne.Image = CType(resources.GetObject("Tool_DB_Util.Image"), System.Drawing.Image)
-        Me.ButtonOne.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.ButtonOne.Name = "Tool_DB_Util"
-        Me.ButtonOne.Size = New System.Drawing.Size(81, 38)
-        Me.ButtonOne.Text = "DBツール"
+        Me.Tool_DB_Util.Image = CType(resources.GetObject("Tool_DB_Util.Image"), System.Drawing.Image)
+        Me.Tool_DB_Util.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.Tool_DB_Util.Name = "Tool_DB_Util"
+        Me.Tool_DB_Util.Size = New System.Drawing.Size(81, 38)
+        Me.Tool_DB_Util.Text = "DBツール"
         '
-        'SeparatorOne
+        'Tool_Etc6
         '
-        Me.SeparatorOne.Name = "Tool_Etc6"
-        Me.SeparatorOne.Size = New System.Drawing.Size(6, 41)
+        Me.Tool_Etc6.Name = "Tool_Etc6"
+        Me.Tool_Etc6.Size = New System.Drawing.Size(6, 41)
         '
-        'ButtonTwo
+        'Tool_Window_Close
         '
-        Me.ButtonTwo.Image = CType(resources.GetObject("Tool_Window_Close.Image"), System.Drawing.Image)
-        Me.ButtonTwo.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.ButtonTwo.Name = "Tool_Window_Close"
-        Me.ButtonTwo.Size = New System.Drawing.Size(64, 38)
-        Me.ButtonTwo.Text = "閉じる"
-        Me.ButtonTwo.ToolTipText = "閉じる"
+        Me.Tool_Window_Close.Image = CType(resources.GetObject("Tool_Window_Close.Image"), System.Drawing.Image)
+        Me.Tool_Window_Close.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.Tool_Window_Close.Name = "Tool_Window_Close"
+        Me.Tool_Window_Close.Size = New System.Drawing.Size(64, 38)
+        Me.Tool_Window_Close.Text = "閉じる"
+        Me.Tool_Window_Close.ToolTipText = "閉じる"
         '
-        'SeparatorTwo
+        'ToolStripSeparator9
         '
-        Me.SeparatorTwo.Name = "ToolStripSeparator9"
-        Me.SeparatorTwo.Size = New System.Drawing.Size(6, 41)
-        Me.SeparatorTwo.Visible = False
+        Me.ToolStripSeparator9.Name = "ToolStripSeparator9"
+        Me.ToolStripSeparator9.Size = New System.Drawing.Size(6, 41)
+        Me.ToolStripSeparator9.Visible = False
         '
         'TabStrip
         '

@@ -29,70 +29,11 @@ Partial Public Class MainForm
     Friend WithEvents StatusStrip As System.Windows.Forms.StatusStrip
     Friend WithEvents MenuStrip As System.Windows.Forms.MenuStrip
     Friend WithEvents ToolStrip As System.Windows.Forms.ToolStrip
-    Friend WithEvents Tool_Import As System.Windows.Forms.ToolStripDropDownButton
-    Friend WithEvents Tool_Import_Tokuisaki As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents Tool_Import_Item As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents Tool_DB_Util As System.Windows.Forms.ToolStripButton
-    Friend WithEvents Tool_Etc6 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents Tool_Window_Close As System.Windows.Forms.ToolStripButton
-    Friend WithEvents ToolStripSeparator9 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents MdiTabStrip1 As MdiTabStrip.MdiTabStrip
     Friend WithEvents PrintDocument As System.Drawing.Printing.PrintDocument
-    Friend WithEvents Tool_Print_Denpyo As System.Windows.Forms.ToolStripButton
     Friend WithEvents ToolStripStatusPB As System.Windows.Forms.ToolStripProgressBar
     Friend WithEvents PrintDocument_TokuisakiPrint_1 As System.Drawing.Printing.PrintDocument
     Friend WithEvents PrintDocument_ItemPrint_1 As System.Drawing.Printing.PrintDocument
-    Friend WithEvents ToolsMenu_DB_Util As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolStripSeparator10 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents ViewMenu_Item As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolStripSeparator12 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents ViewMenu_Sum As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents EditMenu_Grid As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents EditMenu_Grid_SpaceInsert As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents EditMenu_Grid_SpaceInsert_Up As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents EditMenu_Grid_SpaceInsert_Down As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents EditMenu_Grid_Delete As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ViewMenu_Sum_TokuisakiUriSum_1 As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ViewMenu_Sum_DayUriSum_1 As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ViewMenu_Sum_DayDenpyoUriSum_1 As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolStripSeparator13 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents ViewMenu_Nyukin As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents EditMenu_Search As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents EditMenu_Delete As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents ToolStripSeparator14 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents ToolStripSeparator15 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents FileMenu_New_Mitumori As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents FileMenu_New_Nouhin As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents FileMenu_New_Seikyu As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolStripSeparator16 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents FileMenu_New_Tokuisaki As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolStripSeparator17 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents FileMenu_New_Item_Soro As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents FileMenu_New_Item_Set As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents FileMenu_Copy As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents FileMenu_Copy_Mitumori As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents FileMenu_Copy_Nouhin As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents FileMenu_Copy_Seikyu As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolStripSeparator18 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents EditMenu_Edit As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ViewMenu_Menu As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolStripSeparator11 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents EditMenu_Grid_Clear As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents Tool_Grid_Clear As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents Tool_View_Menu As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolStripSeparator19 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents ToolsMenu_CreateDB As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolsMenu_ConnectDB As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolStripSeparator20 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents ToolsMenu_DropDB As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolsMenu_Import As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolsMenu_Import_MNSV As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolStripSeparator22 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents ToolsMenu_Import_Text_Item As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolsMenu_Import_Text_Tokuisaki As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolStripSeparator21 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents ToolStripSeparator23 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents ToolsMenu_Import_Text_Item_Set As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents HelpMenu_Help As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents HelpProvider1 As System.Windows.Forms.HelpProvider

@@ -110,18 +110,18 @@ Public Class MainMenuForm
         MainForm.Instance.Tool_Copy.Enabled = False
         MainForm.Instance.Tool_Edit.Enabled = False
         MainForm.Instance.Tool_Delete.Enabled = False
-        MainForm.Instance.ButtonThree.Visible = False
-        MainForm.Instance.ButtonThree.Enabled = False
+        MainForm.Instance.Tool_Print_Denpyo.Visible = False
+        MainForm.Instance.Tool_Print_Denpyo.Enabled = False
         MainForm.Instance.Tool_Print_Etc.Visible = True
         MainForm.Instance.Tool_Print_Etc.Enabled = False
         MainForm.Instance.Tool_Grid.Enabled = False
         MainForm.Instance.Tool_Company.Enabled = True
-        MainForm.Instance.MenuItemFifteen.Enabled = False
-        MainForm.Instance.MenuItemTwentySeven.Enabled = False
-        MainForm.Instance.MenuItemSixteen.Enabled = False
-        MainForm.Instance.MenuItemSix.Enabled = False
+        MainForm.Instance.EditMenu_Search.Enabled = False
+        MainForm.Instance.EditMenu_Edit.Enabled = False
+        MainForm.Instance.EditMenu_Delete.Enabled = False
+        MainForm.Instance.EditMenu_Grid.Enabled = False
         MainForm.Instance.FileMenu_Save.Enabled = False
-        MainForm.Instance.MenuItemTwentyThree.Enabled = False
+        MainForm.Instance.FileMenu_Copy.Enabled = False
 
         MainForm.Instance.ToolStripStatusLabel_L1.Text = "処理を選択してください。"
         MainForm.Instance.ToolStripStatusLabel_R1.Text = ""
@@ -129,7 +129,7 @@ Public Class MainMenuForm
     End Sub
     ''' <summary>
     ''' Leaves the toolbar in the same state as Activated but clears the status text. Visibility of
-    ''' ButtonThree and Tool_Print_Etc is left as it is.
+    ''' Tool_Print_Denpyo and Tool_Print_Etc is left as it is.
     ''' </summary>
     Private Sub frm_Default_Deactivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Deactivate
         MainForm.Instance.Tool_View.Enabled = True
@@ -140,16 +140,16 @@ Public Class MainMenuForm
         MainForm.Instance.Tool_Copy.Enabled = False
         MainForm.Instance.Tool_Edit.Enabled = False
         MainForm.Instance.Tool_Delete.Enabled = False
-        MainForm.Instance.ButtonThree.Enabled = False
+        MainForm.Instance.Tool_Print_Denpyo.Enabled = False
         MainForm.Instance.Tool_Print_Etc.Enabled = False
         MainForm.Instance.Tool_Grid.Enabled = False
         MainForm.Instance.Tool_Company.Enabled = True
-        MainForm.Instance.MenuItemFifteen.Enabled = False
-        MainForm.Instance.MenuItemTwentySeven.Enabled = False
-        MainForm.Instance.MenuItemSixteen.Enabled = False
-        MainForm.Instance.MenuItemSix.Enabled = False
+        MainForm.Instance.EditMenu_Search.Enabled = False
+        MainForm.Instance.EditMenu_Edit.Enabled = False
+        MainForm.Instance.EditMenu_Delete.Enabled = False
+        MainForm.Instance.EditMenu_Grid.Enabled = False
         MainForm.Instance.FileMenu_Save.Enabled = False
-        MainForm.Instance.MenuItemTwentyThree.Enabled = False
+        MainForm.Instance.FileMenu_Copy.Enabled = False
         MainForm.Instance.ToolStripStatusLabel_L1.Text = ""
         MainForm.Instance.ToolStripStatusLabel_R1.Text = ""
         MainForm.Instance.ToolStripStatusLabel_R2.Text = ""

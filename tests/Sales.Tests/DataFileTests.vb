@@ -16,7 +16,7 @@ Public Class DataFileTests
         Dim main = StartFresh()
         DataHelpers.TryExecuteNonQuery(main.DbConnection, "INSERT INTO TM_得意先 (SEQ, 得意先名) VALUES (?, ?)", New Object() {1, "既存"})
         WhenShown(Of Sales.NewDatabaseForm)(Sub(f) Later(f, Sub() f.CreateButton.PerformClick()))
-        main.MenuItemThirtyTwo.PerformClick()
+        main.ToolsMenu_CreateDB.PerformClick()
         Dim menu = main.MdiChildren.OfType(Of Sales.MainMenuForm)().Single()
         Assert.Contains("(0002)", menu.CompanyNameLabel.Text)
         Assert.Equal("得意先登録数：0", menu.TokuisakiCountLabel.Text)
@@ -25,7 +25,7 @@ Public Class DataFileTests
                                                     f.FileList.SelectedItem = "Data0001.mdb"
                                                     Later(f, Sub() f.ConnectButton.PerformClick())
                                                 End Sub)
-        main.MenuItemThirtyThree.PerformClick()
+        main.ToolsMenu_ConnectDB.PerformClick()
         Assert.Contains("(0001)", menu.CompanyNameLabel.Text)
         Assert.Equal("得意先登録数：1", menu.TokuisakiCountLabel.Text)
         Assert.Contains("DefaultDB=Data0001.mdb", File.ReadAllText(Path.Combine(Application.StartupPath, "Config.ini")))
@@ -40,7 +40,7 @@ Public Class DataFileTests
                                                                f.Close()
                                                            End Sub)
                                               End Sub)
-        main.MenuItemThirtyFour.PerformClick()
+        main.ToolsMenu_DropDB.PerformClick()
         Assert.Equal(New Object() {"Data0002.mdb"}, offered.ToArray())
         Assert.False(File.Exists(Path.Combine(Application.StartupPath, "Database", "Data0002.mdb")))
     End Sub
@@ -54,7 +54,7 @@ Public Class DataFileTests
     Public Shared Sub NewFileBody()
         Dim main = StartFresh()
         WhenShown(Of Sales.NewDatabaseForm)(Sub(f) Later(f, Sub() f.CreateButton.PerformClick()))
-        main.MenuItemThirtyTwo.PerformClick()
+        main.ToolsMenu_CreateDB.PerformClick()
     End Sub
 
     Public Shared Sub RestartBody()
@@ -81,7 +81,7 @@ Public Class DataFileTests
                                                                      f.CompactButton.PerformClick()
                                                                      f.Close()
                                                                  End Sub))
-        main.MenuItemThree.PerformClick()
+        main.ToolsMenu_DB_Util.PerformClick()
         Assert.Contains(Messages, Function(m) m.Contains("最適化が完了"))
         Assert.True(New FileInfo(dataFile).Length < before \ 4)
         Dim table As New DataTable
@@ -96,7 +96,7 @@ Public Class DataFileTests
 
     Public Shared Sub ImportCustomersBody()
         Dim main = StartFresh()
-        Dim form = OpenImport(main.MenuItemThirtyEight)
+        Dim form = OpenImport(main.ToolsMenu_Import_Text_Tokuisaki)
         Dim titles = {"得意先コード", "得意先名", "住所1"}
         Assert.False(Check(form, "bad.csv", "101,山田商店,東京都" & vbCrLf & "102,,大阪府" & vbCrLf & "103,鈴木工業,愛知県", titles))
         Assert.Contains("得意先名未入力：あり" & vbNewLine & "0002行目", form.ConfirmBox.Text)
@@ -119,13 +119,13 @@ Public Class DataFileTests
 
     Public Shared Sub ImportItemsBody()
         Dim main = StartFresh()
-        Dim form = OpenImport(main.MenuItemThirtySeven)
+        Dim form = OpenImport(main.ToolsMenu_Import_Text_Item)
         Dim titles = {"商品コード", "商品名", "単位", "単価", "税区分"}
         Assert.False(Check(form, "bad.csv", "201,りんご,個,120,0" & vbCrLf & "202,,箱,1500,0" & vbCrLf & "203,みかん,袋,380,1", titles))
         Assert.Contains("商品名未入力：あり" & vbNewLine & "0002行目", form.ConfirmBox.Text)
         Assert.True(Check(form, "good.csv", "201,りんご,個,120,0" & vbCrLf & "203,みかん,袋,380,1", titles))
         Click(form.RunButton)
-        main.MenuItemFour.PerformClick()
+        main.ViewMenu_Item.PerformClick()
         Dim list = main.MdiChildren.OfType(Of Sales.ItemDetailsForm)().Single()
         Assert.Equal({"りんご", "みかん"}, list.ItemListView.Items.Cast(Of ListViewItem)().Select(Function(i) i.SubItems(1).Text))
     End Sub
@@ -142,7 +142,7 @@ Public Class DataFileTests
     Public Shared Sub ImportChecksBody()
         Dim main = StartFresh()
         DataHelpers.TryExecuteNonQuery(main.DbConnection, "INSERT INTO TM_得意先 (SEQ, 得意先名) VALUES (?, ?)", New Object() {102, "既存"})
-        Dim form = OpenImport(main.MenuItemThirtyEight)
+        Dim form = OpenImport(main.ToolsMenu_Import_Text_Tokuisaki)
         Assert.False(Check(form, "name.csv", "101,山田商店", {"得意先コード"}))
         Assert.Contains("必須項目が選択されていません。", form.ConfirmBox.Text)
 

@@ -23,7 +23,7 @@ Public Class MainWindowTests
         listed.PerformClick() : Pump()
         Assert.Equal("frm_M02_TokuisakiDetails", main.ActiveMdiChild.Name)
         ' 閉じる closes the active window only, すべて閉じる all of them.
-        main.ButtonTwo.PerformClick() : Pump()
+        main.Tool_Window_Close.PerformClick() : Pump()
         Assert.Same(menu, main.MdiChildren.Single())
         main.WindowsMenu_CloseAll.PerformClick() : Pump()
         Assert.Empty(main.MdiChildren)
@@ -42,7 +42,7 @@ Public Class MainWindowTests
 
     Public Shared Sub ClipboardBody()
         Dim main = StartFresh()
-        main.MenuItemSeventeen.PerformClick() : Pump()
+        main.FileMenu_New_Mitumori.PerformClick() : Pump()
         Dim slip = CType(main.ActiveMdiChild, Sales.DeliveryNoteForm)
         slip.txt_Title.Text = "工事一式"
         slip.ActiveControl = slip.txt_Title
@@ -132,10 +132,10 @@ Public Class MainWindowTests
         main.FileMenu_Exit.PerformClick() : Pump()
         Assert.Empty(Messages)
         ' 閉じる closes the menu window; with no window left it asks, and No keeps the program.
-        main.ButtonTwo.PerformClick() : Pump()
+        main.Tool_Window_Close.PerformClick() : Pump()
         Assert.Empty(main.MdiChildren)
         Answer = DialogResult.No
-        main.ButtonTwo.PerformClick() : Pump()
+        main.Tool_Window_Close.PerformClick() : Pump()
         Assert.Equal({"終了しますか？"}, Messages)
         Answer = DialogResult.Yes
         main.FileMenu_Exit.PerformClick() : Pump()
@@ -151,13 +151,13 @@ Public Class MainWindowTests
         Dim main = StartFresh()
         Dim menu = main.MdiChildren.OfType(Of Sales.MainMenuForm)().Single()
         Dim pairs = New Object()() {
-            New Object() {menu.NewQuotationButton, main.MenuItemSeventeen}, New Object() {menu.NewDeliveryButton, main.MenuItemEighteen},
-            New Object() {menu.NewInvoiceButton, main.MenuItemNineteen}, New Object() {menu.NewCustomerButton, main.MenuItemTwenty},
-            New Object() {menu.NewItemSingleButton, main.MenuItemTwentyOne}, New Object() {menu.NewItemSetButton, main.MenuItemTwentyTwo},
+            New Object() {menu.NewQuotationButton, main.FileMenu_New_Mitumori}, New Object() {menu.NewDeliveryButton, main.FileMenu_New_Nouhin},
+            New Object() {menu.NewInvoiceButton, main.FileMenu_New_Seikyu}, New Object() {menu.NewCustomerButton, main.FileMenu_New_Tokuisaki},
+            New Object() {menu.NewItemSingleButton, main.FileMenu_New_Item_Soro}, New Object() {menu.NewItemSetButton, main.FileMenu_New_Item_Set},
             New Object() {menu.ViewDenpyoButton, main.ViewMenu_Denpyo}, New Object() {menu.ViewCustomerButton, main.ViewMenu_Tokuisaki},
-            New Object() {menu.ViewItemButton, main.MenuItemFour}, New Object() {menu.CustomerSalesSummaryButton, main.MenuItemEleven},
-            New Object() {menu.DaySalesSummaryButton, main.MenuItemTwelve}, New Object() {menu.DaySalesDetailButton, main.MenuItemThirteen},
-            New Object() {menu.DepositButton, main.MenuItemFourteen}, New Object() {menu.DbUtilButton, main.MenuItemThree},
+            New Object() {menu.ViewItemButton, main.ViewMenu_Item}, New Object() {menu.CustomerSalesSummaryButton, main.ViewMenu_Sum_TokuisakiUriSum_1},
+            New Object() {menu.DaySalesSummaryButton, main.ViewMenu_Sum_DayUriSum_1}, New Object() {menu.DaySalesDetailButton, main.ViewMenu_Sum_DayDenpyoUriSum_1},
+            New Object() {menu.DepositButton, main.ViewMenu_Nyukin}, New Object() {menu.DbUtilButton, main.ToolsMenu_DB_Util},
             New Object() {menu.CompanyInfoButton, main.ToolsMenu_Options}}
         For Each pair In pairs
             Dim button = CType(pair(0), Control)
@@ -173,7 +173,7 @@ Public Class MainWindowTests
         Next
         Utilities.DataHelpers.TryExecuteNonQuery(main.DbConnection, "INSERT INTO TM_得意先 (SEQ, 得意先名) VALUES (?, ?)", {1, "山田商店"})
         Utilities.DataHelpers.TryExecuteNonQuery(main.DbConnection, "UPDATE TM_自社 SET 自社名 = ?, 代表者名 = ? WHERE SEQ = ?", {"テスト商事", "山田", 1})
-        main.MenuItemTwentyEight.PerformClick() : Pump()
+        main.ViewMenu_Menu.PerformClick() : Pump()
         Assert.Equal("テスト商事(0001)", menu.CompanyNameLabel.Text)
         Assert.Equal("代表者：山田", menu.DirectorNameLabel.Text)
         Assert.Equal("見積書：1  請求書：2", menu.DenpyoCountLabel.Text)

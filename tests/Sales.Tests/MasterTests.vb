@@ -52,7 +52,7 @@ Public Class MasterTests
                                                                f.Address1TextBox.Text = "東京都"
                                                                f.OkButton.PerformClick()
                                                            End Sub))
-        main.MenuItemTwenty.PerformClick()
+        main.FileMenu_New_Tokuisaki.PerformClick()
         Assert.Contains("得意先名を入力してください。", Messages)
         Assert.Equal("東京都", Utilities.DataHelpers.GetFirstColumnValue(main.DbConnection, "SELECT 住所1 FROM TM_得意先"))
         Dim menu = main.MdiChildren.OfType(Of MainMenuForm)().Single()
@@ -80,7 +80,7 @@ Public Class MasterTests
             Utilities.DataHelpers.TryExecuteNonQuery(main.DbConnection, "INSERT INTO TM_商品 (商品コード, 商品名, 単価, 課税フラグ, JANコード) VALUES (?, ?, ?, 0, ?)",
                                                      New Object() {code, "鉛筆" & code, 100, "49" & code})
         Next
-        main.MenuItemFour.PerformClick() : Pump()
+        main.ViewMenu_Item.PerformClick() : Pump()
         Dim list = CType(main.ActiveMdiChild, ItemDetailsForm)
         list.CodeToTextBox.Text = "102"
         list.JanCodeTextBox.Text = "49"
@@ -117,7 +117,7 @@ Public Class MasterTests
                                                         f.OkButton.PerformClick()
                                                         f.Close()
                                                     End Sub))
-            main.MenuItemTwentyOne.PerformClick()
+            main.FileMenu_New_Item_Soro.PerformClick()
         Next
         Assert.Equal({"商品コードを数字で入力してください。", "この商品コードは既に登録されています。"}, Messages.Skip(1))
         Dim row As New DataTable
@@ -180,7 +180,7 @@ Public Class MasterTests
         Assert.Equal({"武蔵商会", "御見積書", "100"}, row.Rows(0).ItemArray.Select(Function(v) CStr(v)))
         Assert.StartsWith("武蔵商会", main.MdiChildren.OfType(Of MainMenuForm)().Single().CompanyNameLabel.Text)
         ' Nothing of the dialog is left for the finalizers, which run as the program ends: 終了 ends it cleanly.
-        main.ButtonTwo.PerformClick() : Pump()
+        main.Tool_Window_Close.PerformClick() : Pump()
         main.FileMenu_Exit.PerformClick() : Pump()
         Throw New Exception("the program is still running after 終了 was confirmed")
     End Sub
@@ -215,7 +215,7 @@ Public Class MasterTests
     End Sub
 
     Private Shared Function OpenSet(ByVal main As MainForm) As ItemDetailSetInfoForm
-        main.MenuItemTwentyTwo.PerformClick() : Pump()
+        main.FileMenu_New_Item_Set.PerformClick() : Pump()
         Return CType(main.ActiveMdiChild, ItemDetailSetInfoForm)
     End Function
 

@@ -15,13 +15,13 @@ Public Class SlipTests
     Public Shared Sub NewSlipBody()
         Dim main = StartFresh()
         Utilities.DataHelpers.TryExecuteNonQuery(main.DbConnection, "UPDATE TM_自社 SET 開始伝票番号_請求=? WHERE SEQ=?", New Object() {7, 1})
-        Dim invoice = NewSlip(main, main.MenuItemNineteen)
+        Dim invoice = NewSlip(main, main.FileMenu_New_Seikyu)
         Assert.Equal(3, invoice.DenpyoKbn)
         Assert.Equal("7", invoice.txt_DenpyoNo.Text)
-        For Each item In {main.MenuItemSeventeen, main.MenuItemEighteen, main.MenuItemEighteen, main.MenuItemNineteen}
+        For Each item In {main.FileMenu_New_Mitumori, main.FileMenu_New_Nouhin, main.FileMenu_New_Nouhin, main.FileMenu_New_Seikyu}
             NewSlip(main, item)
         Next
-        main.MenuItemEighteen.PerformClick()
+        main.FileMenu_New_Nouhin.PerformClick()
         Pump()
         Assert.Equal(5, main.MdiChildren.OfType(Of DeliveryNoteForm)().Count())
         Assert.Contains(Messages, Function(m) m.Contains("最大5つ"))
@@ -34,7 +34,7 @@ Public Class SlipTests
 
     Public Shared Sub SaveBody()
         Dim main = StartFresh()
-        Dim slip = NewSlip(main, main.MenuItemEighteen)
+        Dim slip = NewSlip(main, main.FileMenu_New_Nouhin)
         FillSlip(slip, "テスト商事")
         main.Tool_Save.PerformClick()
         Dim header = Query(main, "SELECT * FROM TT_伝票H WHERE 伝票種=? AND 伝票番号=?", 2, 1)
@@ -63,7 +63,7 @@ Public Class SlipTests
 
     Public Shared Sub SaveChecksBody()
         Dim main = StartFresh()
-        Dim slip = NewSlip(main, main.MenuItemEighteen)
+        Dim slip = NewSlip(main, main.FileMenu_New_Nouhin)
         main.Tool_Save.PerformClick()
         Assert.Contains(Messages, Function(m) m.Contains("「得意先名」を入力する必要があります"))
         Assert.Equal(0, Query(main, "SELECT * FROM TT_伝票H").Rows.Count)
@@ -71,7 +71,7 @@ Public Class SlipTests
         FillSlip(slip, "A")
         main.Tool_Save.PerformClick()
         ' A new slip given a number already saved: refused, and OK gives it the next free number.
-        Dim second = NewSlip(main, main.MenuItemEighteen)
+        Dim second = NewSlip(main, main.FileMenu_New_Nouhin)
         FillSlip(second, "B")
         second.txt_DenpyoNo.Text = "1"
         main.Tool_Save.PerformClick()
@@ -97,7 +97,7 @@ Public Class SlipTests
 
     Public Shared Sub EditBody()
         Dim main = StartFresh()
-        Dim slip = NewSlip(main, main.MenuItemEighteen)
+        Dim slip = NewSlip(main, main.FileMenu_New_Nouhin)
         FillSlip(slip, "テスト商事")
         main.Tool_Save.PerformClick()
         slip.Close()
@@ -114,7 +114,7 @@ Public Class SlipTests
         Assert.Equal(1, main.MdiChildren.OfType(Of DeliveryNoteForm)().Count())
 
         ' A new slip's quantity shows with TM_自社's decimal places (none), as it is saved and reopened.
-        slip = NewSlip(main, main.MenuItemEighteen)
+        slip = NewSlip(main, main.FileMenu_New_Nouhin)
         Assert.Equal("10", slip.txt_DenpyoNo.Text)
         slip.txt_TokuisakiName.Text = "端数商店"
         slip.Details_List1(3, 0) = "鉛筆" : slip.Details_List1(6, 0) = "100"
@@ -126,7 +126,7 @@ Public Class SlipTests
         slip.Close()
         DenpyoDetailsForm.Current.Close()
         ' A new slip with its number box emptied is open meanwhile.
-        NewSlip(main, main.MenuItemEighteen).txt_DenpyoNo.Text = ""
+        NewSlip(main, main.FileMenu_New_Nouhin).txt_DenpyoNo.Text = ""
         editor = OpenFromList(main, 1)
         Assert.Equal("端数商店", editor.txt_TokuisakiName.Text)
         Assert.Equal(entered, {editor.Details_List1(4, 0), editor.Details_List1(7, 0)})
@@ -146,11 +146,11 @@ Public Class SlipTests
 
     Public Shared Sub CopyBody()
         Dim main = StartFresh()
-        Dim slip = NewSlip(main, main.MenuItemEighteen)
+        Dim slip = NewSlip(main, main.FileMenu_New_Nouhin)
         FillSlip(slip, "テスト商事")
         main.Tool_Save.PerformClick()
         slip.txt_Title.Text = "changed"
-        main.MenuItemTwentySix.PerformClick()
+        main.FileMenu_Copy_Seikyu.PerformClick()
         Assert.Contains(Messages, Function(m) m.Contains("編集中のデータを保存し"))
         Assert.Equal(1, main.MdiChildren.OfType(Of DeliveryNoteForm)().Count())
 
@@ -158,12 +158,12 @@ Public Class SlipTests
         Pump()
         ' With no row selected (the first is selected on opening), each copy does nothing.
         DenpyoDetailsForm.Current.DetailsListView.Items(0).Selected = False
-        For Each item In {main.MenuItemTwentyFour, main.MenuItemTwentyFive, main.MenuItemTwentySix}
+        For Each item In {main.FileMenu_Copy_Mitumori, main.FileMenu_Copy_Nouhin, main.FileMenu_Copy_Seikyu}
             item.PerformClick()
         Next
         Assert.Equal(1, main.MdiChildren.OfType(Of DeliveryNoteForm)().Count())
         DenpyoDetailsForm.Current.DetailsListView.Items(0).Selected = True
-        main.MenuItemTwentySix.PerformClick()
+        main.FileMenu_Copy_Seikyu.PerformClick()
         Pump()
         Dim copy = CType(main.ActiveMdiChild, DeliveryNoteForm)
         Assert.Equal(3, copy.DenpyoKbn)
@@ -171,7 +171,7 @@ Public Class SlipTests
         Assert.Equal("切手", copy.Details_List1(3, 2))
         Assert.Equal(1580L, copy.Details_List1.TotalKingaku)
         WhenShown(Of ReportPreviewForm)(Sub(preview) preview.Close())
-        main.ButtonThree.PerformClick()
+        main.Tool_Print_Denpyo.PerformClick()
         Assert.Equal(2, Messages.Where(Function(m) m.Contains("編集中のデータを保存し")).Count())
         main.Tool_Save.PerformClick()
         Assert.Equal(1580D, CDec(Query(main, "SELECT 合計金額 FROM TT_伝票H WHERE 伝票種=? AND 伝票番号=?", 3, 1).Rows(0)(0)))
@@ -184,21 +184,21 @@ Public Class SlipTests
 
     Public Shared Sub LineBody()
         Dim main = StartFresh()
-        Dim slip = NewSlip(main, main.MenuItemEighteen)
+        Dim slip = NewSlip(main, main.FileMenu_New_Nouhin)
         FillSlip(slip, "テスト商事")
         Dim list = slip.Details_List1
         list.SetCurrentCell(3, 1)
-        main.MenuItemEight.PerformClick()
+        main.EditMenu_Grid_SpaceInsert_Up.PerformClick()
         Assert.Equal({"りんご", "", "なし", "切手"}, Enumerable.Range(0, 4).Select(Function(r) list(3, r)))
         list.SetCurrentCell(3, 1)
-        main.MenuItemNine.PerformClick()
+        main.EditMenu_Grid_SpaceInsert_Down.PerformClick()
         Assert.Equal({"りんご", "", "", "なし"}, Enumerable.Range(0, 4).Select(Function(r) list(3, r)))
         list.SetCurrentCell(3, 1)
-        main.MenuItemTen.PerformClick()
-        main.MenuItemTen.PerformClick()
+        main.EditMenu_Grid_Delete.PerformClick()
+        main.EditMenu_Grid_Delete.PerformClick()
         Assert.Equal({"りんご", "なし", "切手"}, Enumerable.Range(0, 3).Select(Function(r) list(3, r)))
         list.SetCurrentCell(3, 0)
-        main.MenuItemTwentyNine.PerformClick()
+        main.EditMenu_Grid_Clear.PerformClick()
         Assert.Equal("", list(3, 0))
         Assert.Equal(1184L, list.TotalKingaku)
     End Sub
@@ -211,7 +211,7 @@ Public Class SlipTests
     Public Shared Sub ListBody()
         Dim main = StartFresh()
         For Each customer In {"A", "B", "A"}
-            Dim slip = NewSlip(main, main.MenuItemEighteen)
+            Dim slip = NewSlip(main, main.FileMenu_New_Nouhin)
             FillSlip(slip, customer)
             slip.dtp_DenpyoDate.Value = If(customer = "B", #1/10/2020#, #2/20/2021#)
             If slip.txt_DenpyoNo.Text = "3" Then slip.txt_TokuisakiCode.Text = "000001"
@@ -246,7 +246,7 @@ Public Class SlipTests
 
     Public Shared Sub DeleteBody()
         Dim main = StartFresh()
-        Dim slip = NewSlip(main, main.MenuItemEighteen)
+        Dim slip = NewSlip(main, main.FileMenu_New_Nouhin)
         FillSlip(slip, "テスト商事")
         main.Tool_Save.PerformClick()
         main.ViewMenu_Denpyo.PerformClick()
@@ -265,9 +265,9 @@ Public Class SlipTests
 
     Public Shared Sub DeleteCustomerBody()
         Dim main = StartFresh()
-        FillSlip(NewSlip(main, main.MenuItemEighteen), "A")
+        FillSlip(NewSlip(main, main.FileMenu_New_Nouhin), "A")
         main.Tool_Save.PerformClick()
-        FillSlip(NewSlip(main, main.MenuItemNineteen), "B")
+        FillSlip(NewSlip(main, main.FileMenu_New_Seikyu), "B")
         main.Tool_Save.PerformClick()
         main.ViewMenu_Denpyo.PerformClick()
         Pump()
@@ -287,9 +287,9 @@ Public Class SlipTests
 
     Public Shared Sub PrintBody()
         Dim main = StartFresh()
-        Dim slip = NewSlip(main, main.MenuItemEighteen)
+        Dim slip = NewSlip(main, main.FileMenu_New_Nouhin)
         FillSlip(slip, "テスト商事")
-        main.ButtonThree.PerformClick()
+        main.Tool_Print_Denpyo.PerformClick()
         Assert.Contains(Messages, Function(m) m.Contains("編集中のデータを保存し"))
         For row As Integer = 3 To 19
             slip.Details_List1(3, row) = "品" & row
@@ -322,7 +322,7 @@ Public Class SlipTests
                                             previewed = True
                                             preview.Close()
                                         End Sub)
-        main.ButtonThree.PerformClick()
+        main.Tool_Print_Denpyo.PerformClick()
         Assert.False(previewed)
     End Sub
 
@@ -335,7 +335,7 @@ Public Class SlipTests
         Dim main = StartFresh()
         Utilities.DataHelpers.TryExecuteNonQuery(main.DbConnection, "INSERT INTO TM_得意先 (SEQ, 得意先名, 敬称) VALUES (?, ?, ?)", New Object() {5, "見本商店", "御中"})
         Utilities.DataHelpers.TryExecuteNonQuery(main.DbConnection, "INSERT INTO TM_商品 (商品コード, 商品名, 単位, 単価, 課税フラグ) VALUES (?, ?, ?, ?, ?)", New Object() {12, "ノート", "冊", 150, 1})
-        Dim slip = NewSlip(main, main.MenuItemEighteen)
+        Dim slip = NewSlip(main, main.FileMenu_New_Nouhin)
         ' Back from another window, the editor's Edit›検索 serves its code box.
         main.MdiChildren.OfType(Of MainMenuForm)().Single().Activate() : slip.Activate() : Pump()
         slip.txt_TokuisakiCode.Focus()
@@ -343,7 +343,7 @@ Public Class SlipTests
                                               picker.CustomerListView.Items(0).Selected = True
                                               picker.SelectButton.PerformClick()
                                           End Sub)
-        main.MenuItemFifteen.PerformClick()
+        main.EditMenu_Search.PerformClick()
         Assert.Equal({"000005", "見本商店", "御中"}, {slip.txt_TokuisakiCode.Text, slip.txt_TokuisakiName.Text, slip.cmb_Keisyo.Text})
         Assert.True(main.Tool_Save.Enabled)
         slip.Details_List1.SetCurrentCell(2, 0)

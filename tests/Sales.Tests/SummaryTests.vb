@@ -9,20 +9,20 @@ Public Class SummaryTests
 
     Public Shared Sub SummariesBody()
         Dim main = StartFresh()
-        Save(main, main.MenuItemNineteen, #3/1/2025#, "SumAlpha", 1000)
-        Save(main, main.MenuItemNineteen, #3/2/2025#, "SumBeta", 500)
-        Dim customers = Open(Of CustomerSalesSumForm)(main, main.MenuItemEleven)
+        Save(main, main.FileMenu_New_Seikyu, #3/1/2025#, "SumAlpha", 1000)
+        Save(main, main.FileMenu_New_Seikyu, #3/2/2025#, "SumBeta", 500)
+        Dim customers = Open(Of CustomerSalesSumForm)(main, main.ViewMenu_Sum_TokuisakiUriSum_1)
         Assert.Equal({"000001|SumAlpha|1|1,000|0|1,000", "000002|SumBeta|1|500|0|500"}, Rows(customers.lsv_Detail))
         Assert.Contains("SumAlpha", Print(main, "000002"))
-        Dim days = Open(Of DailySalesSummaryForm)(main, main.MenuItemTwelve)
+        Dim days = Open(Of DailySalesSummaryForm)(main, main.ViewMenu_Sum_DayUriSum_1)
         Assert.Equal({"2025/03/01|1|1,000|0|1,000", "2025/03/02|1|500|0|500"}, Rows(days.lsv_Detail))
         Assert.Contains("1,500", Print(main, "2025/03/02"))
-        Dim slips = Open(Of DailySlipSalesSummaryForm)(main, main.MenuItemThirteen)
+        Dim slips = Open(Of DailySlipSalesSummaryForm)(main, main.ViewMenu_Sum_DayDenpyoUriSum_1)
         Assert.Equal("2025/03/02|2|SumBeta||500|0|500", Rows(slips.lsv_Detail)(1))
         Assert.Contains("2025/03/01", Print(main, "SumBeta"))
         ' 編集 (double-click) opens the invoice in the slip editor, also while a new invoice with
         ' its number box emptied is open.
-        main.MenuItemNineteen.PerformClick() : Pump()
+        main.FileMenu_New_Seikyu.PerformClick() : Pump()
         CType(main.ActiveMdiChild, DeliveryNoteForm).txt_DenpyoNo.Text = ""
         slips.Activate() : Pump()
         slips.lsv_Detail.Items(1).Selected = True
@@ -38,9 +38,9 @@ Public Class SummaryTests
 
     Public Shared Sub PaymentListBody()
         Dim main = StartFresh()
-        Save(main, main.MenuItemNineteen, #3/1/2025#, "PayAlpha", 1000, paid:=True)
-        Save(main, main.MenuItemNineteen, #3/2/2025#, "PayBeta", 500)
-        Dim payments = Open(Of PaymentDetailsForm)(main, main.MenuItemFourteen)
+        Save(main, main.FileMenu_New_Seikyu, #3/1/2025#, "PayAlpha", 1000, paid:=True)
+        Save(main, main.FileMenu_New_Seikyu, #3/2/2025#, "PayBeta", 500)
+        Dim payments = Open(Of PaymentDetailsForm)(main, main.ViewMenu_Nyukin)
         Assert.Equal({"済|2025/03/01|1|000001|PayAlpha||1,000", "未|2025/03/02|2|000002|PayBeta||500"}, Rows(payments.lsv_Detail))
         Assert.Contains("未入金額：500", payments.lbl_Footer.Text)
         Assert.Contains("2025/03/01", Print(main, "PayBeta"))
@@ -53,7 +53,7 @@ Public Class SummaryTests
         main.Tool_Search.PerformClick()
         Assert.Equal(opened, search.Height)
         ' 編集 opens the invoice also while a new invoice with its number box emptied is open.
-        main.MenuItemNineteen.PerformClick() : Pump()
+        main.FileMenu_New_Seikyu.PerformClick() : Pump()
         CType(main.ActiveMdiChild, DeliveryNoteForm).txt_DenpyoNo.Text = ""
         payments.Activate() : Pump()
         payments.lsv_Detail.Items(0).Selected = True
@@ -69,15 +69,15 @@ Public Class SummaryTests
 
     Public Shared Sub BalanceListBody()
         Dim main = StartFresh()
-        Save(main, main.MenuItemNineteen, #3/1/2025#, "BalAlpha", 1000)
-        Save(main, main.MenuItemNineteen, #3/2/2025#, "BalBeta", 500, paid:=True)
-        Save(main, main.MenuItemNineteen, #4/1/2025#, "BalAlpha", 300, code:="1")
+        Save(main, main.FileMenu_New_Seikyu, #3/1/2025#, "BalAlpha", 1000)
+        Save(main, main.FileMenu_New_Seikyu, #3/2/2025#, "BalBeta", 500, paid:=True)
+        Save(main, main.FileMenu_New_Seikyu, #4/1/2025#, "BalAlpha", 300, code:="1")
         Dim balance As frm_S21_UrikakeZandaka = Nothing
         WhenShown(Of frm_S21_UrikakeZandaka)(Sub(f)
                                                  balance = f
                                                  f.Close()
                                              End Sub)
-        main.MenuItemThirtySix.PerformClick()
+        main.ToolsMenu_Import_MNSV.PerformClick()
         Assert.Equal({"000001|BalAlpha|2|1,300"}, Rows(balance.lsv_Detail))
     End Sub
 
@@ -88,19 +88,19 @@ Public Class SummaryTests
 
     Public Shared Sub RulesBody()
         Dim main = StartFresh()
-        Save(main, main.MenuItemNineteen, #2/28/2025 11:59:59 PM#, "RuleOut", 1)
-        Save(main, main.MenuItemNineteen, #3/1/2025#, "RuleAlpha", 1000)
-        Save(main, main.MenuItemNineteen, #3/31/2025 11:59:59 PM#, "RuleAlpha2", 2000, code:="2")
-        Save(main, main.MenuItemNineteen, #4/1/2025#, "RuleOut", 4, code:="1")
-        Save(main, main.MenuItemEighteen, #3/10/2025#, "RuleAlpha", 8000, code:="2")
-        Dim customers = Open(Of CustomerSalesSumForm)(main, main.MenuItemEleven)
+        Save(main, main.FileMenu_New_Seikyu, #2/28/2025 11:59:59 PM#, "RuleOut", 1)
+        Save(main, main.FileMenu_New_Seikyu, #3/1/2025#, "RuleAlpha", 1000)
+        Save(main, main.FileMenu_New_Seikyu, #3/31/2025 11:59:59 PM#, "RuleAlpha2", 2000, code:="2")
+        Save(main, main.FileMenu_New_Seikyu, #4/1/2025#, "RuleOut", 4, code:="1")
+        Save(main, main.FileMenu_New_Nouhin, #3/10/2025#, "RuleAlpha", 8000, code:="2")
+        Dim customers = Open(Of CustomerSalesSumForm)(main, main.ViewMenu_Sum_TokuisakiUriSum_1)
         Assert.Equal({"000002|RuleAlpha2|2|3,000|0|3,000"}, Rows(customers.lsv_Detail))
         customers.txt_TokuisakiCode.Text = "1"
         customers.btn_Search.PerformClick()
         Assert.Empty(Rows(customers.lsv_Detail))
         ' The payment list keeps the unpaid (1) or the paid (2) invoices.
-        Save(main, main.MenuItemNineteen, #3/5/2025#, "RulePaid", 50, paid:=True)
-        Dim payments = Open(Of PaymentDetailsForm)(main, main.MenuItemFourteen)
+        Save(main, main.FileMenu_New_Seikyu, #3/5/2025#, "RulePaid", 50, paid:=True)
+        Dim payments = Open(Of PaymentDetailsForm)(main, main.ViewMenu_Nyukin)
         payments.cmb_Nyukin.SelectedIndex = 1
         payments.btn_Search.PerformClick()
         Assert.Equal({"未", "未"}, Rows(payments.lsv_Detail).Select(Function(r) r.Split("|"c)(0)))
