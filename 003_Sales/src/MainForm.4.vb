@@ -243,7 +243,7 @@ Partial Public Class MainForm
     '
     '******************************************************************
 
-    Private Sub HandleFunctionKey(ByVal sender As Object, ByVal e As System.EventArgs) Handles Tool_Search.Click
+    Private Sub SearchActiveChild(ByVal sender As Object, ByVal e As System.EventArgs) Handles Tool_Search.Click
 
         ' With no child open, the key does nothing. Windows not listed here ignore the key.
         If Me.ActiveMdiChild Is Nothing Then Exit Sub
@@ -453,7 +453,7 @@ Partial Public Class MainForm
     '
     '******************************************************************
 
-    Private Sub ShowAboutBox(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Tool_DB_Util.Click
+    Private Sub ShowDatabaseUtility(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Tool_DB_Util.Click
 
         ' Shown modally with neither Owner nor MdiParent, so it blocks the main window until
         ' closed.
@@ -471,7 +471,7 @@ Partial Public Class MainForm
     '
     '******************************************************************
 
-    Private Sub RefreshActiveChildTotals(ByVal sender As Object, ByVal e As System.EventArgs) Handles Tool_Save.Click
+    Private Sub SaveActiveChild(ByVal sender As Object, ByVal e As System.EventArgs) Handles Tool_Save.Click
 
         ' Insert command. Only the slip editor and the item set-info window respond, and other
         ' windows ignore it.
@@ -499,7 +499,7 @@ Partial Public Class MainForm
     '
     '******************************************************************
 
-    Private Sub ApplyActiveChildChanges(ByVal sender As Object, ByVal e As System.EventArgs) Handles Tool_Grid_SpaceInsert_Up.Click
+    Private Sub InsertLineUp(ByVal sender As Object, ByVal e As System.EventArgs) Handles Tool_Grid_SpaceInsert_Up.Click
 
         ' Update command, routed the same way. Other windows ignore it.
         Select Case Me.ActiveMdiChild.Name
@@ -523,7 +523,7 @@ Partial Public Class MainForm
     '
     '******************************************************************
 
-    Private Sub PrintActiveChild(ByVal sender As Object, ByVal e As System.EventArgs) Handles Tool_Grid_SpaceInsert_Down.Click
+    Private Sub InsertLineDown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Tool_Grid_SpaceInsert_Down.Click
         ' Calls Delete_Item on the item set-info window, or inserts a line below in the slip
         ' editor. Other windows ignore the command.
         Select Case Me.ActiveMdiChild.Name
@@ -545,7 +545,7 @@ Partial Public Class MainForm
     '
     '******************************************************************
 
-    Private Sub ExportActiveChild(ByVal sender As Object, ByVal e As System.EventArgs) Handles Tool_Grid_Delete.Click
+    Private Sub DeleteLine(ByVal sender As Object, ByVal e As System.EventArgs) Handles Tool_Grid_Delete.Click
         ' Calls ItemUpCopy on the item set-info window, or deletes the line in the slip editor.
         ' Other windows ignore it.
         Select Case Me.ActiveMdiChild.Name
@@ -567,7 +567,7 @@ Partial Public Class MainForm
     '
     '******************************************************************
 
-    Private Sub ReviseActiveChild(ByVal sender As Object, ByVal e As System.EventArgs) Handles Tool_Grid_Clear.Click
+    Private Sub ClearLine(ByVal sender As Object, ByVal e As System.EventArgs) Handles Tool_Grid_Clear.Click
         ' Calls ItemDownCopy on the item set-info window, or clears the line in the slip editor.
         ' Other windows ignore it.
         Select Case Me.ActiveMdiChild.Name
@@ -797,7 +797,7 @@ Partial Public Class MainForm
     '
     '******************************************************************
 
-    Private Sub EditSelectedEntry(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Tool_Delete.Click
+    Private Sub DeleteSelectedEntry(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Tool_Delete.Click
 
         Dim DenpyoKbn As Integer = 0
         Dim DenpyoNo As Integer = 0

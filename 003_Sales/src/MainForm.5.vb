@@ -360,7 +360,7 @@ Partial Public Class MainForm
         End Select
     End Sub
 
-    Private Sub ShowOptionsDialog(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewItemSoloMenuItem.Click
+    Private Sub NewSingleItem(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewItemSoloMenuItem.Click
         Dim fm11 As New OptionsDialog
 
         fm11.SettingMode = 1
@@ -374,7 +374,7 @@ Partial Public Class MainForm
     ''' Keeps a single bulk item registration window. An existing one is activated instead of opening
     ''' another.
     ''' </summary>
-    Private Sub OpenItemDetail(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewSetMenuItem.Click
+    Private Sub NewSetItem(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewSetMenuItem.Click
         Dim frmTemp As Form
 
         For Each frmTemp In Me.MdiChildren

@@ -565,7 +565,7 @@ Partial Public Class MainForm
     End Sub
 
 
-    Private Sub BeginPrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles PrintDocumentTwo.BeginPrint
+    Private Sub CustomerListBeginPrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles PrintDocumentTwo.BeginPrint
         PrintStartTime = DateTime.Now
         ' Mono's printer takes the page orientation from DefaultPageSettings only, not from
         ' QueryPageSettings (SetLandscape).

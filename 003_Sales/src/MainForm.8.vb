@@ -231,29 +231,29 @@ Partial Public Class MainForm
     Public Sub MenuCustomerDetailDialog_Click(ByVal sender As Object, ByVal e As EventArgs) Handles FileMenu_New_Tokuisaki.Click
         ShowCustomerDetailDialog(New Object, New EventArgs)
     End Sub
-    Public Sub MenuOptions_Click(ByVal sender As Object, ByVal e As EventArgs) Handles FileMenu_New_Item_Soro.Click
-        ShowOptionsDialog(New Object, New EventArgs)
+    Public Sub MenuNewSingleItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles FileMenu_New_Item_Soro.Click
+        NewSingleItem(New Object, New EventArgs)
     End Sub
-    Public Sub MenuItemDetail_Click(ByVal sender As Object, ByVal e As EventArgs) Handles FileMenu_New_Item_Set.Click
-        OpenItemDetail(New Object, New EventArgs)
+    Public Sub MenuNewSetItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles FileMenu_New_Item_Set.Click
+        NewSetItem(New Object, New EventArgs)
     End Sub
-    Private Sub MenuFunctionKey_Click(ByVal sender As Object, ByVal e As EventArgs) Handles EditMenu_Search.Click
-        HandleFunctionKey(New Object, New EventArgs)
+    Private Sub MenuSearch_Click(ByVal sender As Object, ByVal e As EventArgs) Handles EditMenu_Search.Click
+        SearchActiveChild(New Object, New EventArgs)
     End Sub
-    Private Sub MenuEditSelectedEntry_Click(ByVal sender As Object, ByVal e As EventArgs) Handles EditMenu_Delete.Click
-        EditSelectedEntry(New Object, New EventArgs)
+    Private Sub MenuDeleteSelectedEntry_Click(ByVal sender As Object, ByVal e As EventArgs) Handles EditMenu_Delete.Click
+        DeleteSelectedEntry(New Object, New EventArgs)
     End Sub
-    Private Sub MenuApplyChanges_Click(ByVal sender As Object, ByVal e As EventArgs) Handles EditMenu_Grid_SpaceInsert_Up.Click
-        ApplyActiveChildChanges(New Object, New EventArgs)
+    Private Sub MenuInsertLineUp_Click(ByVal sender As Object, ByVal e As EventArgs) Handles EditMenu_Grid_SpaceInsert_Up.Click
+        InsertLineUp(New Object, New EventArgs)
     End Sub
-    Private Sub MenuPrintActiveChild_Click(ByVal sender As Object, ByVal e As EventArgs) Handles EditMenu_Grid_SpaceInsert_Down.Click
-        PrintActiveChild(New Object, New EventArgs)
+    Private Sub MenuInsertLineDown_Click(ByVal sender As Object, ByVal e As EventArgs) Handles EditMenu_Grid_SpaceInsert_Down.Click
+        InsertLineDown(New Object, New EventArgs)
     End Sub
-    Private Sub MenuExportActiveChild_Click(ByVal sender As Object, ByVal e As EventArgs) Handles EditMenu_Grid_Delete.Click
-        ExportActiveChild(New Object, New EventArgs)
+    Private Sub MenuDeleteLine_Click(ByVal sender As Object, ByVal e As EventArgs) Handles EditMenu_Grid_Delete.Click
+        DeleteLine(New Object, New EventArgs)
     End Sub
-    Private Sub MenuReviseActiveChild_Click(ByVal sender As Object, ByVal e As EventArgs) Handles EditMenu_Grid_Clear.Click
-        ReviseActiveChild(New Object, New EventArgs)
+    Private Sub MenuClearLine_Click(ByVal sender As Object, ByVal e As EventArgs) Handles EditMenu_Grid_Clear.Click
+        ClearLine(New Object, New EventArgs)
     End Sub
     Private Sub MenuShowMenuWindow_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ViewMenu_Menu.Click
         ShowMenuWindow(New Object, New EventArgs)
@@ -291,8 +291,8 @@ Partial Public Class MainForm
     Private Sub MenuOpenSelectedSlip_Click(ByVal sender As Object, ByVal e As EventArgs) Handles EditMenu_Edit.Click
         OpenSelectedSlip(New Object, New EventArgs)
     End Sub
-    Public Sub MenuAboutBox_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ToolsMenu_DB_Util.Click
-        ShowAboutBox(New Object, New EventArgs)
+    Public Sub MenuDatabaseUtility_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ToolsMenu_DB_Util.Click
+        ShowDatabaseUtility(New Object, New EventArgs)
     End Sub
     Public Sub MenuCompanyInfo_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ToolsMenu_Options.Click
         ShowCompanyInfo(New Object, New EventArgs)
@@ -321,10 +321,10 @@ Partial Public Class MainForm
         Exit Sub
 
     End Sub
-    Private Sub MenuRefresh_Click(ByVal sender As Object, ByVal e As EventArgs) Handles FileMenu_Save.Click	'情報再表示
-        RefreshActiveChildTotals(New Object, New EventArgs)
+    Private Sub MenuSave_Click(ByVal sender As Object, ByVal e As EventArgs) Handles FileMenu_Save.Click	'情報再表示
+        SaveActiveChild(New Object, New EventArgs)
     End Sub
-    Private Sub MenuRefreshSlip_Click(ByVal sender As Object, ByVal e As EventArgs) Handles FileMenu_Print.Click	'伝票情報再表示
+    Private Sub MenuPrint_Click(ByVal sender As Object, ByVal e As EventArgs) Handles FileMenu_Print.Click	'伝票情報再表示
         ' Dispatch depends on the child form's Name string, so renaming a form changes which
         ' branch runs. Forms not listed here only get the totals refresh; with no child open
         ' nothing runs.
@@ -337,7 +337,7 @@ Partial Public Class MainForm
                  "frm_S11_DayUriSum_1", "frm_S12_DayDenpyoUriSum_1"
                 OnPrintRequested(New Object, New EventArgs)
         End Select
-        RefreshActiveChildTotals(New Object, New EventArgs)
+        SaveActiveChild(New Object, New EventArgs)
     End Sub
     Private Sub MenuSystemInfo_Click(ByVal sender As Object, ByVal e As EventArgs) Handles HelpMenu_About.Click
         Dim dlg As New SystemInfoForm

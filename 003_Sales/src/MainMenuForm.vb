@@ -39,7 +39,7 @@ Public Class MainMenuForm
     End Sub
     Private Sub DbUtilButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles DbUtilButton.Click
         Me.DetailFooterPanel.Focus()
-        MainForm.Instance.MenuAboutBox_Click(New Object, New System.EventArgs)
+        MainForm.Instance.MenuDatabaseUtility_Click(New Object, New System.EventArgs)
     End Sub
     Private Sub CompanyInfoButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CompanyInfoButton.Click
         Me.DetailFooterPanel.Focus()
@@ -59,11 +59,11 @@ Public Class MainMenuForm
     End Sub
     Private Sub NewItemSetButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewItemSetButton.Click
         Me.DetailFooterPanel.Focus()
-        MainForm.Instance.MenuItemDetail_Click(New Object, New System.EventArgs)
+        MainForm.Instance.MenuNewSetItem_Click(New Object, New System.EventArgs)
     End Sub
     Private Sub NewItemSingleButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewItemSingleButton.Click
         Me.DetailFooterPanel.Focus()
-        MainForm.Instance.MenuOptions_Click(New Object, New System.EventArgs)
+        MainForm.Instance.MenuNewSingleItem_Click(New Object, New System.EventArgs)
     End Sub
     Private Sub NewCustomerButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles NewCustomerButton.Click
         Me.DetailFooterPanel.Focus()

@@ -119,7 +119,7 @@ Public Class SummaryTests
         editor.Details_List1(3, 0) = "品"
         editor.Details_List1(7, 0) = CStr(amount)
         editor.cmb_Nyukin.SelectedIndex = If(paid, 1, 0)
-        ' What 保存 runs (RefreshActiveChildTotals): the totals, then SaveSlip.
+        ' What 保存 runs (SaveActiveChild): the totals, then SaveSlip.
         editor.Details_List1.GetTotalKingaku()
         Assert.True(editor.SaveSlip(), String.Join(";", Messages))
         editor.Close() : Pump()
