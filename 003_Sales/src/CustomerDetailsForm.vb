@@ -192,22 +192,22 @@ Public Class CustomerDetailsForm
     ''' </summary>
     Friend Shared Sub SetListToolState(ByVal active As Boolean)
         With MainForm.Instance
-            .ToolButton01.Enabled = active
-            .MenuItemFifteen.Enabled = active
-            .ToolButton03.Enabled = active
-            .MenuItemTwentySeven.Enabled = active
-            .ToolButton04.Enabled = active
-            .MenuItemSixteen.Enabled = active
-            .ToolButton05.Visible = True
-            .ToolButton05.Enabled = active
-            .MenuItem09.Enabled = active
-            .ButtonThree.Visible = False
-            .ToolButton02.Enabled = False
-            .MenuItem14.Enabled = False
-            .DropDownButton03.Enabled = False
-            .MenuItemTwentyThree.Enabled = False
-            .DropDownButton04.Enabled = False
-            .MenuItemSix.Enabled = False
+            .Tool_Search.Enabled = active
+            .EditMenu_Search.Enabled = active
+            .Tool_Edit.Enabled = active
+            .EditMenu_Edit.Enabled = active
+            .Tool_Delete.Enabled = active
+            .EditMenu_Delete.Enabled = active
+            .Tool_Print_Etc.Visible = True
+            .Tool_Print_Etc.Enabled = active
+            .FileMenu_Print.Enabled = active
+            .Tool_Print_Denpyo.Visible = False
+            .Tool_Save.Enabled = False
+            .FileMenu_Save.Enabled = False
+            .Tool_Copy.Enabled = False
+            .FileMenu_Copy.Enabled = False
+            .Tool_Grid.Enabled = False
+            .EditMenu_Grid.Enabled = False
         End With
     End Sub
 

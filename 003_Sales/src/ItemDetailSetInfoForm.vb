@@ -117,7 +117,7 @@ Public Class ItemDetailSetInfoForm
         Next
         SyoriKbn = 2
         ShowTitle()
-        MainForm.Instance.StatusLabel01.Text = "セット商品コード " & code & " を保存しました。"
+        MainForm.Instance.ToolStripStatusLabel_L1.Text = "セット商品コード " & code & " を保存しました。"
     End Sub
 
     ''' <summary>
@@ -184,19 +184,19 @@ Public Class ItemDetailSetInfoForm
     ''' </summary>
     Private Sub SetToolState(ByVal active As Boolean)
         With MainForm.Instance
-            .ToolButton01.Enabled = active
-            .MenuItemFifteen.Enabled = active
-            .ToolButton02.Enabled = active
-            .MenuItem14.Enabled = active
-            .ToolButton04.Enabled = active
-            .MenuItemSixteen.Enabled = active
-            .DropDownButton04.Enabled = active
-            .MenuItemSix.Enabled = active
-            .ToolButton03.Enabled = False
-            .MenuItemTwentySeven.Enabled = False
-            .ToolButton05.Enabled = False
-            .MenuItem09.Enabled = False
-            .ButtonThree.Visible = False
+            .Tool_Search.Enabled = active
+            .EditMenu_Search.Enabled = active
+            .Tool_Save.Enabled = active
+            .FileMenu_Save.Enabled = active
+            .Tool_Delete.Enabled = active
+            .EditMenu_Delete.Enabled = active
+            .Tool_Grid.Enabled = active
+            .EditMenu_Grid.Enabled = active
+            .Tool_Edit.Enabled = False
+            .EditMenu_Edit.Enabled = False
+            .Tool_Print_Etc.Enabled = False
+            .FileMenu_Print.Enabled = False
+            .Tool_Print_Denpyo.Visible = False
         End With
     End Sub
 

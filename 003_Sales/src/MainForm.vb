@@ -26,139 +26,14 @@ Partial Public Class MainForm
     ''' Because these fields are WithEvents, assigning a new control to one moves its Handles-clause
     ''' handlers from the old object to the new one.
     ''' </summary>
-    Friend WithEvents ContentsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents HelpMenu As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents IndexToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolStripSeparator8 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents HelpMenu_About As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents WindowsMenu_CloseAll As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents WindowsMenu As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolsMenu_Options As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolStripStatusLabel_L1 As System.Windows.Forms.ToolStripStatusLabel
     Friend WithEvents StatusStrip As System.Windows.Forms.StatusStrip
-    Friend WithEvents FileMenu_PrintPreview As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents FileMenu_Print As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents FileMenu_Exit As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents FileMenu_PrintSetup As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents FileMenu_New As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents FileMenu As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents FileMenu_Save As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents MenuStrip As System.Windows.Forms.MenuStrip
-    Friend WithEvents EditMenu As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents EditMenu_Cut As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents EditMenu_Copy As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents EditMenu_Paste As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolStripSeparator7 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents EditMenu_SelectAll As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ViewMenu As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ViewMenu_Denpyo As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ViewMenu_Tokuisaki As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolsMenu As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolStripStatusLabel_R2 As System.Windows.Forms.ToolStripStatusLabel
-    Friend WithEvents ToolStripStatusLabel_R1 As System.Windows.Forms.ToolStripStatusLabel
     Friend WithEvents ToolStrip As System.Windows.Forms.ToolStrip
-    Friend WithEvents Tool_View As System.Windows.Forms.ToolStripDropDownButton
-    Friend WithEvents Tool_View_Denpyo As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents Tool_View_Tokuisaki As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents Tool_View_Items As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents Tool_View_Sum As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents Tool_View_Sum_TokuisakiUriSum_1 As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents Tool_View_Sum_DayUriSum_1 As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents Tool_View_Sum_DayDenpyoUriSum_1 As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents Tool_View_Nyukin As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents Tool_Etc1 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents Tool_Search As System.Windows.Forms.ToolStripButton
-    Friend WithEvents Tool_Etc2 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents Tool_Save As System.Windows.Forms.ToolStripButton
-    Friend WithEvents Tool_New As System.Windows.Forms.ToolStripDropDownButton
-    Friend WithEvents Tool_New_Mitumori As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents Tool_New_Nouhin As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents Tool_New_Seikyu As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents Tool_Copy As System.Windows.Forms.ToolStripDropDownButton
-    Friend WithEvents Tool_Copy_Mitumori As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents Tool_Copy_Nouhin As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents Tool_Copy_Seikyu As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents Tool_Edit As System.Windows.Forms.ToolStripButton
-    Friend WithEvents Tool_Delete As System.Windows.Forms.ToolStripButton
-    Friend WithEvents Tool_Etc3 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents Tool_Print_Etc As System.Windows.Forms.ToolStripButton
-    Friend WithEvents Tool_Etc4 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents Tool_Grid As System.Windows.Forms.ToolStripDropDownButton
-    Friend WithEvents Tool_Grid_SpaceInsert As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents Tool_Grid_SpaceInsert_Up As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents Tool_Grid_SpaceInsert_Down As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents Tool_Grid_Delete As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents Tool_Etc5 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents Tool_Company As System.Windows.Forms.ToolStripButton
-    Friend WithEvents Tool_Import As System.Windows.Forms.ToolStripDropDownButton
-    Friend WithEvents Tool_Import_Tokuisaki As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents Tool_Import_Item As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents Tool_DB_Util As System.Windows.Forms.ToolStripButton
-    Friend WithEvents Tool_Etc6 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents Tool_Window_Close As System.Windows.Forms.ToolStripButton
-    Friend WithEvents ToolStripSeparator9 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents MdiTabStrip1 As MdiTabStrip.MdiTabStrip
     Friend WithEvents PrintDocument As System.Drawing.Printing.PrintDocument
-    Friend WithEvents Tool_Print_Denpyo As System.Windows.Forms.ToolStripButton
     Friend WithEvents ToolStripStatusPB As System.Windows.Forms.ToolStripProgressBar
     Friend WithEvents PrintDocument_TokuisakiPrint_1 As System.Drawing.Printing.PrintDocument
     Friend WithEvents PrintDocument_ItemPrint_1 As System.Drawing.Printing.PrintDocument
-    Friend WithEvents ToolsMenu_DB_Util As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolStripSeparator10 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents ViewMenu_Item As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolStripSeparator12 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents ViewMenu_Sum As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents EditMenu_Grid As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents EditMenu_Grid_SpaceInsert As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents EditMenu_Grid_SpaceInsert_Up As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents EditMenu_Grid_SpaceInsert_Down As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents EditMenu_Grid_Delete As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ViewMenu_Sum_TokuisakiUriSum_1 As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ViewMenu_Sum_DayUriSum_1 As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ViewMenu_Sum_DayDenpyoUriSum_1 As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolStripSeparator13 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents ViewMenu_Nyukin As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents EditMenu_Search As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents EditMenu_Delete As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents ToolStripSeparator14 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents ToolStripSeparator15 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents FileMenu_New_Mitumori As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents FileMenu_New_Nouhin As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents FileMenu_New_Seikyu As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolStripSeparator16 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents FileMenu_New_Tokuisaki As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolStripSeparator17 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents FileMenu_New_Item_Soro As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents FileMenu_New_Item_Set As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents FileMenu_Copy As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents FileMenu_Copy_Mitumori As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents FileMenu_Copy_Nouhin As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents FileMenu_Copy_Seikyu As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolStripSeparator18 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents EditMenu_Edit As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ViewMenu_Menu As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolStripSeparator11 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents EditMenu_Grid_Clear As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents Tool_Grid_Clear As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents Tool_View_Menu As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolStripSeparator19 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents ToolsMenu_CreateDB As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolsMenu_ConnectDB As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolStripSeparator20 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents ToolsMenu_DropDB As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolsMenu_Import As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolsMenu_Import_MNSV As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolStripSeparator22 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents ToolsMenu_Import_Text_Item As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolsMenu_Import_Text_Tokuisaki As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolStripSeparator21 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents ToolStripSeparator23 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents ToolsMenu_Import_Text_Item_Set As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents HelpMenu_Help As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents HelpProvider1 As System.Windows.Forms.HelpProvider

@@ -11,27 +11,27 @@ Public Class MainWindowTests
     Public Shared Sub WindowsBody()
         Dim main = StartFresh()
         Dim menu = main.MdiChildren.OfType(Of Sales.MainMenuForm)().Single()
-        main.MenuItem22.PerformClick() : Pump()
+        main.ViewMenu_Tokuisaki.PerformClick() : Pump()
         Assert.Equal("frm_M02_TokuisakiDetails", main.ActiveMdiChild.Name)
         ' The first tab is the menu window's; the window menu lists both windows.
         main.TabStrip.Refresh()
         Raise(main.TabStrip, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 10, 15, 0))
         Pump()
         Assert.Same(menu, main.ActiveMdiChild)
-        main.MenuItem06.ShowDropDown() : Pump()
-        Dim listed = main.MenuItem06.DropDownItems.Cast(Of ToolStripItem)().Single(Function(i) i.Text.EndsWith("得意先一覧"))
+        main.WindowsMenu.ShowDropDown() : Pump()
+        Dim listed = main.WindowsMenu.DropDownItems.Cast(Of ToolStripItem)().Single(Function(i) i.Text.EndsWith("得意先一覧"))
         listed.PerformClick() : Pump()
         Assert.Equal("frm_M02_TokuisakiDetails", main.ActiveMdiChild.Name)
         ' 閉じる closes the active window only, すべて閉じる all of them.
-        main.ButtonTwo.PerformClick() : Pump()
+        main.Tool_Window_Close.PerformClick() : Pump()
         Assert.Same(menu, main.MdiChildren.Single())
-        main.MenuItem05.PerformClick() : Pump()
+        main.WindowsMenu_CloseAll.PerformClick() : Pump()
         Assert.Empty(main.MdiChildren)
         ' With no window open, File›印刷 and (left on by a closed slip list) 検索 do nothing.
-        main.MenuItem09.PerformClick()
-        main.MenuItem21.PerformClick() : Pump()
+        main.FileMenu_Print.PerformClick()
+        main.ViewMenu_Denpyo.PerformClick() : Pump()
         main.ActiveMdiChild.Close() : Pump()
-        main.ToolButton01.PerformClick()
+        main.Tool_Search.PerformClick()
         Assert.Empty(main.MdiChildren)
     End Sub
 
@@ -42,26 +42,26 @@ Public Class MainWindowTests
 
     Public Shared Sub ClipboardBody()
         Dim main = StartFresh()
-        main.MenuItemSeventeen.PerformClick() : Pump()
+        main.FileMenu_New_Mitumori.PerformClick() : Pump()
         Dim slip = CType(main.ActiveMdiChild, Sales.DeliveryNoteForm)
         slip.txt_Title.Text = "工事一式"
         slip.ActiveControl = slip.txt_Title
         slip.txt_Title.SelectAll()
-        main.MenuItem16.PerformClick()
+        main.EditMenu_Cut.PerformClick()
         Assert.Equal("", slip.txt_Title.Text)
         slip.ActiveControl = slip.txt_Bikou1
-        main.MenuItem18.PerformClick()
+        main.EditMenu_Paste.PerformClick()
         Assert.Equal("工事一式", slip.txt_Bikou1.Text)
         Dim cell = CType(slip.Details_List1.Controls.Find("txt_ItemName_List_0", True).Single(), TextBox)
         cell.Text = "りんご"
         slip.ActiveControl = cell
         cell.SelectAll()
-        main.MenuItem17.PerformClick()
+        main.EditMenu_Copy.PerformClick()
         Assert.Equal("りんご", Clipboard.GetText())
         ' Pasted lines are joined: the CR LF pairs are dropped.
         Clipboard.SetText("赤" & vbCrLf & "青")
         cell.SelectAll()
-        main.MenuItem18.PerformClick()
+        main.EditMenu_Paste.PerformClick()
         Assert.Equal("赤青", cell.Text)
     End Sub
 
@@ -90,7 +90,7 @@ Public Class MainWindowTests
                                                version = String.Join(" ", f.Controls.Cast(Of Control)().Select(Function(c) c.Text))
                                                f.Close()
                                            End Sub)
-        main.MenuItem04.PerformClick()
+        main.HelpMenu_About.PerformClick()
         Assert.Contains("Version " & GetType(Sales.MainForm).Assembly.GetName().Version.ToString(), version)
 
         ' The home page: the browser (here a recorder named in BROWSER) is asked for the URL.
@@ -129,16 +129,16 @@ Public Class MainWindowTests
         Dim main = StartFresh()
         Messages.Clear()
         ' File›終了 does nothing while a window (here the menu window) is open.
-        main.MenuItem10.PerformClick() : Pump()
+        main.FileMenu_Exit.PerformClick() : Pump()
         Assert.Empty(Messages)
         ' 閉じる closes the menu window; with no window left it asks, and No keeps the program.
-        main.ButtonTwo.PerformClick() : Pump()
+        main.Tool_Window_Close.PerformClick() : Pump()
         Assert.Empty(main.MdiChildren)
         Answer = DialogResult.No
-        main.ButtonTwo.PerformClick() : Pump()
+        main.Tool_Window_Close.PerformClick() : Pump()
         Assert.Equal({"終了しますか？"}, Messages)
         Answer = DialogResult.Yes
-        main.MenuItem10.PerformClick() : Pump()
+        main.FileMenu_Exit.PerformClick() : Pump()
         Throw New Exception("the program is still running after 終了 was confirmed")
     End Sub
 
@@ -151,14 +151,14 @@ Public Class MainWindowTests
         Dim main = StartFresh()
         Dim menu = main.MdiChildren.OfType(Of Sales.MainMenuForm)().Single()
         Dim pairs = New Object()() {
-            New Object() {menu.NewQuotationButton, main.MenuItemSeventeen}, New Object() {menu.NewDeliveryButton, main.MenuItemEighteen},
-            New Object() {menu.NewInvoiceButton, main.MenuItemNineteen}, New Object() {menu.NewCustomerButton, main.MenuItemTwenty},
-            New Object() {menu.NewItemSingleButton, main.MenuItemTwentyOne}, New Object() {menu.NewItemSetButton, main.MenuItemTwentyTwo},
-            New Object() {menu.ViewDenpyoButton, main.MenuItem21}, New Object() {menu.ViewCustomerButton, main.MenuItem22},
-            New Object() {menu.ViewItemButton, main.MenuItemFour}, New Object() {menu.CustomerSalesSummaryButton, main.MenuItemEleven},
-            New Object() {menu.DaySalesSummaryButton, main.MenuItemTwelve}, New Object() {menu.DaySalesDetailButton, main.MenuItemThirteen},
-            New Object() {menu.DepositButton, main.MenuItemFourteen}, New Object() {menu.DbUtilButton, main.MenuItemThree},
-            New Object() {menu.CompanyInfoButton, main.MenuItem07}}
+            New Object() {menu.NewQuotationButton, main.FileMenu_New_Mitumori}, New Object() {menu.NewDeliveryButton, main.FileMenu_New_Nouhin},
+            New Object() {menu.NewInvoiceButton, main.FileMenu_New_Seikyu}, New Object() {menu.NewCustomerButton, main.FileMenu_New_Tokuisaki},
+            New Object() {menu.NewItemSingleButton, main.FileMenu_New_Item_Soro}, New Object() {menu.NewItemSetButton, main.FileMenu_New_Item_Set},
+            New Object() {menu.ViewDenpyoButton, main.ViewMenu_Denpyo}, New Object() {menu.ViewCustomerButton, main.ViewMenu_Tokuisaki},
+            New Object() {menu.ViewItemButton, main.ViewMenu_Item}, New Object() {menu.CustomerSalesSummaryButton, main.ViewMenu_Sum_TokuisakiUriSum_1},
+            New Object() {menu.DaySalesSummaryButton, main.ViewMenu_Sum_DayUriSum_1}, New Object() {menu.DaySalesDetailButton, main.ViewMenu_Sum_DayDenpyoUriSum_1},
+            New Object() {menu.DepositButton, main.ViewMenu_Nyukin}, New Object() {menu.DbUtilButton, main.ToolsMenu_DB_Util},
+            New Object() {menu.CompanyInfoButton, main.ToolsMenu_Options}}
         For Each pair In pairs
             Dim button = CType(pair(0), Control)
             Dim byButton = Opened(main, Sub() Raise(button, "OnClick", EventArgs.Empty))
@@ -173,7 +173,7 @@ Public Class MainWindowTests
         Next
         Utilities.DataHelpers.TryExecuteNonQuery(main.DbConnection, "INSERT INTO TM_得意先 (SEQ, 得意先名) VALUES (?, ?)", {1, "山田商店"})
         Utilities.DataHelpers.TryExecuteNonQuery(main.DbConnection, "UPDATE TM_自社 SET 自社名 = ?, 代表者名 = ? WHERE SEQ = ?", {"テスト商事", "山田", 1})
-        main.MenuItemTwentyEight.PerformClick() : Pump()
+        main.ViewMenu_Menu.PerformClick() : Pump()
         Assert.Equal("テスト商事(0001)", menu.CompanyNameLabel.Text)
         Assert.Equal("代表者：山田", menu.DirectorNameLabel.Text)
         Assert.Equal("見積書：1  請求書：2", menu.DenpyoCountLabel.Text)

@@ -13,7 +13,7 @@ Public Class MasterTests
         AddCustomer(main, 2, "O'Neil 京都", "京都市中京区")
         Utilities.DataHelpers.TryExecuteNonQuery(main.DbConnection, "UPDATE TM_得意先 SET TEL = ? WHERE SEQ = ?", New Object() {"075-111-2222", 2})
         AddCustomer(main, 3, "京都物産", "京都市下京区")
-        main.MenuItem22.PerformClick() : Pump()
+        main.ViewMenu_Tokuisaki.PerformClick() : Pump()
         Dim list = CType(main.ActiveMdiChild, CustomerDetailsForm)
         Assert.Equal(3, list.CustomerListView.Items.Count)
         list.CodeFromTextBox.Text = "2"
@@ -21,7 +21,7 @@ Public Class MasterTests
         list.AddressTextBox.Text = "京都"
         list.SearchButton.PerformClick()
         Assert.Equal({"000002"}, list.CustomerListView.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text))
-        Assert.True(main.ToolButton05.Enabled)
+        Assert.True(main.Tool_Print_Etc.Enabled)
         ' The list prints on a landscape page, the TEL/FAX column at its right edge included.
         Dim printed = PrintList(main, "O'Neil")
         Assert.Contains("000002", printed)
@@ -30,12 +30,12 @@ Public Class MasterTests
         Assert.DoesNotContain("京都物産", printed)
         list.ClearButton.PerformClick()
         list.CustomerListView.Items(0).Selected = True
-        main.ToolButton04.PerformClick()
+        main.Tool_Delete.PerformClick()
         Assert.Equal(2L, Utilities.DataHelpers.GetLongScalar(main.DbConnection, "SELECT COUNT(*) FROM TM_得意先"))
         Assert.Equal(2, list.CustomerListView.Items.Count)
         ' Asked for again, the open list comes forward.
         main.MdiChildren.OfType(Of MainMenuForm)().Single().Activate()
-        main.MenuItem22.PerformClick() : Pump()
+        main.ViewMenu_Tokuisaki.PerformClick() : Pump()
         Assert.Same(list, main.ActiveMdiChild)
     End Sub
 
@@ -52,19 +52,19 @@ Public Class MasterTests
                                                                f.Address1TextBox.Text = "東京都"
                                                                f.OkButton.PerformClick()
                                                            End Sub))
-        main.MenuItemTwenty.PerformClick()
+        main.FileMenu_New_Tokuisaki.PerformClick()
         Assert.Contains("得意先名を入力してください。", Messages)
         Assert.Equal("東京都", Utilities.DataHelpers.GetFirstColumnValue(main.DbConnection, "SELECT 住所1 FROM TM_得意先"))
         Dim menu = main.MdiChildren.OfType(Of MainMenuForm)().Single()
         Assert.Equal("得意先登録数：1", menu.TokuisakiCountLabel.Text)
-        main.MenuItem22.PerformClick() : Pump()
+        main.ViewMenu_Tokuisaki.PerformClick() : Pump()
         Dim list = CType(main.ActiveMdiChild, CustomerDetailsForm)
         list.CustomerListView.Items(0).Selected = True
         WhenShown(Of CustomerDetailDialog)(Sub(f)
                                                f.NameTextBox.Text = "山田商事株式会社"
                                                f.OkButton.PerformClick()
                                            End Sub)
-        main.ToolButton03.PerformClick()
+        main.Tool_Edit.PerformClick()
         Assert.Equal("山田商事株式会社", list.CustomerListView.Items(0).SubItems(1).Text)
         Assert.Equal(1L, Utilities.DataHelpers.GetLongScalar(main.DbConnection, "SELECT COUNT(*) FROM TM_得意先 WHERE 更新日 IS NOT NULL"))
     End Sub
@@ -80,7 +80,7 @@ Public Class MasterTests
             Utilities.DataHelpers.TryExecuteNonQuery(main.DbConnection, "INSERT INTO TM_商品 (商品コード, 商品名, 単価, 課税フラグ, JANコード) VALUES (?, ?, ?, 0, ?)",
                                                      New Object() {code, "鉛筆" & code, 100, "49" & code})
         Next
-        main.MenuItemFour.PerformClick() : Pump()
+        main.ViewMenu_Item.PerformClick() : Pump()
         Dim list = CType(main.ActiveMdiChild, ItemDetailsForm)
         list.CodeToTextBox.Text = "102"
         list.JanCodeTextBox.Text = "49"
@@ -94,10 +94,10 @@ Public Class MasterTests
                                         f.PriceTextBox.Text = "120"
                                         f.OkButton.PerformClick()
                                     End Sub)
-        main.ToolButton03.PerformClick()
+        main.Tool_Edit.PerformClick()
         Assert.Equal("120", list.ItemListView.Items(1).SubItems(3).Text)
         list.ItemListView.Items(0).Selected = True
-        main.ToolButton04.PerformClick()
+        main.Tool_Delete.PerformClick()
         Assert.Equal({"000102"}, list.ItemListView.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text))
     End Sub
 
@@ -117,7 +117,7 @@ Public Class MasterTests
                                                         f.OkButton.PerformClick()
                                                         f.Close()
                                                     End Sub))
-            main.MenuItemTwentyOne.PerformClick()
+            main.FileMenu_New_Item_Soro.PerformClick()
         Next
         Assert.Equal({"商品コードを数字で入力してください。", "この商品コードは既に登録されています。"}, Messages.Skip(1))
         Dim row As New DataTable
@@ -139,11 +139,11 @@ Public Class MasterTests
         editor.Details_List1(2, 1) = "化粧箱"
         editor.Details_List1(5, 1) = "200"
         ' 行削除 from the menu before any line was chosen: the first line goes.
-        main.MenuItem41.PerformClick()
+        main.Tool_Grid_Delete.PerformClick()
         editor.Details_List1(1, 1) = "102"
         editor.Details_List1.SetCurrentCell(1, 1)
-        main.ToolButton01.PerformClick()
-        main.ToolButton02.PerformClick()
+        main.Tool_Search.PerformClick()
+        main.Tool_Save.PerformClick()
         editor.Close() : Pump()
         editor = OpenSet(main)
         editor.SetCodeTextBox.Focus()
@@ -172,7 +172,7 @@ Public Class MasterTests
                                                             f.EstimateStartTextBox.Text = "100"
                                                             f.OkButton.PerformClick()
                                                         End Sub))
-        main.ToolButton06.PerformClick()
+        main.Tool_Company.PerformClick()
         Assert.Equal("見積書", title)
         Assert.Contains("数字で入力してください。", Messages)
         Dim row As New DataTable
@@ -180,8 +180,8 @@ Public Class MasterTests
         Assert.Equal({"武蔵商会", "御見積書", "100"}, row.Rows(0).ItemArray.Select(Function(v) CStr(v)))
         Assert.StartsWith("武蔵商会", main.MdiChildren.OfType(Of MainMenuForm)().Single().CompanyNameLabel.Text)
         ' Nothing of the dialog is left for the finalizers, which run as the program ends: 終了 ends it cleanly.
-        main.ButtonTwo.PerformClick() : Pump()
-        main.MenuItem10.PerformClick() : Pump()
+        main.Tool_Window_Close.PerformClick() : Pump()
+        main.FileMenu_Exit.PerformClick() : Pump()
         Throw New Exception("the program is still running after 終了 was confirmed")
     End Sub
 
@@ -194,14 +194,14 @@ Public Class MasterTests
         Dim main = StartFresh()
         AddCustomer(main, 1, "大阪商店", "")
         AddCustomer(main, 2, "京都物産", "")
-        main.MenuItem21.PerformClick() : Pump()
+        main.ViewMenu_Denpyo.PerformClick() : Pump()
         Dim slips = CType(main.ActiveMdiChild, DenpyoDetailsForm)
         slips.CustomerCodeTextBox.Focus()
         WhenShown(Of CustomerDetailsForm)(Sub(picker)
                                               picker.CustomerListView.Items(1).Selected = True
                                               picker.SelectButton.PerformClick()
                                           End Sub)
-        main.ToolButton01.PerformClick()
+        main.Tool_Search.PerformClick()
         Assert.Equal("000002", slips.CustomerCodeTextBox.Text)
     End Sub
 
@@ -215,7 +215,7 @@ Public Class MasterTests
     End Sub
 
     Private Shared Function OpenSet(ByVal main As MainForm) As ItemDetailSetInfoForm
-        main.MenuItemTwentyTwo.PerformClick() : Pump()
+        main.FileMenu_New_Item_Set.PerformClick() : Pump()
         Return CType(main.ActiveMdiChild, ItemDetailSetInfoForm)
     End Function
 
@@ -227,7 +227,7 @@ Public Class MasterTests
                                             preview.PrintButton.PerformClick()
                                             preview.Close()
                                         End Sub)
-        main.ToolButton05.PerformClick()
+        main.Tool_Print_Etc.PerformClick()
         Return PrintedText(since, marker)
     End Function
 

@@ -15,13 +15,13 @@ Public Class SlipTests
     Public Shared Sub NewSlipBody()
         Dim main = StartFresh()
         Utilities.DataHelpers.TryExecuteNonQuery(main.DbConnection, "UPDATE TM_自社 SET 開始伝票番号_請求=? WHERE SEQ=?", New Object() {7, 1})
-        Dim invoice = NewSlip(main, main.MenuItemNineteen)
+        Dim invoice = NewSlip(main, main.FileMenu_New_Seikyu)
         Assert.Equal(3, invoice.DenpyoKbn)
         Assert.Equal("7", invoice.txt_DenpyoNo.Text)
-        For Each item In {main.MenuItemSeventeen, main.MenuItemEighteen, main.MenuItemEighteen, main.MenuItemNineteen}
+        For Each item In {main.FileMenu_New_Mitumori, main.FileMenu_New_Nouhin, main.FileMenu_New_Nouhin, main.FileMenu_New_Seikyu}
             NewSlip(main, item)
         Next
-        main.MenuItemEighteen.PerformClick()
+        main.FileMenu_New_Nouhin.PerformClick()
         Pump()
         Assert.Equal(5, main.MdiChildren.OfType(Of DeliveryNoteForm)().Count())
         Assert.Contains(Messages, Function(m) m.Contains("最大5つ"))
@@ -34,9 +34,9 @@ Public Class SlipTests
 
     Public Shared Sub SaveBody()
         Dim main = StartFresh()
-        Dim slip = NewSlip(main, main.MenuItemEighteen)
+        Dim slip = NewSlip(main, main.FileMenu_New_Nouhin)
         FillSlip(slip, "テスト商事")
-        main.ToolButton02.PerformClick()
+        main.Tool_Save.PerformClick()
         Dim header = Query(main, "SELECT * FROM TT_伝票H WHERE 伝票種=? AND 伝票番号=?", 2, 1)
         Assert.Equal({1360D, 1444D, 136D, 1580D}, {"課税対象額", "小計", "消費税", "合計金額"}.Select(Function(c) CDec(header.Rows(0)(c))))
         Dim lines = Query(main, "SELECT 品名, 課税フラグ FROM TT_伝票M WHERE 伝票種=? AND 伝票番号=? ORDER BY 明細番号", 2, 1)
@@ -46,7 +46,7 @@ Public Class SlipTests
         ' Saved again: the customer is not added twice, the created stamp stays, the update is stamped.
         Dim created = CDate(header.Rows(0)("追加日"))
         Threading.Thread.Sleep(1100)
-        main.ToolButton02.PerformClick()
+        main.Tool_Save.PerformClick()
         header = Query(main, "SELECT * FROM TT_伝票H WHERE 伝票種=?", 2)
         Assert.Equal(1, header.Rows.Count)
         Assert.Equal(created, CDate(header.Rows(0)("追加日")))
@@ -63,18 +63,18 @@ Public Class SlipTests
 
     Public Shared Sub SaveChecksBody()
         Dim main = StartFresh()
-        Dim slip = NewSlip(main, main.MenuItemEighteen)
-        main.ToolButton02.PerformClick()
+        Dim slip = NewSlip(main, main.FileMenu_New_Nouhin)
+        main.Tool_Save.PerformClick()
         Assert.Contains(Messages, Function(m) m.Contains("「得意先名」を入力する必要があります"))
         Assert.Equal(0, Query(main, "SELECT * FROM TT_伝票H").Rows.Count)
 
         FillSlip(slip, "A")
-        main.ToolButton02.PerformClick()
+        main.Tool_Save.PerformClick()
         ' A new slip given a number already saved: refused, and OK gives it the next free number.
-        Dim second = NewSlip(main, main.MenuItemEighteen)
+        Dim second = NewSlip(main, main.FileMenu_New_Nouhin)
         FillSlip(second, "B")
         second.txt_DenpyoNo.Text = "1"
-        main.ToolButton02.PerformClick()
+        main.Tool_Save.PerformClick()
         Assert.Contains(Messages, Function(m) m.Contains("すでに同一伝票番号"))
         Assert.Equal("2", second.txt_DenpyoNo.Text)
         Assert.Equal("A", Query(main, "SELECT 得意先名 FROM TT_伝票H WHERE 伝票番号=?", 1).Rows(0)(0))
@@ -85,7 +85,7 @@ Public Class SlipTests
         Pump()
         slip.txt_Title.Text = "older"
         Answer = DialogResult.Cancel
-        main.ToolButton02.PerformClick()
+        main.Tool_Save.PerformClick()
         Assert.Contains(Messages, Function(m) m.Contains("更新日時の新しい伝票"))
         Assert.Equal("newer", Query(main, "SELECT 件名 FROM TT_伝票H WHERE 伝票番号=?", 1).Rows(0)(0))
     End Sub
@@ -97,9 +97,9 @@ Public Class SlipTests
 
     Public Shared Sub EditBody()
         Dim main = StartFresh()
-        Dim slip = NewSlip(main, main.MenuItemEighteen)
+        Dim slip = NewSlip(main, main.FileMenu_New_Nouhin)
         FillSlip(slip, "テスト商事")
-        main.ToolButton02.PerformClick()
+        main.Tool_Save.PerformClick()
         slip.Close()
         Dim editor = OpenFromList(main, 0)
         Assert.Equal(2, editor.SyoriKubun)
@@ -108,13 +108,13 @@ Public Class SlipTests
         ' The start number set to 10: saving the older slip 1 leaves it there.
         Utilities.DataHelpers.TryExecuteNonQuery(main.DbConnection, "UPDATE TM_自社 SET 開始伝票番号_納品=? WHERE SEQ=?", New Object() {10, 1})
         editor.Details_List1(4, 0) = "4" : editor.Details_List1(7, 0) = "480"
-        main.ToolButton02.PerformClick()
+        main.Tool_Save.PerformClick()
         Assert.Equal(1712D, CDec(Query(main, "SELECT 合計金額 FROM TT_伝票H WHERE 伝票種=? AND 伝票番号=?", 2, 1).Rows(0)(0)))
         Assert.Same(editor, OpenFromList(main, 0))
         Assert.Equal(1, main.MdiChildren.OfType(Of DeliveryNoteForm)().Count())
 
         ' A new slip's quantity shows with TM_自社's decimal places (none), as it is saved and reopened.
-        slip = NewSlip(main, main.MenuItemEighteen)
+        slip = NewSlip(main, main.FileMenu_New_Nouhin)
         Assert.Equal("10", slip.txt_DenpyoNo.Text)
         slip.txt_TokuisakiName.Text = "端数商店"
         slip.Details_List1(3, 0) = "鉛筆" : slip.Details_List1(6, 0) = "100"
@@ -122,11 +122,11 @@ Public Class SlipTests
         slip.Details_List1(4, 0) = "2.5"
         slip.Details_List1.SetCurrentCell(6, 0)
         Dim entered = {slip.Details_List1(4, 0), slip.Details_List1(7, 0)}
-        main.ToolButton02.PerformClick()
+        main.Tool_Save.PerformClick()
         slip.Close()
         DenpyoDetailsForm.Current.Close()
         ' A new slip with its number box emptied is open meanwhile.
-        NewSlip(main, main.MenuItemEighteen).txt_DenpyoNo.Text = ""
+        NewSlip(main, main.FileMenu_New_Nouhin).txt_DenpyoNo.Text = ""
         editor = OpenFromList(main, 1)
         Assert.Equal("端数商店", editor.txt_TokuisakiName.Text)
         Assert.Equal(entered, {editor.Details_List1(4, 0), editor.Details_List1(7, 0)})
@@ -134,7 +134,7 @@ Public Class SlipTests
         ' Saved again while the lines cannot be written (a trigger stands in for the failing file): the saved slip stays.
         Utilities.DataHelpers.TryExecuteNonQuery(main.DbConnection, "CREATE TRIGGER failing BEFORE INSERT ON TT_伝票M BEGIN SELECT RAISE(ABORT, 'full'); END")
         editor.Details_List1(3, 0) = "万年筆"
-        main.ToolButton02.PerformClick()
+        main.Tool_Save.PerformClick()
         Assert.Contains(Messages, Function(m) m.Contains("行番号:0"))
         Assert.Equal({"鉛筆"}, Query(main, "SELECT 品名 FROM TT_伝票M WHERE 伝票種=? AND 伝票番号=?", 2, 10).Rows.Cast(Of DataRow).Select(Function(r) r(0)))
     End Sub
@@ -146,24 +146,24 @@ Public Class SlipTests
 
     Public Shared Sub CopyBody()
         Dim main = StartFresh()
-        Dim slip = NewSlip(main, main.MenuItemEighteen)
+        Dim slip = NewSlip(main, main.FileMenu_New_Nouhin)
         FillSlip(slip, "テスト商事")
-        main.ToolButton02.PerformClick()
+        main.Tool_Save.PerformClick()
         slip.txt_Title.Text = "changed"
-        main.MenuItemTwentySix.PerformClick()
+        main.FileMenu_Copy_Seikyu.PerformClick()
         Assert.Contains(Messages, Function(m) m.Contains("編集中のデータを保存し"))
         Assert.Equal(1, main.MdiChildren.OfType(Of DeliveryNoteForm)().Count())
 
-        main.MenuItem21.PerformClick()
+        main.ViewMenu_Denpyo.PerformClick()
         Pump()
         ' With no row selected (the first is selected on opening), each copy does nothing.
         DenpyoDetailsForm.Current.DetailsListView.Items(0).Selected = False
-        For Each item In {main.MenuItemTwentyFour, main.MenuItemTwentyFive, main.MenuItemTwentySix}
+        For Each item In {main.FileMenu_Copy_Mitumori, main.FileMenu_Copy_Nouhin, main.FileMenu_Copy_Seikyu}
             item.PerformClick()
         Next
         Assert.Equal(1, main.MdiChildren.OfType(Of DeliveryNoteForm)().Count())
         DenpyoDetailsForm.Current.DetailsListView.Items(0).Selected = True
-        main.MenuItemTwentySix.PerformClick()
+        main.FileMenu_Copy_Seikyu.PerformClick()
         Pump()
         Dim copy = CType(main.ActiveMdiChild, DeliveryNoteForm)
         Assert.Equal(3, copy.DenpyoKbn)
@@ -171,9 +171,9 @@ Public Class SlipTests
         Assert.Equal("切手", copy.Details_List1(3, 2))
         Assert.Equal(1580L, copy.Details_List1.TotalKingaku)
         WhenShown(Of ReportPreviewForm)(Sub(preview) preview.Close())
-        main.ButtonThree.PerformClick()
+        main.Tool_Print_Denpyo.PerformClick()
         Assert.Equal(2, Messages.Where(Function(m) m.Contains("編集中のデータを保存し")).Count())
-        main.ToolButton02.PerformClick()
+        main.Tool_Save.PerformClick()
         Assert.Equal(1580D, CDec(Query(main, "SELECT 合計金額 FROM TT_伝票H WHERE 伝票種=? AND 伝票番号=?", 3, 1).Rows(0)(0)))
     End Sub
 
@@ -184,21 +184,21 @@ Public Class SlipTests
 
     Public Shared Sub LineBody()
         Dim main = StartFresh()
-        Dim slip = NewSlip(main, main.MenuItemEighteen)
+        Dim slip = NewSlip(main, main.FileMenu_New_Nouhin)
         FillSlip(slip, "テスト商事")
         Dim list = slip.Details_List1
         list.SetCurrentCell(3, 1)
-        main.MenuItemEight.PerformClick()
+        main.EditMenu_Grid_SpaceInsert_Up.PerformClick()
         Assert.Equal({"りんご", "", "なし", "切手"}, Enumerable.Range(0, 4).Select(Function(r) list(3, r)))
         list.SetCurrentCell(3, 1)
-        main.MenuItemNine.PerformClick()
+        main.EditMenu_Grid_SpaceInsert_Down.PerformClick()
         Assert.Equal({"りんご", "", "", "なし"}, Enumerable.Range(0, 4).Select(Function(r) list(3, r)))
         list.SetCurrentCell(3, 1)
-        main.MenuItemTen.PerformClick()
-        main.MenuItemTen.PerformClick()
+        main.EditMenu_Grid_Delete.PerformClick()
+        main.EditMenu_Grid_Delete.PerformClick()
         Assert.Equal({"りんご", "なし", "切手"}, Enumerable.Range(0, 3).Select(Function(r) list(3, r)))
         list.SetCurrentCell(3, 0)
-        main.MenuItemTwentyNine.PerformClick()
+        main.EditMenu_Grid_Clear.PerformClick()
         Assert.Equal("", list(3, 0))
         Assert.Equal(1184L, list.TotalKingaku)
     End Sub
@@ -211,16 +211,16 @@ Public Class SlipTests
     Public Shared Sub ListBody()
         Dim main = StartFresh()
         For Each customer In {"A", "B", "A"}
-            Dim slip = NewSlip(main, main.MenuItemEighteen)
+            Dim slip = NewSlip(main, main.FileMenu_New_Nouhin)
             FillSlip(slip, customer)
             slip.dtp_DenpyoDate.Value = If(customer = "B", #1/10/2020#, #2/20/2021#)
             If slip.txt_DenpyoNo.Text = "3" Then slip.txt_TokuisakiCode.Text = "000001"
-            main.ToolButton02.PerformClick()
+            main.Tool_Save.PerformClick()
         Next
         ' A customer with no name, and a slip of it, list too.
         Utilities.DataHelpers.TryExecuteNonQuery(main.DbConnection, "INSERT INTO TM_得意先 (SEQ, 得意先名) VALUES (?, NULL)", New Object() {9})
         Utilities.DataHelpers.TryExecuteNonQuery(main.DbConnection, "INSERT INTO TT_伝票H (伝票種, 伝票番号, 日付, 得意先コード) VALUES (?, ?, ?, ?)", New Object() {1, 1, #1/5/2020#, 9})
-        main.MenuItem21.PerformClick()
+        main.ViewMenu_Denpyo.PerformClick()
         Pump()
         Dim list = DenpyoDetailsForm.Current
         Assert.Equal(4, list.CustomerListView.Items.Count)
@@ -246,14 +246,14 @@ Public Class SlipTests
 
     Public Shared Sub DeleteBody()
         Dim main = StartFresh()
-        Dim slip = NewSlip(main, main.MenuItemEighteen)
+        Dim slip = NewSlip(main, main.FileMenu_New_Nouhin)
         FillSlip(slip, "テスト商事")
-        main.ToolButton02.PerformClick()
-        main.MenuItem21.PerformClick()
+        main.Tool_Save.PerformClick()
+        main.ViewMenu_Denpyo.PerformClick()
         Pump()
         DenpyoDetailsForm.Current.DetailsListView.Focus()
         DenpyoDetailsForm.Current.DetailsListView.Items(0).Selected = True
-        main.ToolButton04.PerformClick()
+        main.Tool_Delete.PerformClick()
         Assert.Contains(Messages, Function(m) m.Contains("以下の伝票を削除します"))
         Assert.Equal(0, Query(main, "SELECT * FROM TT_伝票H").Rows.Count + Query(main, "SELECT * FROM TT_伝票M").Rows.Count)
     End Sub
@@ -265,16 +265,16 @@ Public Class SlipTests
 
     Public Shared Sub DeleteCustomerBody()
         Dim main = StartFresh()
-        FillSlip(NewSlip(main, main.MenuItemEighteen), "A")
-        main.ToolButton02.PerformClick()
-        FillSlip(NewSlip(main, main.MenuItemNineteen), "B")
-        main.ToolButton02.PerformClick()
-        main.MenuItem21.PerformClick()
+        FillSlip(NewSlip(main, main.FileMenu_New_Nouhin), "A")
+        main.Tool_Save.PerformClick()
+        FillSlip(NewSlip(main, main.FileMenu_New_Seikyu), "B")
+        main.Tool_Save.PerformClick()
+        main.ViewMenu_Denpyo.PerformClick()
         Pump()
         Dim list = DenpyoDetailsForm.Current
         list.CustomerListView.Items.Cast(Of ListViewItem).First(Function(i) i.Text = "A").Selected = True
         list.CustomerListView.Focus()
-        main.ToolButton04.PerformClick()
+        main.Tool_Delete.PerformClick()
         Assert.Equal({"B"}, Query(main, "SELECT 得意先名 FROM TM_得意先").Rows.Cast(Of DataRow).Select(Function(r) r(0)))
         Assert.Equal(0, Query(main, "SELECT * FROM TT_伝票M WHERE 伝票種=?", 2).Rows.Count)
         Assert.Equal(3, Query(main, "SELECT * FROM TT_伝票M WHERE 伝票種=?", 3).Rows.Count)
@@ -287,14 +287,14 @@ Public Class SlipTests
 
     Public Shared Sub PrintBody()
         Dim main = StartFresh()
-        Dim slip = NewSlip(main, main.MenuItemEighteen)
+        Dim slip = NewSlip(main, main.FileMenu_New_Nouhin)
         FillSlip(slip, "テスト商事")
-        main.ButtonThree.PerformClick()
+        main.Tool_Print_Denpyo.PerformClick()
         Assert.Contains(Messages, Function(m) m.Contains("編集中のデータを保存し"))
         For row As Integer = 3 To 19
             slip.Details_List1(3, row) = "品" & row
         Next
-        main.ToolButton02.PerformClick()
+        main.Tool_Save.PerformClick()
         Dim folder = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
         IO.Directory.CreateDirectory(folder)
         Dim before = IO.Directory.GetFiles(folder)
@@ -305,7 +305,7 @@ Public Class SlipTests
                                         End Sub)
         ' Printed through File›印刷 once the editor is active again after another window.
         main.MdiChildren.OfType(Of MainMenuForm)().Single().Activate() : slip.Activate() : Pump()
-        main.MenuItem09.PerformClick()
+        main.FileMenu_Print.PerformClick()
         ' The 20 lines take two pages; printed after the preview, both come out, each with the mark.
         Dim printed As String = Nothing
         For wait As Integer = 1 To 60
@@ -315,14 +315,14 @@ Public Class SlipTests
         Next
         Assert.NotNull(printed)
         ' In the slip list with no row selected, 印刷 shows no preview (of the slip printed before).
-        main.MenuItem21.PerformClick() : Pump()
+        main.ViewMenu_Denpyo.PerformClick() : Pump()
         DenpyoDetailsForm.Current.DetailsListView.Items(0).Selected = False
         Dim previewed As Boolean = False
         WhenShown(Of ReportPreviewForm)(Sub(preview)
                                             previewed = True
                                             preview.Close()
                                         End Sub)
-        main.ButtonThree.PerformClick()
+        main.Tool_Print_Denpyo.PerformClick()
         Assert.False(previewed)
     End Sub
 
@@ -335,7 +335,7 @@ Public Class SlipTests
         Dim main = StartFresh()
         Utilities.DataHelpers.TryExecuteNonQuery(main.DbConnection, "INSERT INTO TM_得意先 (SEQ, 得意先名, 敬称) VALUES (?, ?, ?)", New Object() {5, "見本商店", "御中"})
         Utilities.DataHelpers.TryExecuteNonQuery(main.DbConnection, "INSERT INTO TM_商品 (商品コード, 商品名, 単位, 単価, 課税フラグ) VALUES (?, ?, ?, ?, ?)", New Object() {12, "ノート", "冊", 150, 1})
-        Dim slip = NewSlip(main, main.MenuItemEighteen)
+        Dim slip = NewSlip(main, main.FileMenu_New_Nouhin)
         ' Back from another window, the editor's Edit›検索 serves its code box.
         main.MdiChildren.OfType(Of MainMenuForm)().Single().Activate() : slip.Activate() : Pump()
         slip.txt_TokuisakiCode.Focus()
@@ -343,12 +343,12 @@ Public Class SlipTests
                                               picker.CustomerListView.Items(0).Selected = True
                                               picker.SelectButton.PerformClick()
                                           End Sub)
-        main.MenuItemFifteen.PerformClick()
+        main.EditMenu_Search.PerformClick()
         Assert.Equal({"000005", "見本商店", "御中"}, {slip.txt_TokuisakiCode.Text, slip.txt_TokuisakiName.Text, slip.cmb_Keisyo.Text})
-        Assert.True(main.ToolButton02.Enabled)
+        Assert.True(main.Tool_Save.Enabled)
         slip.Details_List1.SetCurrentCell(2, 0)
         slip.Details_List1(2, 0) = "12"
-        main.ToolButton01.PerformClick()
+        main.Tool_Search.PerformClick()
         Assert.Equal({"ノート", "冊", "150", "非課税"}, {3, 5, 6, 8}.Select(Function(c) slip.Details_List1(c, 0)))
     End Sub
 
@@ -376,11 +376,11 @@ Public Class SlipTests
 
     ''' <summary>Opens the row-th slip of the slip list with 編集.</summary>
     Private Shared Function OpenFromList(ByVal main As MainForm, ByVal row As Integer) As DeliveryNoteForm
-        main.MenuItem21.PerformClick()
+        main.ViewMenu_Denpyo.PerformClick()
         Pump()
         Assert.IsType(Of DenpyoDetailsForm)(main.ActiveMdiChild)
         DenpyoDetailsForm.Current.DetailsListView.Items(row).Selected = True
-        main.ToolButton03.PerformClick()
+        main.Tool_Edit.PerformClick()
         Pump()
         Return CType(main.ActiveMdiChild, DeliveryNoteForm)
     End Function

@@ -206,7 +206,7 @@ Partial Public Class MainForm
     ''' MdiChildren returns an array, so closing forms while looping is allowed. An exception stops
     ''' the remaining closes without any message.
     ''' </summary>
-    Public Sub CloseAllWindows_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem05.Click '全ウィン閉じる
+    Public Sub CloseAllWindows_Click(ByVal sender As Object, ByVal e As EventArgs) Handles WindowsMenu_CloseAll.Click '全ウィン閉じる
         Dim frm As Form
         Try
             For Each frm In Me.MdiChildren
@@ -219,86 +219,86 @@ Partial Public Class MainForm
     ''' These menu handlers pass a new Object and EventArgs, so the called routines never see the
     ''' real menu item as sender.
     ''' </summary>
-    Public Sub MenuNewEstimateSlip_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemSeventeen.Click
+    Public Sub MenuNewEstimateSlip_Click(ByVal sender As Object, ByVal e As EventArgs) Handles FileMenu_New_Mitumori.Click
         NewEstimateSlip(New Object, New EventArgs)
     End Sub
-    Public Sub MenuNewDeliveryNote_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemEighteen.Click
+    Public Sub MenuNewDeliveryNote_Click(ByVal sender As Object, ByVal e As EventArgs) Handles FileMenu_New_Nouhin.Click
         NewDeliveryNote(New Object, New EventArgs)
     End Sub
-    Public Sub MenuNewInvoice_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemNineteen.Click
+    Public Sub MenuNewInvoice_Click(ByVal sender As Object, ByVal e As EventArgs) Handles FileMenu_New_Seikyu.Click
         NewInvoice(New Object, New EventArgs)
     End Sub
-    Public Sub MenuCustomerDetailDialog_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemTwenty.Click
+    Public Sub MenuCustomerDetailDialog_Click(ByVal sender As Object, ByVal e As EventArgs) Handles FileMenu_New_Tokuisaki.Click
         ShowCustomerDetailDialog(New Object, New EventArgs)
     End Sub
-    Public Sub MenuOptions_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemTwentyOne.Click
-        ShowOptionsDialog(New Object, New EventArgs)
+    Public Sub MenuNewSingleItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles FileMenu_New_Item_Soro.Click
+        NewSingleItem(New Object, New EventArgs)
     End Sub
-    Public Sub MenuItemDetail_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemTwentyTwo.Click
-        OpenItemDetail(New Object, New EventArgs)
+    Public Sub MenuNewSetItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles FileMenu_New_Item_Set.Click
+        NewSetItem(New Object, New EventArgs)
     End Sub
-    Private Sub MenuFunctionKey_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemFifteen.Click
-        HandleFunctionKey(New Object, New EventArgs)
+    Private Sub MenuSearch_Click(ByVal sender As Object, ByVal e As EventArgs) Handles EditMenu_Search.Click
+        SearchActiveChild(New Object, New EventArgs)
     End Sub
-    Private Sub MenuEditSelectedEntry_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemSixteen.Click
-        EditSelectedEntry(New Object, New EventArgs)
+    Private Sub MenuDeleteSelectedEntry_Click(ByVal sender As Object, ByVal e As EventArgs) Handles EditMenu_Delete.Click
+        DeleteSelectedEntry(New Object, New EventArgs)
     End Sub
-    Private Sub MenuApplyChanges_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemEight.Click
-        ApplyActiveChildChanges(New Object, New EventArgs)
+    Private Sub MenuInsertLineUp_Click(ByVal sender As Object, ByVal e As EventArgs) Handles EditMenu_Grid_SpaceInsert_Up.Click
+        InsertLineUp(New Object, New EventArgs)
     End Sub
-    Private Sub MenuPrintActiveChild_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemNine.Click
-        PrintActiveChild(New Object, New EventArgs)
+    Private Sub MenuInsertLineDown_Click(ByVal sender As Object, ByVal e As EventArgs) Handles EditMenu_Grid_SpaceInsert_Down.Click
+        InsertLineDown(New Object, New EventArgs)
     End Sub
-    Private Sub MenuExportActiveChild_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemTen.Click
-        ExportActiveChild(New Object, New EventArgs)
+    Private Sub MenuDeleteLine_Click(ByVal sender As Object, ByVal e As EventArgs) Handles EditMenu_Grid_Delete.Click
+        DeleteLine(New Object, New EventArgs)
     End Sub
-    Private Sub MenuReviseActiveChild_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemTwentyNine.Click
-        ReviseActiveChild(New Object, New EventArgs)
+    Private Sub MenuClearLine_Click(ByVal sender As Object, ByVal e As EventArgs) Handles EditMenu_Grid_Clear.Click
+        ClearLine(New Object, New EventArgs)
     End Sub
-    Private Sub MenuShowMenuWindow_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemTwentyEight.Click
+    Private Sub MenuShowMenuWindow_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ViewMenu_Menu.Click
         ShowMenuWindow(New Object, New EventArgs)
     End Sub
-    Public Sub MenuShowSlipDetails_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem21.Click
+    Public Sub MenuShowSlipDetails_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ViewMenu_Denpyo.Click
         ShowSlipDetails(New Object, New EventArgs)
     End Sub
-    Public Sub MenuCustomerDetails_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem22.Click
+    Public Sub MenuCustomerDetails_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ViewMenu_Tokuisaki.Click
         OpenCustomerDetails(New Object, New EventArgs)
     End Sub
-    Public Sub MenuItemDetails_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemFour.Click
+    Public Sub MenuItemDetails_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ViewMenu_Item.Click
         OpenItemDetails(New Object, New EventArgs)
     End Sub
-    Public Sub MenuReceiptDetails_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemFourteen.Click
+    Public Sub MenuReceiptDetails_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ViewMenu_Nyukin.Click
         OpenReceiptDetails(New Object, New EventArgs)
     End Sub
-    Public Sub MenuCustomerSalesSummary_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemEleven.Click
+    Public Sub MenuCustomerSalesSummary_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ViewMenu_Sum_TokuisakiUriSum_1.Click
         OpenCustomerSalesSummary(New Object, New EventArgs)
     End Sub
-    Public Sub MenuDailySalesSummary_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemTwelve.Click
+    Public Sub MenuDailySalesSummary_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ViewMenu_Sum_DayUriSum_1.Click
         OpenDailySalesSummary(New Object, New EventArgs)
     End Sub
-    Public Sub MenuDailySlipSalesSummary_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemThirteen.Click
+    Public Sub MenuDailySlipSalesSummary_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ViewMenu_Sum_DayDenpyoUriSum_1.Click
         OpenDailySlipSalesSummary(New Object, New EventArgs)
     End Sub
-    Private Sub MenuCopyAsEstimate_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemTwentyFour.Click
+    Private Sub MenuCopyAsEstimate_Click(ByVal sender As Object, ByVal e As EventArgs) Handles FileMenu_Copy_Mitumori.Click
         CopyAsEstimate(New Object, New EventArgs)
     End Sub
-    Private Sub MenuCopyAsDeliveryNote_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemTwentyFive.Click
+    Private Sub MenuCopyAsDeliveryNote_Click(ByVal sender As Object, ByVal e As EventArgs) Handles FileMenu_Copy_Nouhin.Click
         CopyAsDeliveryNote(New Object, New EventArgs)
     End Sub
-    Private Sub MenuCopyAsInvoice_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemTwentySix.Click
+    Private Sub MenuCopyAsInvoice_Click(ByVal sender As Object, ByVal e As EventArgs) Handles FileMenu_Copy_Seikyu.Click
         CopyAsInvoice(New Object, New EventArgs)
     End Sub
-    Private Sub MenuOpenSelectedSlip_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemTwentySeven.Click
+    Private Sub MenuOpenSelectedSlip_Click(ByVal sender As Object, ByVal e As EventArgs) Handles EditMenu_Edit.Click
         OpenSelectedSlip(New Object, New EventArgs)
     End Sub
-    Public Sub MenuAboutBox_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemThree.Click
-        ShowAboutBox(New Object, New EventArgs)
+    Public Sub MenuDatabaseUtility_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ToolsMenu_DB_Util.Click
+        ShowDatabaseUtility(New Object, New EventArgs)
     End Sub
-    Public Sub MenuCompanyInfo_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem07.Click
+    Public Sub MenuCompanyInfo_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ToolsMenu_Options.Click
         ShowCompanyInfo(New Object, New EventArgs)
     End Sub
     '閉じるボタンの処理
-    Private Sub MenuExit_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem10.Click
+    Private Sub MenuExit_Click(ByVal sender As Object, ByVal e As EventArgs) Handles FileMenu_Exit.Click
 
         ' Exit is offered only when no child window is open. Otherwise the click does nothing.
         If Me.MdiChildren.Length = 0 Then
@@ -321,10 +321,10 @@ Partial Public Class MainForm
         Exit Sub
 
     End Sub
-    Private Sub MenuRefresh_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem14.Click	'情報再表示
-        RefreshActiveChildTotals(New Object, New EventArgs)
+    Private Sub MenuSave_Click(ByVal sender As Object, ByVal e As EventArgs) Handles FileMenu_Save.Click	'情報再表示
+        SaveActiveChild(New Object, New EventArgs)
     End Sub
-    Private Sub MenuRefreshSlip_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem09.Click	'伝票情報再表示
+    Private Sub MenuPrint_Click(ByVal sender As Object, ByVal e As EventArgs) Handles FileMenu_Print.Click	'伝票情報再表示
         ' Dispatch depends on the child form's Name string, so renaming a form changes which
         ' branch runs. Forms not listed here only get the totals refresh; with no child open
         ' nothing runs.
@@ -337,29 +337,29 @@ Partial Public Class MainForm
                  "frm_S11_DayUriSum_1", "frm_S12_DayDenpyoUriSum_1"
                 OnPrintRequested(New Object, New EventArgs)
         End Select
-        RefreshActiveChildTotals(New Object, New EventArgs)
+        SaveActiveChild(New Object, New EventArgs)
     End Sub
-    Private Sub MenuSystemInfo_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem04.Click
+    Private Sub MenuSystemInfo_Click(ByVal sender As Object, ByVal e As EventArgs) Handles HelpMenu_About.Click
         Dim dlg As New SystemInfoForm
         dlg.ShowDialog()
     End Sub
-    Private Sub MenuNewDatabase_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemThirtyTwo.Click
+    Private Sub MenuNewDatabase_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ToolsMenu_CreateDB.Click
         Dim dlg As New NewDatabaseForm
         dlg.ShowDialog()
     End Sub
-    Public Sub MenuDatabaseSelect_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemThirtyThree.Click
+    Public Sub MenuDatabaseSelect_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ToolsMenu_ConnectDB.Click
         Dim dlg As New DatabaseSelectForm
         dlg.ShowDialog()
     End Sub
-    Private Sub MenuDatabaseDrop_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemThirtyFour.Click
+    Private Sub MenuDatabaseDrop_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ToolsMenu_DropDB.Click
         Dim dlg As New DatabaseDropForm
         dlg.ShowDialog()
     End Sub
-    Private Sub MenuBalanceList_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemThirtySix.Click	'売掛・買掛残高一覧
+    Private Sub MenuBalanceList_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ToolsMenu_Import_MNSV.Click	'売掛・買掛残高一覧
         Dim dlg As New frm_S21_UrikakeZandaka
         dlg.ShowDialog()
     End Sub
-    Private Sub MenuImportCustomers_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemThirtyEight.Click, MenuItemOne.Click	'テキストデータインポート
+    Private Sub MenuImportCustomers_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ToolsMenu_Import_Text_Tokuisaki.Click, Tool_Import_Tokuisaki.Click	'テキストデータインポート
         ' ImportKind 1 is customers, 2 is single items and 3 is item sets, matching the window
         ' titles.
         Dim importForm As DataImportForm
@@ -388,7 +388,7 @@ Partial Public Class MainForm
         importForm.WindowState = FormWindowState.Maximized
 
     End Sub
-    Private Sub MenuImportItems_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemThirtySeven.Click, MenuItemTwo.Click 'テキストデータインポート
+    Private Sub MenuImportItems_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ToolsMenu_Import_Text_Item.Click, Tool_Import_Item.Click 'テキストデータインポート
         Dim importForm As DataImportForm
         Dim child As Form
 
@@ -441,7 +441,7 @@ Partial Public Class MainForm
 #End Region
 
 #Region "編集処理"
-    Private Sub MenuCopy_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem17.Click	'コピー
+    Private Sub MenuCopy_Click(ByVal sender As Object, ByVal e As EventArgs) Handles EditMenu_Copy.Click	'コピー
         If Not Me.ActiveMdiChild Is Nothing Then
             Dim activeCtl As Control
             activeCtl = Me.ActiveMdiChild.ActiveControl
@@ -472,7 +472,7 @@ Partial Public Class MainForm
         End If
 
     End Sub
-    Private Sub MenuPaste_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem18.Click     '貼付
+    Private Sub MenuPaste_Click(ByVal sender As Object, ByVal e As EventArgs) Handles EditMenu_Paste.Click     '貼付
         If Not Me.ActiveMdiChild Is Nothing Then
             Dim activeCtl As Control
             activeCtl = Me.ActiveMdiChild.ActiveControl
@@ -507,7 +507,7 @@ Partial Public Class MainForm
             End Select
         End If
     End Sub
-    Private Sub MenuCut_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem16.Click	'切取
+    Private Sub MenuCut_Click(ByVal sender As Object, ByVal e As EventArgs) Handles EditMenu_Cut.Click	'切取
         If Not Me.ActiveMdiChild Is Nothing Then
             Dim activeCtl As Control
             activeCtl = Me.ActiveMdiChild.ActiveControl

@@ -384,7 +384,7 @@ Partial Public Class MainForm
     '* 機能　：印刷ダイアログで印刷ボタンを押下した際の処理を行います。
     '* 備考　：
     '****************************************************************
-    Private Sub OnPrintRequested(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolButton05.Click
+    Private Sub OnPrintRequested(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Tool_Print_Etc.Click
 
         Dim i As Integer = 0
         Dim str As String
@@ -565,7 +565,7 @@ Partial Public Class MainForm
     End Sub
 
 
-    Private Sub BeginPrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles PrintDocumentTwo.BeginPrint
+    Private Sub CustomerListBeginPrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles PrintDocumentTwo.BeginPrint
         PrintStartTime = DateTime.Now
         ' Mono's printer takes the page orientation from DefaultPageSettings only, not from
         ' QueryPageSettings (SetLandscape).
