@@ -2,7 +2,6 @@ Imports System.IO
 Imports System.Text
 Imports System.Security.Cryptography
 Imports Utilities
-Imports MyServices
 
 Partial Public Class MainForm
     Inherits System.Windows.Forms.Form
@@ -294,13 +293,13 @@ Partial Public Class MainForm
                 ' The host name has its quotes doubled so it can sit inside the SQL literal. When
                 ' this PC is not yet listed, the row with SEQ=1 is deleted first, so at most one
                 ' row holds SEQ=1 and the PC started most recently replaces the one before it.
-                w_sp = "SELECT * FROM TM_ConnectPC WHERE ConnectPC='" & Replace(AppInfo.G_Hostname.Name, "'", "''") & "'"
+                w_sp = "SELECT * FROM TM_ConnectPC WHERE ConnectPC='" & Replace(My.Computer.Name, "'", "''") & "'"
                 w_DB_dt.Rows.Clear()
                 Call DataHelpers.TryFillDataTable(w_DB_dt, DbConnection, w_sp)
                 If w_DB_dt.Rows.Count = 0 Then
                     w_sp = "DELETE * FROM TM_ConnectPC WHERE SEQ=1"
                     Call DataHelpers.TryExecuteNonQuery(DbConnection, w_sp)
-                    w_sp = "INSERT INTO TM_ConnectPC (SEQ, ConnectPC) VALUES(1,'" & Replace(AppInfo.G_Hostname.Name, "'", "''") & "')"
+                    w_sp = "INSERT INTO TM_ConnectPC (SEQ, ConnectPC) VALUES(1,'" & Replace(My.Computer.Name, "'", "''") & "')"
                     Call DataHelpers.TryExecuteNonQuery(DbConnection, w_sp)
                 End If
             End If
@@ -333,7 +332,7 @@ Partial Public Class MainForm
                             w_sp1 = w_sp1 & Mid(w_Datasource, i, 1)
                         End If
                     Next i
-                    If w_sp1 <> AppInfo.G_Hostname.Name Then
+                    If w_sp1 <> My.Computer.Name Then
                         _serverName = w_sp1
                     Else
                         _serverName = "(Local)"
@@ -362,13 +361,13 @@ Partial Public Class MainForm
                 pyint = DataHelpers.WritePrivateProfileString("DB_Connection", "DataSource", w_Datasource, _configFilePath)
                 pyint = DataHelpers.WritePrivateProfileString("DB_Connection", "DefaultDB", w_DB, _configFilePath)
                 If _serverName = "(Local)" Then
-                    w_sp = "SELECT * FROM TM_ConnectPC WHERE ConnectPC='" & Replace(AppInfo.G_Hostname.Name, "'", "''") & "'"
+                    w_sp = "SELECT * FROM TM_ConnectPC WHERE ConnectPC='" & Replace(My.Computer.Name, "'", "''") & "'"
                     w_DB_dt.Rows.Clear()
                     Call DataHelpers.TryFillDataTable(w_DB_dt, DbConnection, w_sp)
                     If w_DB_dt.Rows.Count = 0 Then
                         w_sp = "DELETE * FROM TM_ConnectPC WHERE SEQ=1"
                         Call DataHelpers.TryExecuteNonQuery(DbConnection, w_sp)
-                        w_sp = "INSERT INTO TM_ConnectPC (SEQ, ConnectPC) VALUES(1,'" & Replace(AppInfo.G_Hostname.Name, "'", "''") & "')"
+                        w_sp = "INSERT INTO TM_ConnectPC (SEQ, ConnectPC) VALUES(1,'" & Replace(My.Computer.Name, "'", "''") & "')"
                         Call DataHelpers.TryExecuteNonQuery(DbConnection, w_sp)
                     End If
                 End If
@@ -453,14 +452,14 @@ Partial Public Class MainForm
             _connectionString = _connectionString2
             _dataFileLabel = Mid(w_Datasource, w_Datasource.Length - 11, 12)
             If _serverName = "(Local)" Then
-                w_sp = "SELECT * FROM TM_ConnectPC WHERE ConnectPC='" & Replace(AppInfo.G_Hostname.Name, "'", "''") & "'"
+                w_sp = "SELECT * FROM TM_ConnectPC WHERE ConnectPC='" & Replace(My.Computer.Name, "'", "''") & "'"
 
                 ytable.Rows.Clear()
                 Call DataHelpers.TryFillDataTable(ytable, _connectionString2, w_sp)
                 If ytable.Rows.Count = 0 Then
                     w_sp = "DELETE * FROM TM_ConnectPC WHERE SEQ=1"
                     Call DataHelpers.TryExecuteNonQuery(DbConnection, w_sp)
-                    w_sp = "INSERT INTO TM_ConnectPC (SEQ, ConnectPC) VALUES(1,'" & Replace(AppInfo.G_Hostname.Name, "'", "''") & "')"
+                    w_sp = "INSERT INTO TM_ConnectPC (SEQ, ConnectPC) VALUES(1,'" & Replace(My.Computer.Name, "'", "''") & "')"
                     Call DataHelpers.TryExecuteNonQuery(DbConnection, w_sp)
                 End If
             End If

@@ -201,7 +201,7 @@ Partial Public Class MainForm
     ''' This is read once during construction, so a later rename of the machine is not seen until
     ''' restart.
     ''' </summary>
-    Private _localHostName As String = MyServices.AppInfo.Computer.Name
+    Private _localHostName As String = My.Computer.Name
     Public IsInitializing As Boolean = False
     Public IsLicensed As Boolean = False
     ''' <summary>

@@ -1,22 +1,9 @@
 Namespace Global.MyServices
     ''' <summary>
-    ''' The running program's own facts under the names the forms use: this PC's name (the one
-    ''' TM_ConnectPC registers and DataHelpers.IsConnectPcRegistered checks) and the connection
+    ''' The running program's own facts under the names the forms use: the connection
     ''' string of the data file in use (MainForm's DbConnection).
     ''' </summary>
     Friend Module AppInfo
-        Friend ReadOnly Property Computer() As Microsoft.VisualBasic.Devices.Computer
-            Get
-                Return Sales.My.Computer
-            End Get
-        End Property
-
-        Friend ReadOnly Property G_Hostname() As Microsoft.VisualBasic.Devices.Computer
-            Get
-                Return Sales.My.Computer
-            End Get
-        End Property
-
         Friend ReadOnly Property KpM_Reg() As Registration
             Get
                 Return New Registration
