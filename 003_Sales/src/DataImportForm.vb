@@ -130,7 +130,7 @@ Public Class DataImportForm
   Private Sub SetAutoCmpListEmp()
 
     ' No header is being mapped now, so the SelectedIndexChanged raised below renames no column.
-    m_SortColumnIndex = 0
+    m_SelectedColumnIndex = 0
     ' Lists every field title of the current kind, with "<なし>" first. The column-click handler
     ' later narrows this list to titles not yet used.
     ColumnCombo.Items.Clear() 'リスト内部をクリア
@@ -692,53 +692,53 @@ Public Class DataImportForm
     '---------------------------------------SQL検査用カラム位置取得--------------------
 
     For iY = 0 To Me.CheckDataList.Columns.Count - 1
-      ' Mapping goes by header text only. closeBorder keeps each field title on at most one
+      ' Mapping goes by header text only. IsColumnTitleUsed keeps each field title on at most one
       ' column, so each position is set once. "<なし>" matches nothing and leaves its column unused.
-      Dim strListViewHister As String = CheckDataList.Columns(iY).Text
+      Dim strListViewHeader As String = CheckDataList.Columns(iY).Text
 
       '得意先
-      If strListViewHister = "得意先コード" Then
+      If strListViewHeader = "得意先コード" Then
         m_ConColumnCode = iY
-      ElseIf strListViewHister = "得意先名" Then
+      ElseIf strListViewHeader = "得意先名" Then
         m_ConColumnName = iY
-      ElseIf strListViewHister = "得意先名カナ" Then
+      ElseIf strListViewHeader = "得意先名カナ" Then
         m_ConColumnNameKana = iY
-      ElseIf strListViewHister = "敬称" Then
+      ElseIf strListViewHeader = "敬称" Then
         m_ConColumnKeisyou = iY
-      ElseIf strListViewHister = "代表者名" Then
+      ElseIf strListViewHeader = "代表者名" Then
         m_ConColumnDaihyoName = iY
-      ElseIf strListViewHister = "郵便番号" Then
+      ElseIf strListViewHeader = "郵便番号" Then
         m_ConColumnYubinNumber = iY
-      ElseIf strListViewHister = "住所1" Then
+      ElseIf strListViewHeader = "住所1" Then
         m_ConColumnAddress1 = iY
-      ElseIf strListViewHister = "住所2" Then
+      ElseIf strListViewHeader = "住所2" Then
         m_ConColumnAddress2 = iY
-      ElseIf strListViewHister = "TEL" Then
+      ElseIf strListViewHeader = "TEL" Then
         m_ConColumnTel = iY
-      ElseIf strListViewHister = "FAX" Then
+      ElseIf strListViewHeader = "FAX" Then
         m_ConColumnFax = iY
-      ElseIf strListViewHister = "担当者1" Then
+      ElseIf strListViewHeader = "担当者1" Then
         m_ConColumnTantou = iY
 
         '商品
-      ElseIf strListViewHister = "商品コード" Then
+      ElseIf strListViewHeader = "商品コード" Then
         m_ItemColumnCode = iY
-      ElseIf strListViewHister = "商品名" Then
+      ElseIf strListViewHeader = "商品名" Then
         m_ItemColumnName = iY
-      ElseIf strListViewHister = "単位" Then
+      ElseIf strListViewHeader = "単位" Then
         m_ItemColumnTani = iY
-      ElseIf strListViewHister = "単価" Then
+      ElseIf strListViewHeader = "単価" Then
         m_ItemColumnPrice = iY
-      ElseIf strListViewHister = "税区分" Then
+      ElseIf strListViewHeader = "税区分" Then
         m_ItemColumnZeiKbn = iY
-      ElseIf strListViewHister = "JANコード" Then
+      ElseIf strListViewHeader = "JANコード" Then
         m_ItemColumnJanCode = iY
 
         'セット商品情報
 
-      ElseIf strListViewHister = "セット商品コード" Then
+      ElseIf strListViewHeader = "セット商品コード" Then
         m_ItemColumnSetCode = iY
-      ElseIf strListViewHister = "連番" Then
+      ElseIf strListViewHeader = "連番" Then
         m_ItemColumnSEQ = iY
       End If
     Next
@@ -1656,7 +1656,7 @@ Public Class DataImportForm
 
 #Region "プロパティや変数"
 
-  Private m_SortColumnIndex As Integer = 0                                    '選択中のカラム位置を格納
+  Private m_SelectedColumnIndex As Integer = 0                                '選択中のカラム位置を格納
 
 #End Region
 
@@ -1673,7 +1673,7 @@ Public Class DataImportForm
     Dim iWidth As Integer = 0
     ' Reset to 0 so the SelectedIndexChanged raised while the combo items are cleared below is
     ' ignored.
-    m_SortColumnIndex = 0
+    m_SelectedColumnIndex = 0
     '間違ってRec以外をクリックしたら終わり。
     If e.Column = 0 Then
       ' Column 0 is the row number and cannot be mapped.
@@ -1689,65 +1689,65 @@ Public Class DataImportForm
       Case 1
         ' A field title is offered only if no column carries it yet, or if it is this column's own
         ' title. "<なし>" is always offered, so several columns may hold it.
-        If Not closeBorder("得意先コード") Or CheckDataList.Columns(e.Column).Text = "得意先コード" Then
+        If Not IsColumnTitleUsed("得意先コード") Or CheckDataList.Columns(e.Column).Text = "得意先コード" Then
           ColumnCombo.Items.Add("得意先コード") '追加
         End If
-        If Not closeBorder("得意先名") Or CheckDataList.Columns(e.Column).Text = "得意先名" Then
+        If Not IsColumnTitleUsed("得意先名") Or CheckDataList.Columns(e.Column).Text = "得意先名" Then
           ColumnCombo.Items.Add("得意先名") '追加
         End If
-        If Not closeBorder("得意先名カナ") Or CheckDataList.Columns(e.Column).Text = "得意先名カナ" Then
+        If Not IsColumnTitleUsed("得意先名カナ") Or CheckDataList.Columns(e.Column).Text = "得意先名カナ" Then
           ColumnCombo.Items.Add("得意先名カナ") '追加
         End If
-        If Not closeBorder("敬称") Or CheckDataList.Columns(e.Column).Text = "敬称" Then
+        If Not IsColumnTitleUsed("敬称") Or CheckDataList.Columns(e.Column).Text = "敬称" Then
           ColumnCombo.Items.Add("敬称") '追加
         End If
-        If Not closeBorder("代表者名") Or CheckDataList.Columns(e.Column).Text = "代表者名" Then
+        If Not IsColumnTitleUsed("代表者名") Or CheckDataList.Columns(e.Column).Text = "代表者名" Then
           ColumnCombo.Items.Add("代表者名") '追加
         End If
-        If Not closeBorder("郵便番号") Or CheckDataList.Columns(e.Column).Text = "郵便番号" Then
+        If Not IsColumnTitleUsed("郵便番号") Or CheckDataList.Columns(e.Column).Text = "郵便番号" Then
           ColumnCombo.Items.Add("郵便番号") '追加
         End If
-        If Not closeBorder("住所1") Or CheckDataList.Columns(e.Column).Text = "住所1" Then
+        If Not IsColumnTitleUsed("住所1") Or CheckDataList.Columns(e.Column).Text = "住所1" Then
           ColumnCombo.Items.Add("住所1") '追加
         End If
-        If Not closeBorder("住所2") Or CheckDataList.Columns(e.Column).Text = "住所2" Then
+        If Not IsColumnTitleUsed("住所2") Or CheckDataList.Columns(e.Column).Text = "住所2" Then
           ColumnCombo.Items.Add("住所2") '追加
         End If
-        If Not closeBorder("TEL") Or CheckDataList.Columns(e.Column).Text = "TEL" Then
+        If Not IsColumnTitleUsed("TEL") Or CheckDataList.Columns(e.Column).Text = "TEL" Then
           ColumnCombo.Items.Add("TEL") '追加
         End If
-        If Not closeBorder("FAX") Or CheckDataList.Columns(e.Column).Text = "FAX" Then
+        If Not IsColumnTitleUsed("FAX") Or CheckDataList.Columns(e.Column).Text = "FAX" Then
           ColumnCombo.Items.Add("FAX") '追加
         End If
-        If Not closeBorder("担当者1") Or CheckDataList.Columns(e.Column).Text = "担当者1" Then
+        If Not IsColumnTitleUsed("担当者1") Or CheckDataList.Columns(e.Column).Text = "担当者1" Then
           ColumnCombo.Items.Add("担当者1") '追加
         End If
 
       Case 2, 3
         If Me.SelectedKind = 3 Then
-          If Not closeBorder("セット商品コード") Or CheckDataList.Columns(e.Column).Text = "セット商品コード" Then
+          If Not IsColumnTitleUsed("セット商品コード") Or CheckDataList.Columns(e.Column).Text = "セット商品コード" Then
             ColumnCombo.Items.Add("セット商品コード") '追加
           End If
-          If Not closeBorder("連番") Or CheckDataList.Columns(e.Column).Text = "連番" Then
+          If Not IsColumnTitleUsed("連番") Or CheckDataList.Columns(e.Column).Text = "連番" Then
             ColumnCombo.Items.Add("連番") '追加
           End If
         End If
-        If Not closeBorder("商品コード") Or CheckDataList.Columns(e.Column).Text = "商品コード" Then
+        If Not IsColumnTitleUsed("商品コード") Or CheckDataList.Columns(e.Column).Text = "商品コード" Then
           ColumnCombo.Items.Add("商品コード") '追加
         End If
-        If Not closeBorder("商品名") Or CheckDataList.Columns(e.Column).Text = "商品名" Then
+        If Not IsColumnTitleUsed("商品名") Or CheckDataList.Columns(e.Column).Text = "商品名" Then
           ColumnCombo.Items.Add("商品名") '追加
         End If
-        If Not closeBorder("単位") Or CheckDataList.Columns(e.Column).Text = "単位" Then
+        If Not IsColumnTitleUsed("単位") Or CheckDataList.Columns(e.Column).Text = "単位" Then
           ColumnCombo.Items.Add("単位") '追加
         End If
-        If Not closeBorder("単価") Or CheckDataList.Columns(e.Column).Text = "単価" Then
+        If Not IsColumnTitleUsed("単価") Or CheckDataList.Columns(e.Column).Text = "単価" Then
           ColumnCombo.Items.Add("単価") '追加
         End If
-        If Not closeBorder("税区分") Or CheckDataList.Columns(e.Column).Text = "税区分" Then
+        If Not IsColumnTitleUsed("税区分") Or CheckDataList.Columns(e.Column).Text = "税区分" Then
           ColumnCombo.Items.Add("税区分") '追加
         End If
-        If Not closeBorder("JANコード") Or CheckDataList.Columns(e.Column).Text = "JANコード" Then
+        If Not IsColumnTitleUsed("JANコード") Or CheckDataList.Columns(e.Column).Text = "JANコード" Then
           ColumnCombo.Items.Add("JANコード") '追加
         End If
     End Select
@@ -1759,10 +1759,10 @@ Public Class DataImportForm
       iWidth = iWidth + CheckDataList.Columns(ii).Width
     Next
 
-    m_SortColumnIndex = e.Column
+    m_SelectedColumnIndex = e.Column
     For ii = 0 To (ColumnCombo.Items.Count - 1) Step 1
       If CheckDataList.Columns(e.Column).Text = ColumnCombo.Items(ii) Then
-        ' This SelectedIndex change raises SelectedIndexChanged after m_SortColumnIndex is set.
+        ' This SelectedIndex change raises SelectedIndexChanged after m_SelectedColumnIndex is set.
         ' The current title is written back and m_ChParentRunFlag is set just by opening the
         ' combo.
         ColumnCombo.SelectedIndex = ii
@@ -1786,7 +1786,7 @@ Public Class DataImportForm
   ''' <summary>
   ''' Returns True when any column header already equals s, including column 0.
   ''' </summary>
-  Private Function closeBorder(ByVal s As String) As Boolean
+  Private Function IsColumnTitleUsed(ByVal s As String) As Boolean
 
     For ii As Integer = 0 To CheckDataList.Columns.Count - 1
       If s = CheckDataList.Columns(ii).Text Then
@@ -1920,7 +1920,7 @@ Public Class DataImportForm
 
   Private Sub ColumnCombo_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ColumnCombo.SelectedIndexChanged
 
-    If m_SortColumnIndex = 0 Then
+    If m_SelectedColumnIndex = 0 Then
       Exit Sub
     End If
 
@@ -1931,7 +1931,7 @@ Public Class DataImportForm
 
     ' Changing the title changes the mapping, because DataCheckText reads field positions from
     ' these header texts.
-    CheckDataList.Columns(m_SortColumnIndex).Text = ColumnCombo.SelectedItem.ToString 'entryText
+    CheckDataList.Columns(m_SelectedColumnIndex).Text = ColumnCombo.SelectedItem.ToString 'entryText
     m_ChParentRunFlag = True
 
   End Sub

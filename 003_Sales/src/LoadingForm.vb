@@ -60,7 +60,7 @@ Public Class LoadingForm
     ''' <summary>
     ''' Load runs once, as MainForm shows this window, so the files are checked once at start.
     ''' </summary>
-    Private Sub frm_00_Loading_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub CheckStartupFiles(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         Dim i As Integer
         Dim Err_Msg As String = ""
         CopyrightLabel.Text = My.Application.Info.Copyright
