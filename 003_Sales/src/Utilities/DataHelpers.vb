@@ -95,7 +95,6 @@ Namespace Global.Utilities
             Optional ByVal toValue As String = Nothing _
         ) As String
             Dim condition As String = ""
-            Dim parts() As String
             '=====================================
             'パラメータの詰め替え
             If IsNullOrBlank(fromValue) = True Then
@@ -136,13 +135,7 @@ Namespace Global.Utilities
                 toValue = toValue.Replace("＿", "_")   'ワイルドカード置換 (?-_)
                 toValue = toValue.Replace("'", "''")   '引用符のエスケープ
 
-                parts = New String(4) {}
-                parts(0) = " between '"
-                parts(1) = fromValue
-                parts(2) = "' and '"
-                parts(3) = toValue
-                parts(4) = "' "
-                condition = String.Concat(parts)
+                condition = " between '" & fromValue & "' and '" & toValue & "' "
             ElseIf IsNullOrBlank(fromValue) = False Then
 
                 If fromValue.IndexOf("%") >= 0 Or fromValue.IndexOf("_") >= 0 Then
@@ -537,7 +530,6 @@ Namespace Global.Utilities
             Optional ByVal sql As String = "" _
         ) As Long
 
-            Dim scalar As Long
             Dim connection As New OleDb.OleDbConnection
             Dim command As New OleDb.OleDbCommand
             Dim adapter As New OleDb.OleDbDataAdapter
@@ -558,8 +550,7 @@ Namespace Global.Utilities
                 '行があればリーダーを閉じて値を取得する
                 If reader.Read Then
                     reader.Close()
-                    scalar = CLng(command.ExecuteScalar)
-                    Return scalar
+                    Return CLng(command.ExecuteScalar)
                 Else
                     reader.Close()
                     Return 0
