@@ -40,11 +40,11 @@ Namespace Global.Utilities
                 End If
             End If
 
-            Dim flag As Boolean
+            Dim forward As Boolean
 
             If Not backward Then
-                flag = True
-                Dim c As Control = Focus_Pickup(form, flag)
+                forward = True
+                Dim c As Control = Focus_Pickup(form, forward)
                 Dim first As Control = c
 
                 ' 指定文字列とフォーカス項目が一致可否
@@ -52,7 +52,7 @@ Namespace Global.Utilities
                     ' 指定文字と一致する時はTab処理
                     For i As Integer = 0 To skipNames.Length - 1
                         If c.Name = skipNames(i) Then
-                            c = Focus_Pickup(form, flag)
+                            c = Focus_Pickup(form, forward)
                             If c Is first Then Exit For '一周した時は抜ける
                             i = -1 '移動先も最初から確認
                         End If
@@ -60,8 +60,8 @@ Namespace Global.Utilities
                 End If
 
             Else
-                flag = False
-                Dim c As Control = Focus_Pickup(form, flag)
+                forward = False
+                Dim c As Control = Focus_Pickup(form, forward)
                 Dim first As Control = c
 
                 ' 指定文字列とフォーカス項目が一致可否
@@ -69,7 +69,7 @@ Namespace Global.Utilities
                     ' 指定文字と一致する時は逆Tab処理
                     For i As Integer = skipNames.Length - 1 To 0 Step -1
                         If c.Name = skipNames(i) Then
-                            c = Focus_Pickup(form, flag)
+                            c = Focus_Pickup(form, forward)
                             If c Is first Then Exit For '一周した時は抜ける
                             i = skipNames.Length '移動先も最初から確認
                         End If
