@@ -113,8 +113,8 @@ Partial Class MainMenuForm
         Me.NewIconBox = New System.Windows.Forms.PictureBox
         Me.ShapeContainer = New Microsoft.VisualBasic.PowerPacks.ShapeContainer
         Me.ToolsPanelRectangle = New Microsoft.VisualBasic.PowerPacks.RectangleShape
-        Me.ViewPanelRectangle = New Microsoft.VisualBasic.PowerPacks.RectangleShape
-        Me.NewPanelRectangle = New Microsoft.VisualBasic.PowerPacks.RectangleShape
+        Me.RectangleShape2 = New Microsoft.VisualBasic.PowerPacks.RectangleShape
+        Me.RectangleShape1 = New Microsoft.VisualBasic.PowerPacks.RectangleShape
         Me.NewRectangleShape = New Microsoft.VisualBasic.PowerPacks.RectangleShape
         Me.ToolTip = New Ai.Control.ToolTip
         Me.IconImageList = New System.Windows.Forms.ImageList(Me.components)
@@ -1160,7 +1160,7 @@ Partial Class MainMenuForm
         Me.ShapeContainer.Location = New System.Drawing.Point(0, 0)
         Me.ShapeContainer.Margin = New System.Windows.Forms.Padding(0)
         Me.ShapeContainer.Name = "ShapeContainer1"
-        Me.ShapeContainer.Shapes.AddRange(New Microsoft.VisualBasic.PowerPacks.Shape() {Me.ToolsPanelRectangle, Me.ViewPanelRectangle, Me.NewPanelRectangle, Me.NewRectangleShape})
+        Me.ShapeContainer.Shapes.AddRange(New Microsoft.VisualBasic.PowerPacks.Shape() {Me.ToolsPanelRectangle, Me.RectangleShape2, Me.RectangleShape1, Me.NewRectangleShape})
         Me.ShapeContainer.Size = New System.Drawing.Size(1097, 500)
         Me.ShapeContainer.TabIndex = 8
         Me.ShapeContainer.TabStop = False
@@ -1174,23 +1174,23 @@ Partial Class MainMenuForm
         Me.ToolsPanelRectangle.Name = "RectangleShape3"
         Me.ToolsPanelRectangle.Size = New System.Drawing.Size(469, 83)
         '
-        'ViewPanelRectangle
+        'RectangleShape2
         '
-        Me.ViewPanelRectangle.BorderColor = System.Drawing.Color.DarkGray
-        Me.ViewPanelRectangle.BorderWidth = 2
-        Me.ViewPanelRectangle.CornerRadius = 10
-        Me.ViewPanelRectangle.Location = New System.Drawing.Point(15, 298)
-        Me.ViewPanelRectangle.Name = "RectangleShape2"
-        Me.ViewPanelRectangle.Size = New System.Drawing.Size(902, 83)
+        Me.RectangleShape2.BorderColor = System.Drawing.Color.DarkGray
+        Me.RectangleShape2.BorderWidth = 2
+        Me.RectangleShape2.CornerRadius = 10
+        Me.RectangleShape2.Location = New System.Drawing.Point(15, 298)
+        Me.RectangleShape2.Name = "RectangleShape2"
+        Me.RectangleShape2.Size = New System.Drawing.Size(902, 83)
         '
-        'NewPanelRectangle
+        'RectangleShape1
         '
-        Me.NewPanelRectangle.BorderColor = System.Drawing.Color.DarkGray
-        Me.NewPanelRectangle.BorderWidth = 2
-        Me.NewPanelRectangle.CornerRadius = 10
-        Me.NewPanelRectangle.Location = New System.Drawing.Point(16, 188)
-        Me.NewPanelRectangle.Name = "RectangleShape1"
-        Me.NewPanelRectangle.Size = New System.Drawing.Size(682, 86)
+        Me.RectangleShape1.BorderColor = System.Drawing.Color.DarkGray
+        Me.RectangleShape1.BorderWidth = 2
+        Me.RectangleShape1.CornerRadius = 10
+        Me.RectangleShape1.Location = New System.Drawing.Point(16, 188)
+        Me.RectangleShape1.Name = "RectangleShape1"
+        Me.RectangleShape1.Size = New System.Drawing.Size(682, 86)
         '
         'NewRectangleShape
         '
@@ -1264,14 +1264,14 @@ Partial Class MainMenuForm
     Friend WithEvents NewItemSetButton As CButtonLib.CButton
     Friend WithEvents NewItemSingleButton As CButtonLib.CButton
     Friend WithEvents NewCustomerButton As CButtonLib.CButton
-    Friend WithEvents NewPanelRectangle As Microsoft.VisualBasic.PowerPacks.RectangleShape
+    Friend WithEvents RectangleShape1 As Microsoft.VisualBasic.PowerPacks.RectangleShape
     Friend WithEvents SummaryPanel As System.Windows.Forms.Panel
     Friend WithEvents SummaryLabel As System.Windows.Forms.Label
     Friend WithEvents SummaryIconBox As System.Windows.Forms.PictureBox
     Friend WithEvents ViewItemButton As CButtonLib.CButton
     Friend WithEvents ViewCustomerButton As CButtonLib.CButton
     Friend WithEvents ViewDenpyoButton As CButtonLib.CButton
-    Friend WithEvents ViewPanelRectangle As Microsoft.VisualBasic.PowerPacks.RectangleShape
+    Friend WithEvents RectangleShape2 As Microsoft.VisualBasic.PowerPacks.RectangleShape
     Friend WithEvents ToolsPanel As System.Windows.Forms.Panel
     Friend WithEvents ToolsLabel As System.Windows.Forms.Label
     Friend WithEvents ToolsIconBox As System.Windows.Forms.PictureBox
