@@ -163,7 +163,7 @@ Public Class MainMenuForm
         Dim dt As DataTable
         Dim dt2 As DataTable
         Dim i, pos As Integer
-        Dim Jisya_Name As String = ""
+        Dim countText As String = ""
 
         dt = New DataTable
         dt2 = New DataTable
@@ -209,7 +209,7 @@ Public Class MainMenuForm
         sql = sql & "GROUP BY TT_伝票H.伝票種 "
         dt.Rows.Clear()
         Call TryFillDataTable(dt, sv_File, sql)
-        Jisya_Name = ""
+        countText = ""
         For i = 0 To dt.Rows.Count - 1
             ' Only kinds 1 to 3 are shown, and other kinds are skipped. The parts keep the order
             ' of the grouped rows. Each part after the first kind has a two-space prefix, so if
@@ -217,14 +217,14 @@ Public Class MainMenuForm
             ' 1200 delivery notes give "見積書：3  納品書：1,200".
             Select Case dt.Rows(i).Item("伝票種")
                 Case 1 '見積書
-                    Jisya_Name = Jisya_Name & "見積書：" & Format(dt.Rows(i).Item("伝票数"), "#,##0")
+                    countText = countText & "見積書：" & Format(dt.Rows(i).Item("伝票数"), "#,##0")
                 Case 2 '納品書
-                    Jisya_Name = Jisya_Name & "  納品書：" & Format(dt.Rows(i).Item("伝票数"), "#,##0")
+                    countText = countText & "  納品書：" & Format(dt.Rows(i).Item("伝票数"), "#,##0")
                 Case 3 '請求書
-                    Jisya_Name = Jisya_Name & "  請求書：" & Format(dt.Rows(i).Item("伝票数"), "#,##0")
+                    countText = countText & "  請求書：" & Format(dt.Rows(i).Item("伝票数"), "#,##0")
             End Select
         Next
-        Me.DenpyoCountLabel.Text = Jisya_Name
+        Me.DenpyoCountLabel.Text = countText
         '得意先数
         sql = "SELECT  "
         sql = sql & "COUNT(TM_得意先.SEQ) AS 得意先数 "
@@ -233,16 +233,16 @@ Public Class MainMenuForm
         Call TryFillDataTable(dt, sv_File, sql)
         ' COUNT with no GROUP BY always returns exactly one row, even for an empty table, so
         ' Rows(0) exists here. An empty table shows "得意先登録数：0".
-        Jisya_Name = "得意先登録数：" & Format(dt.Rows(0).Item("得意先数"), "#,##0")
-        Me.TokuisakiCountLabel.Text = Jisya_Name
+        countText = "得意先登録数：" & Format(dt.Rows(0).Item("得意先数"), "#,##0")
+        Me.TokuisakiCountLabel.Text = countText
         '商品数
         sql = "SELECT  "
         sql = sql & "COUNT(TM_商品.商品コード) AS 商品数 "
         sql = sql & "FROM TM_商品 "
         dt.Rows.Clear()
         Call TryFillDataTable(dt, sv_File, sql)
-        Jisya_Name = "商品登録数：" & Format(dt.Rows(0).Item("商品数"), "#,##0")
-        Me.ItemCountLabel.Text = Jisya_Name
+        countText = "商品登録数：" & Format(dt.Rows(0).Item("商品数"), "#,##0")
+        Me.ItemCountLabel.Text = countText
 
         ' The labels are AutoSize, so Width now fits the new text. The document counts start 10 px
         ' right of the wider of the company and representative labels. For example, 76+250=326
