@@ -166,7 +166,7 @@ Public Class CustomerDetailsForm
     ''' <summary>
     ''' Deletes the selected customer from TM_得意先 (削除).
     ''' </summary>
-    Public Sub ShowDetailBTN_Click()
+    Public Sub DeleteSelected()
         If CustomerListView.SelectedItems.Count = 0 Then Exit Sub
         Dim item As ListViewItem = CustomerListView.SelectedItems(0)
         Dim strConfirm As String = "以下の得意先情報を削除します。" & vbCrLf & "よろしいですか？" & vbCrLf & vbCrLf & _

@@ -123,7 +123,7 @@ Public Class ItemDetailSetInfoForm
     ''' <summary>
     ''' Deletes the set (削除): all its TM_セット情報 rows.
     ''' </summary>
-    Public Sub ShowDetail()
+    Public Sub DeleteSet()
         Dim code As Long
         If Not Long.TryParse(SetCodeTextBox.Text, code) Then Exit Sub
         Dim strConfirm As String = "以下のセット商品情報を削除します。" & vbCrLf & "よろしいですか？" & vbCrLf & vbCrLf & _

@@ -129,7 +129,7 @@ Public Class ItemDetailsForm
     ''' <summary>
     ''' Deletes the selected item from TM_商品 (削除).
     ''' </summary>
-    Public Sub ShowDetailBTN_Click()
+    Public Sub DeleteSelected()
         If ItemListView.SelectedItems.Count = 0 Then Exit Sub
         Dim item As ListViewItem = ItemListView.SelectedItems(0)
         Dim strConfirm As String = "以下の商品情報を削除します。" & vbCrLf & "よろしいですか？" & vbCrLf & vbCrLf & _

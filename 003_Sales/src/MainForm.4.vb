@@ -852,13 +852,13 @@ Partial Public Class MainForm
                 CType(Me.ActiveMdiChild, DeliveryNoteForm).btn_OpenDetails(DenpyoKbn, DenpyoNo)
 
             Case "frm_M02_TokuisakiDetails"
-                CType(Me.ActiveMdiChild, CustomerDetailsForm).ShowDetailBTN_Click()
+                CType(Me.ActiveMdiChild, CustomerDetailsForm).DeleteSelected()
 
             Case "frm_M03_ItemDetails"
-                CType(Me.ActiveMdiChild, ItemDetailsForm).ShowDetailBTN_Click()
+                CType(Me.ActiveMdiChild, ItemDetailsForm).DeleteSelected()
 
             Case "frm_M032_ItemDetail_SetInfo"
-                CType(Me.ActiveMdiChild, ItemDetailSetInfoForm).ShowDetail()
+                CType(Me.ActiveMdiChild, ItemDetailSetInfoForm).DeleteSet()
         End Select
 
     End Sub
