@@ -154,19 +154,19 @@ Public Class ItemDetailSetInfoForm
     End Sub
 
     ' Line operations of the main window's grid menus.
-    Public Sub UpDate_Click()
+    Public Sub LineInsertUp()
         Details_List1.LineInsertUp()
     End Sub
 
-    Public Sub Delete_Item()
+    Public Sub LineInsertDown()
         Details_List1.LineInsertDown()
     End Sub
 
-    Public Sub ItemUpCopy()
+    Public Sub LineDelete()
         Details_List1.LineDelete()
     End Sub
 
-    Public Sub ItemDownCopy()
+    Public Sub LineClear()
         Details_List1.LineClear()
     End Sub
 

@@ -506,7 +506,7 @@ Partial Public Class MainForm
 
 
             Case "frm_M032_ItemDetail_SetInfo"
-                CType(Me.ActiveMdiChild, ItemDetailSetInfoForm).UpDate_Click()
+                CType(Me.ActiveMdiChild, ItemDetailSetInfoForm).LineInsertUp()
 
             Case "frm_20_DenpyoInput"
                 CType(Me.ActiveMdiChild, DeliveryNoteForm).Details_List1.LineInsertUp()
@@ -524,12 +524,12 @@ Partial Public Class MainForm
     '******************************************************************
 
     Private Sub PrintActiveChild(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItem40.Click
-        ' Calls Delete_Item on the item set-info window, or inserts a line below in the slip
+        ' Calls LineInsertDown on the item set-info window, or inserts a line below in the slip
         ' editor. Other windows ignore the command.
         Select Case Me.ActiveMdiChild.Name
 
             Case "frm_M032_ItemDetail_SetInfo"
-                CType(Me.ActiveMdiChild, ItemDetailSetInfoForm).Delete_Item()
+                CType(Me.ActiveMdiChild, ItemDetailSetInfoForm).LineInsertDown()
 
             Case "frm_20_DenpyoInput"
                 CType(Me.ActiveMdiChild, DeliveryNoteForm).Details_List1.LineInsertDown()
@@ -546,12 +546,12 @@ Partial Public Class MainForm
     '******************************************************************
 
     Private Sub ExportActiveChild(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItem41.Click
-        ' Calls ItemUpCopy on the item set-info window, or deletes the line in the slip editor.
+        ' Calls LineDelete on the item set-info window, or deletes the line in the slip editor.
         ' Other windows ignore it.
         Select Case Me.ActiveMdiChild.Name
 
             Case "frm_M032_ItemDetail_SetInfo"
-                CType(Me.ActiveMdiChild, ItemDetailSetInfoForm).ItemUpCopy()
+                CType(Me.ActiveMdiChild, ItemDetailSetInfoForm).LineDelete()
 
             Case "frm_20_DenpyoInput"
                 CType(Me.ActiveMdiChild, DeliveryNoteForm).Details_List1.LineDelete()
@@ -568,12 +568,12 @@ Partial Public Class MainForm
     '******************************************************************
 
     Private Sub ReviseActiveChild(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItemThirty.Click
-        ' Calls ItemDownCopy on the item set-info window, or clears the line in the slip editor.
+        ' Calls LineClear on the item set-info window, or clears the line in the slip editor.
         ' Other windows ignore it.
         Select Case Me.ActiveMdiChild.Name
 
             Case "frm_M032_ItemDetail_SetInfo"
-                CType(Me.ActiveMdiChild, ItemDetailSetInfoForm).ItemDownCopy()
+                CType(Me.ActiveMdiChild, ItemDetailSetInfoForm).LineClear()
 
             Case "frm_20_DenpyoInput"
                 CType(Me.ActiveMdiChild, DeliveryNoteForm).Details_List1.LineClear()
