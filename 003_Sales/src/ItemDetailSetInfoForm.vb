@@ -139,7 +139,7 @@ Public Class ItemDetailSetInfoForm
     ''' <summary>
     ''' Item lookup (検索 in the code column): fills the current line from TM_商品.
     ''' </summary>
-    Public Sub Details_List1_WheelDown()
+    Public Sub LookUpItem()
         Dim lineNo As Integer = Details_List1.CurrentRow
         Dim itemCode As Long
         Dim table As New DataTable

@@ -307,7 +307,7 @@ Partial Public Class MainForm
                     Case "Details_List1"
                         ' In the set-info grid the same key works on column index 1 instead.
                         If ItemDetailSetInfoForm.Current.Details_List1.CurrentColumn = 1 Then
-                            ItemDetailSetInfoForm.Current.Details_List1_WheelDown()
+                            ItemDetailSetInfoForm.Current.LookUpItem()
                         End If
 
                 End Select
