@@ -123,7 +123,7 @@ Public Class ItemDetailSetInfoForm
     ''' <summary>
     ''' Deletes the set (削除): all its TM_セット情報 rows.
     ''' </summary>
-    Public Sub ShowDetail()
+    Public Sub DeleteSet()
         Dim code As Long
         If Not Long.TryParse(SetCodeTextBox.Text, code) Then Exit Sub
         Dim strConfirm As String = "以下のセット商品情報を削除します。" & vbCrLf & "よろしいですか？" & vbCrLf & vbCrLf & _
@@ -139,7 +139,7 @@ Public Class ItemDetailSetInfoForm
     ''' <summary>
     ''' Item lookup (検索 in the code column): fills the current line from TM_商品.
     ''' </summary>
-    Public Sub Details_List1_WheelDown()
+    Public Sub LookUpItem()
         Dim lineNo As Integer = Details_List1.CurrentRow
         Dim itemCode As Long
         Dim table As New DataTable
@@ -154,19 +154,19 @@ Public Class ItemDetailSetInfoForm
     End Sub
 
     ' Line operations of the main window's grid menus.
-    Public Sub UpDate_Click()
+    Public Sub LineInsertUp()
         Details_List1.LineInsertUp()
     End Sub
 
-    Public Sub Delete_Item()
+    Public Sub LineInsertDown()
         Details_List1.LineInsertDown()
     End Sub
 
-    Public Sub ItemUpCopy()
+    Public Sub LineDelete()
         Details_List1.LineDelete()
     End Sub
 
-    Public Sub ItemDownCopy()
+    Public Sub LineClear()
         Details_List1.LineClear()
     End Sub
 

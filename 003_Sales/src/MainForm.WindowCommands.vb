@@ -307,7 +307,7 @@ Partial Public Class MainForm
                     Case "Details_List1"
                         ' In the set-info grid the same key works on column index 1 instead.
                         If ItemDetailSetInfoForm.Current.Details_List1.CurrentColumn = 1 Then
-                            ItemDetailSetInfoForm.Current.Details_List1_WheelDown()
+                            ItemDetailSetInfoForm.Current.LookUpItem()
                         End If
 
                 End Select
@@ -501,12 +501,12 @@ Partial Public Class MainForm
 
     Private Sub InsertLineUp(ByVal sender As Object, ByVal e As System.EventArgs) Handles Tool_Grid_SpaceInsert_Up.Click
 
-        ' Update command, routed the same way. Other windows ignore it.
+        ' Insert-above command, routed the same way. Other windows ignore it.
         Select Case Me.ActiveMdiChild.Name
 
 
             Case "frm_M032_ItemDetail_SetInfo"
-                CType(Me.ActiveMdiChild, ItemDetailSetInfoForm).UpDate_Click()
+                CType(Me.ActiveMdiChild, ItemDetailSetInfoForm).LineInsertUp()
 
             Case "frm_20_DenpyoInput"
                 CType(Me.ActiveMdiChild, DeliveryNoteForm).Details_List1.LineInsertUp()
@@ -524,12 +524,12 @@ Partial Public Class MainForm
     '******************************************************************
 
     Private Sub InsertLineDown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Tool_Grid_SpaceInsert_Down.Click
-        ' Calls Delete_Item on the item set-info window, or inserts a line below in the slip
+        ' Calls LineInsertDown on the item set-info window, or inserts a line below in the slip
         ' editor. Other windows ignore the command.
         Select Case Me.ActiveMdiChild.Name
 
             Case "frm_M032_ItemDetail_SetInfo"
-                CType(Me.ActiveMdiChild, ItemDetailSetInfoForm).Delete_Item()
+                CType(Me.ActiveMdiChild, ItemDetailSetInfoForm).LineInsertDown()
 
             Case "frm_20_DenpyoInput"
                 CType(Me.ActiveMdiChild, DeliveryNoteForm).Details_List1.LineInsertDown()
@@ -546,12 +546,12 @@ Partial Public Class MainForm
     '******************************************************************
 
     Private Sub DeleteLine(ByVal sender As Object, ByVal e As System.EventArgs) Handles Tool_Grid_Delete.Click
-        ' Calls ItemUpCopy on the item set-info window, or deletes the line in the slip editor.
+        ' Calls LineDelete on the item set-info window, or deletes the line in the slip editor.
         ' Other windows ignore it.
         Select Case Me.ActiveMdiChild.Name
 
             Case "frm_M032_ItemDetail_SetInfo"
-                CType(Me.ActiveMdiChild, ItemDetailSetInfoForm).ItemUpCopy()
+                CType(Me.ActiveMdiChild, ItemDetailSetInfoForm).LineDelete()
 
             Case "frm_20_DenpyoInput"
                 CType(Me.ActiveMdiChild, DeliveryNoteForm).Details_List1.LineDelete()
@@ -568,12 +568,12 @@ Partial Public Class MainForm
     '******************************************************************
 
     Private Sub ClearLine(ByVal sender As Object, ByVal e As System.EventArgs) Handles Tool_Grid_Clear.Click
-        ' Calls ItemDownCopy on the item set-info window, or clears the line in the slip editor.
+        ' Calls LineClear on the item set-info window, or clears the line in the slip editor.
         ' Other windows ignore it.
         Select Case Me.ActiveMdiChild.Name
 
             Case "frm_M032_ItemDetail_SetInfo"
-                CType(Me.ActiveMdiChild, ItemDetailSetInfoForm).ItemDownCopy()
+                CType(Me.ActiveMdiChild, ItemDetailSetInfoForm).LineClear()
 
             Case "frm_20_DenpyoInput"
                 CType(Me.ActiveMdiChild, DeliveryNoteForm).Details_List1.LineClear()
@@ -852,13 +852,13 @@ Partial Public Class MainForm
                 CType(Me.ActiveMdiChild, DeliveryNoteForm).btn_OpenDetails(DenpyoKbn, DenpyoNo)
 
             Case "frm_M02_TokuisakiDetails"
-                CType(Me.ActiveMdiChild, CustomerDetailsForm).ShowDetailBTN_Click()
+                CType(Me.ActiveMdiChild, CustomerDetailsForm).DeleteSelected()
 
             Case "frm_M03_ItemDetails"
-                CType(Me.ActiveMdiChild, ItemDetailsForm).ShowDetailBTN_Click()
+                CType(Me.ActiveMdiChild, ItemDetailsForm).DeleteSelected()
 
             Case "frm_M032_ItemDetail_SetInfo"
-                CType(Me.ActiveMdiChild, ItemDetailSetInfoForm).ShowDetail()
+                CType(Me.ActiveMdiChild, ItemDetailSetInfoForm).DeleteSet()
         End Select
 
     End Sub
