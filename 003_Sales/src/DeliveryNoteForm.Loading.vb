@@ -177,8 +177,8 @@ Partial Public Class DeliveryNoteForm
                 txt_UpdatePC.Text = IIf(IsDBNull(TThTB.Rows(0)("更新PC名")) = True, "", TThTB.Rows(0)("更新PC名"))
                 ' The stored updated date and PC name change only when 更新日 is present; otherwise
                 ' earlier values stay.
-                _deliveryDate = TThTB.Rows(0)("更新日")
-                _expiryText = txt_UpdatePC.Text
+                _updatedDate = TThTB.Rows(0)("更新日")
+                _updatedPcName = txt_UpdatePC.Text
                 MainForm.Instance.StatusLabel02.Text = "更新日:" & txt_UpdateDate.Text & " "
                 Select Case (txt_UpdatePC.Text.Trim <> "")
                     Case True

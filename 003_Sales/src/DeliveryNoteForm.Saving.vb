@@ -99,7 +99,7 @@ Partial Public Class DeliveryNoteForm
 
         '入力された伝票番号と更新日時をもとにデータを追加する
         checkSql = "SELECT COUNT(*) FROM TT_伝票H WHERE 伝票種=" & DenpyoKbn & " AND 伝票番号=" & CStr(slipNo) & " AND 更新日>#" _
-                & Format(_deliveryDate, "yyyy/MM/dd HH:mm:ss") & "#"
+                & Format(_updatedDate, "yyyy/MM/dd HH:mm:ss") & "#"
         If (Utilities.DataHelpers.GetLongScalar(_connectionString, checkSql) > 0) Then
             '同一伝票番号の伝票が存在する
             message = "同一伝票番号で更新日時の新しい伝票が保存されてます。" & Chr(13) & Chr(10)
@@ -552,10 +552,10 @@ Partial Public Class DeliveryNoteForm
             txt_UpdateDate.Text = Format(updateTime, "yyyy/MM/dd HH:mm:ss")
             txt_UpdatePC.Text = CStr(IIf(IsDBNull(updatePcName), "", updatePcName))
 
-            ' _deliveryDate becomes the baseline for the next version check. _expiryText holds the
+            ' _updatedDate becomes the baseline for the next version check. _updatedPcName holds the
             ' update PC name that the activation handler shows in the status bar.
-            _deliveryDate = updateTime
-            _expiryText = txt_UpdatePC.Text
+            _updatedDate = updateTime
+            _updatedPcName = txt_UpdatePC.Text
             MainForm.Instance.StatusLabel02.Text = "更新日:" & txt_UpdateDate.Text & " "
             If txt_UpdatePC.Text.Trim <> "" Then MainForm.Instance.StatusLabel02.Text = MainForm.Instance.StatusLabel02.Text & "(" & txt_UpdatePC.Text.Trim & ") "
         Else
@@ -636,12 +636,12 @@ Partial Public Class DeliveryNoteForm
     ''' status bar for this slip. ToolButton01 is enabled only when grid column 2 was current.
     ''' </summary>
     Private Sub OnSlipActivated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated '表示
-        _defaultInstance = Me
+        _current = Me
         If Me.ActiveControl IsNot Nothing Then
-            If _customerCode = "Details_List1" Then
+            If _activeControlName = "Details_List1" Then
                 Details_List1.Focus()
-                Details_List1.SetCurrentCell(_amountOutCode, _focusedRow)
-                If _amountOutCode = 2 Then
+                Details_List1.SetCurrentCell(_focusedColumn, _focusedRow)
+                If _focusedColumn = 2 Then
                     MainForm.Instance.ToolButton01.Enabled = True
                 Else
                     MainForm.Instance.ToolButton01.Enabled = False
@@ -681,7 +681,7 @@ Partial Public Class DeliveryNoteForm
             MainForm.Instance.MenuItemSixteen.Enabled = True
         End If
 
-        MainForm.Instance.StatusLabel01.Text = _headerText
+        MainForm.Instance.StatusLabel01.Text = _statusText
 
         '作成日時、更新日時を更新する
         If IsDate(txt_AddNewDate.Text) Then
@@ -693,9 +693,9 @@ Partial Public Class DeliveryNoteForm
         End If
         If IsDate(txt_UpdateDate.Text) Then
             MainForm.Instance.StatusLabel02.Text = "更新日:" & Format(Date.Parse(txt_UpdateDate.Text), "yyyy/MM/dd HH:mm:ss") & " "
-            ' The PC name shown comes from _expiryText, which is kept equal to txt_UpdatePC after
+            ' The PC name shown comes from _updatedPcName, which is kept equal to txt_UpdatePC after
             ' a save.
-            If txt_UpdatePC.Text.Trim <> "" Then MainForm.Instance.StatusLabel02.Text = MainForm.Instance.StatusLabel02.Text & "(" & _expiryText & ") "
+            If txt_UpdatePC.Text.Trim <> "" Then MainForm.Instance.StatusLabel02.Text = MainForm.Instance.StatusLabel02.Text & "(" & _updatedPcName & ") "
         Else
             MainForm.Instance.StatusLabel02.Text = ""
         End If
@@ -712,13 +712,13 @@ Partial Public Class DeliveryNoteForm
 
             '============================記録
             If Me.ActiveControl.Name = "Details_List1" Then
-                ' _customerCode only marks that the grid had focus; it holds "Details_List1" or
+                ' _activeControlName only marks that the grid had focus; it holds "Details_List1" or
                 ' "".
-                _customerCode = "Details_List1"
-                _amountOutCode = Details_List1.CurrentColumn
+                _activeControlName = "Details_List1"
+                _focusedColumn = Details_List1.CurrentColumn
                 _focusedRow = Details_List1.CurrentRow
             Else
-                _customerCode = ""
+                _activeControlName = ""
             End If
         End If
 
@@ -744,7 +744,7 @@ Partial Public Class DeliveryNoteForm
         MainForm.Instance.MenuItemSix.Enabled = False
         MainForm.Instance.ToolButton06.Enabled = True
 
-        MainForm.Instance.StatusLabel01.Text = _headerText
+        MainForm.Instance.StatusLabel01.Text = _statusText
         MainForm.Instance.StatusLabel03.Text = ""     '作成日時
         MainForm.Instance.StatusLabel02.Text = ""     '更新日時
     End Sub
@@ -754,8 +754,8 @@ Partial Public Class DeliveryNoteForm
     ''' enabled while a cell has focus, and 検索 only in the item code column.
     ''' </summary>
     Private Sub Details_List1_ColumnRowChanged(ByVal Column As Integer, ByVal Row As Integer) Handles Details_List1.ColumnRowChanged
-        _headerText = Details_List1.StatusText
-        MainForm.Instance.StatusLabel01.Text = _headerText
+        _statusText = Details_List1.StatusText
+        MainForm.Instance.StatusLabel01.Text = _statusText
         MainForm.Instance.DropDownButton04.Enabled = Details_List1.ToolLineProcEnabled
         MainForm.Instance.MenuItemSix.Enabled = Details_List1.ToolLineProcEnabled
         MainForm.Instance.ToolButton01.Enabled = (Column = 2)

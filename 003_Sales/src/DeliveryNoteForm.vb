@@ -77,7 +77,7 @@ Partial Public Class DeliveryNoteForm
     ''' Being Shared, this one reference is held for the whole application rather than once per
     ''' window, so it outlives any single form that is closed.
     ''' </summary>
-    Private Shared _defaultInstance As DeliveryNoteForm
+    Private Shared _current As DeliveryNoteForm
 
     Public IsConfirmed As Boolean
     Public ConsigneeName As String
@@ -90,14 +90,14 @@ Partial Public Class DeliveryNoteForm
     Private _quantityFormat As String
     Private _categoryText As String
     Private IsEditing As Boolean
-    Private _headerText As String
+    Private _statusText As String
     Private _addedDate As Date
     Private _addedPcName As String
-    Private _deliveryDate As Date
-    Private _expiryText As String
+    Private _updatedDate As Date
+    Private _updatedPcName As String
     Private _companySettings As New DataTable
-    Private _customerCode As String
-    Private _amountOutCode As Integer
+    Private _activeControlName As String
+    Private _focusedColumn As Integer
     Private _focusedRow As Integer
 
     ''' <summary>
@@ -123,7 +123,7 @@ Partial Public Class DeliveryNoteForm
     ''' </summary>
     Public Shared ReadOnly Property Current() As DeliveryNoteForm
         Get
-            Return _defaultInstance
+            Return _current
         End Get
     End Property
 
