@@ -7,7 +7,7 @@ Partial Public Class DeliveryNoteForm
     '　　　　slipTable - 伝票データテーブル
     '　　　　detailTable - 伝票明細データテーブル
     '----------------------------------------------------------------------
-    Private Sub PopulateInvoice(ByVal mode As Integer, ByVal slipTable As DataTable, ByVal detailTable As DataTable)
+    Private Sub PopulateFromSlip(ByVal mode As Integer, ByVal slipTable As DataTable, ByVal detailTable As DataTable)
 
         Dim decimalPlaces As Integer = 0
         ' Detail rows land on the grid by their 1-based 明細番号, not by table order. Number 1 fills

@@ -604,7 +604,7 @@ Partial Public Class DeliveryNoteForm
         Dim details As New DataTable
         Utilities.DataHelpers.TryFillDataTable(header, _connectionString, "SELECT * FROM TT_伝票H WHERE 伝票種=? AND 伝票番号=?", New Object() {kind, number})
         Utilities.DataHelpers.TryFillDataTable(details, _connectionString, "SELECT * FROM TT_伝票M WHERE 伝票種=? AND 伝票番号=? ORDER BY 明細番号", New Object() {kind, number})
-        PopulateInvoice(SyoriKubun, header, details)
+        PopulateFromSlip(SyoriKubun, header, details)
         IsConfirmed = True
     End Sub
 
@@ -786,14 +786,14 @@ Partial Public Class DeliveryNoteForm
     ''' <summary>
     ''' 検索 on the customer code: the customer list opens as a picker.
     ''' </summary>
-    Public Sub txt_TokuisakiCode_GotFocus()
+    Public Sub LookUpCustomer()
         SelectCustomer(txt_TokuisakiCode, txt_TokuisakiName, cmb_Keisyo)
     End Sub
 
     ''' <summary>
     ''' 検索 on the delivery destination code: the customer list opens as a picker.
     ''' </summary>
-    Public Sub txt_NouhinsakiCode_GotFocus()
+    Public Sub LookUpDestination()
         SelectCustomer(txt_NouhinsakiCode, txt_NouhinsakiName, cmb_Keisyo2)
     End Sub
 
@@ -822,7 +822,7 @@ Partial Public Class DeliveryNoteForm
     ''' <summary>
     ''' 検索 in the item code column: the item with that code in TM_商品 fills the rest of the line.
     ''' </summary>
-    Public Sub Details_List1_WheelDown()
+    Public Sub LookUpItem()
         Dim item As New DataTable
         Dim row As Integer = Details_List1.CurrentRow
         If Utilities.DataHelpers.TryFillDataTable(item, _connectionString, "SELECT * FROM TM_商品 WHERE 商品コード=?", New Object() {Val(Details_List1.DetailText(2, row))}) Then
@@ -837,7 +837,7 @@ Partial Public Class DeliveryNoteForm
     ''' <summary>
     ''' 削除 in the editor: the slip list opens on this slip, where 削除 deletes it.
     ''' </summary>
-    Public Sub btn_OpenDetails(ByVal kind As Integer, ByVal number As Integer)
+    Public Sub ShowInSlipList(ByVal kind As Integer, ByVal number As Integer)
         MainForm.Instance.ShowSlipDetails(Me, EventArgs.Empty)
         DenpyoDetailsForm.Current.SlipTypeComboBox.SelectedIndex = kind
         DenpyoDetailsForm.Current.SlipNoFromTextBox.Text = number

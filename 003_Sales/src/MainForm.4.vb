@@ -278,13 +278,13 @@ Partial Public Class MainForm
                 Select Case DeliveryNoteForm.Current.ActiveControl.Name
 
                     Case "txt_TokuisakiCode"
-                        DeliveryNoteForm.Current.txt_TokuisakiCode_GotFocus()
+                        DeliveryNoteForm.Current.LookUpCustomer()
                     Case "txt_NouhinsakiCode"
-                        DeliveryNoteForm.Current.txt_NouhinsakiCode_GotFocus()
+                        DeliveryNoteForm.Current.LookUpDestination()
                     Case "Details_List1"
                         ' Only column index 2 opens the wheel list; other columns do nothing.
                         If DeliveryNoteForm.Current.Details_List1.CurrentColumn = 2 Then
-                            DeliveryNoteForm.Current.Details_List1_WheelDown()
+                            DeliveryNoteForm.Current.LookUpItem()
                         End If
 
                 End Select
@@ -842,14 +842,14 @@ Partial Public Class MainForm
                 End Select
 
             Case "frm_20_DenpyoInput"
-                ' When the number box is empty, btn_OpenDetails receives kind 0 and number 0
+                ' When the number box is empty, ShowInSlipList receives kind 0 and number 0
                 ' rather than the editor's own kind.
                 If Not CType(Me.ActiveMdiChild, DeliveryNoteForm).txt_DenpyoNo.Text = "" Then
                     DenpyoKbn = CType(Me.ActiveMdiChild, DeliveryNoteForm).DenpyoKbn
                     DenpyoNo = CInt(CType(Me.ActiveMdiChild, DeliveryNoteForm).txt_DenpyoNo.Text)
                 End If
 
-                CType(Me.ActiveMdiChild, DeliveryNoteForm).btn_OpenDetails(DenpyoKbn, DenpyoNo)
+                CType(Me.ActiveMdiChild, DeliveryNoteForm).ShowInSlipList(DenpyoKbn, DenpyoNo)
 
             Case "frm_M02_TokuisakiDetails"
                 CType(Me.ActiveMdiChild, CustomerDetailsForm).ShowDetailBTN_Click()
