@@ -610,7 +610,7 @@ Public Class DenpyoDetailsForm
         End If
     End Sub
 
-    Private Sub NumTextBox_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles SlipNoFromTextBox.KeyPress
+    Private Sub txt_DenNo_From_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles SlipNoFromTextBox.KeyPress
         ' Only digits and Backspace reach the box. Pasted text does not pass through this filter;
         ' the search reads the box with TryParse.
         If (e.KeyChar < "0"c Or "9"c < e.KeyChar) And _
@@ -619,7 +619,7 @@ Public Class DenpyoDetailsForm
         End If
     End Sub
 
-    Private Sub NumTextBox2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles SlipNoToTextBox.KeyPress
+    Private Sub txt_DenNo_To_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles SlipNoToTextBox.KeyPress
         If (e.KeyChar < "0"c Or "9"c < e.KeyChar) And _
            e.KeyChar <> vbBack Then
             e.Handled = True
@@ -639,7 +639,7 @@ Public Class DenpyoDetailsForm
         End If
     End Sub
 
-    Private Sub NumTextBox5_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles CustomerCodeTextBox.KeyPress
+    Private Sub txt_TokuisakiCode_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles CustomerCodeTextBox.KeyPress
         If (e.KeyChar < "0"c Or "9"c < e.KeyChar) And _
            e.KeyChar <> vbBack And _
            e.KeyChar <> "-" And _
@@ -652,9 +652,9 @@ Public Class DenpyoDetailsForm
 
         Dim tbForm As TextBox = DirectCast(sender, TextBox)
 
-        Dim iLngToTP As Integer = tbForm.Tag
+        Dim intTag As Integer = tbForm.Tag
         Dim strSQL As String = ""
-        Dim ScoreTable1 As DataTable = New DataTable()
+        Dim stTokuisaki As DataTable = New DataTable()
         Dim encoding As System.Text.Encoding = System.Text.Encoding.GetEncoding("Shift-Jis")
         Dim lngCode As Long = 0
 
@@ -672,17 +672,17 @@ Public Class DenpyoDetailsForm
         strSQL = "SELECT * " & vbCrLf
         strSQL &= "FROM TM_得意先 WHERE SEQ=" & lngCode & vbCrLf
 
-        DataHelpers.TryFillDataTable(ScoreTable1, strDbNm, strSQL) '該当データの取得
+        DataHelpers.TryFillDataTable(stTokuisaki, strDbNm, strSQL) '該当データの取得
 
-        If ScoreTable1.Rows.Count = 0 Then
+        If stTokuisaki.Rows.Count = 0 Then
             'エラー
             MessageBox.Show("該当するデータが存在しません", "「得意先コード」入力エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
             ' Cancelling keeps focus in the box until an existing code is entered.
             e.Cancel = True
-        ElseIf ScoreTable1.Rows.Count > 0 Then
+        ElseIf stTokuisaki.Rows.Count > 0 Then
             '存在した場合
-            CustomerCodeTextBox.Text = Format(CDbl(ScoreTable1.Rows(0).Item("SEQ")), "000000")
-            CustomerNameTextBox.Text = CStr(IIf(IsDBNull(ScoreTable1.Rows(0).Item("得意先名")), "", ScoreTable1.Rows(0).Item("得意先名")))
+            CustomerCodeTextBox.Text = Format(CDbl(stTokuisaki.Rows(0).Item("SEQ")), "000000")
+            CustomerNameTextBox.Text = CStr(IIf(IsDBNull(stTokuisaki.Rows(0).Item("得意先名")), "", stTokuisaki.Rows(0).Item("得意先名")))
         End If
     End Sub
 
@@ -1420,10 +1420,10 @@ Public Class DenpyoDetailsForm
         Dim strSQL As String
         Dim strConfirm As String
 
-        Dim slip_SEQ As String = Me.CustomerListView.SelectedItems(0).Tag
-        Dim slip_Name As String = Me.CustomerListView.SelectedItems(0).SubItems(0).Text
+        Dim tokuisaki_SEQ As String = Me.CustomerListView.SelectedItems(0).Tag
+        Dim tokuisaki_Name As String = Me.CustomerListView.SelectedItems(0).SubItems(0).Text
 
-        If slip_SEQ = "" Or slip_SEQ = "9999999" Then
+        If tokuisaki_SEQ = "" Or tokuisaki_SEQ = "9999999" Then
             '選択されていない場合は終了
             Exit Sub
         Else
@@ -1431,8 +1431,8 @@ Public Class DenpyoDetailsForm
             strConfirm = "以下の得意先情報を削除します。" & vbCrLf
             strConfirm &= "よろしいですか？" & vbCrLf & vbCrLf
             strConfirm &= "※見積り・納品・請求データも同時に削除されます。" & vbCrLf & vbCrLf
-            strConfirm &= "得意先コード：" & slip_SEQ & vbCrLf
-            strConfirm &= "得意先名：" & slip_Name & vbCrLf & vbCrLf
+            strConfirm &= "得意先コード：" & tokuisaki_SEQ & vbCrLf
+            strConfirm &= "得意先名：" & tokuisaki_Name & vbCrLf & vbCrLf
 
             If MessageBox.Show(strConfirm, "得意先情報削除確認", MessageBoxButtons.OKCancel, MessageBoxIcon.Question) = DialogResult.OK Then
                 ' Detail lines are deleted first because they are found through a join on the slip
@@ -1441,22 +1441,22 @@ Public Class DenpyoDetailsForm
                 strSQL = "DELETE TTM.* " & vbCrLf
                 strSQL &= "FROM TT_伝票H AS TTH " & vbCrLf
                 strSQL &= "LEFT JOIN TT_伝票M AS TTM ON TTH.伝票種 = TTM.伝票種 AND TTH.伝票番号 = TTM.伝票番号 " & vbCrLf
-                strSQL &= "WHERE (((TTH.得意先コード) = " & slip_SEQ & ")) " & vbCrLf
+                strSQL &= "WHERE (((TTH.得意先コード) = " & tokuisaki_SEQ & ")) " & vbCrLf
 
                 DataHelpers.TryExecuteNonQuery(strDbNm, strSQL)
 
                 strSQL = "DELETE TTH.* " & vbCrLf
                 strSQL &= "FROM TT_伝票H AS TTH " & vbCrLf
-                strSQL &= "WHERE (((TTH.得意先コード) = " & slip_SEQ & ")) " & vbCrLf
+                strSQL &= "WHERE (((TTH.得意先コード) = " & tokuisaki_SEQ & ")) " & vbCrLf
 
                 DataHelpers.TryExecuteNonQuery(strDbNm, strSQL)
 
 
                 strSQL = "DELETE * " & vbCrLf
                 strSQL &= "FROM TM_得意先 " & vbCrLf
-                ' slip_SEQ is the six-digit tag text, for example "000123", which Jet reads as the
+                ' tokuisaki_SEQ is the six-digit tag text, for example "000123", which Jet reads as the
                 ' number 123 in this comparison.
-                strSQL &= "WHERE SEQ = " & slip_SEQ & vbCrLf
+                strSQL &= "WHERE SEQ = " & tokuisaki_SEQ & vbCrLf
 
                 DataHelpers.TryExecuteNonQuery(strDbNm, strSQL)
 
