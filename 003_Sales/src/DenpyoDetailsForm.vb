@@ -1304,9 +1304,8 @@ Public Class DenpyoDetailsForm
         End If
 
         Watch.Stop()
-        Dim elapsed_time As Long = Watch.ElapsedMilliseconds()
 
-        ProcessTimeLabel.Text = elapsed_time & " ms"
+        ProcessTimeLabel.Text = Watch.ElapsedMilliseconds() & " ms"
 
     End Sub
 
