@@ -99,7 +99,7 @@ Partial Public Class DeliveryNoteForm
 
         '入力された伝票番号と更新日時をもとにデータを追加する
         checkSql = "SELECT COUNT(*) FROM TT_伝票H WHERE 伝票種=" & DenpyoKbn & " AND 伝票番号=" & CStr(slipNo) & " AND 更新日>#" _
-                & Format(_deliveryDate, "yyyy/MM/dd HH:mm:ss") & "#"
+                & Format(_updatedDate, "yyyy/MM/dd HH:mm:ss") & "#"
         If (Utilities.DataHelpers.GetLongScalar(_connectionString, checkSql) > 0) Then
             '同一伝票番号の伝票が存在する
             message = "同一伝票番号で更新日時の新しい伝票が保存されてます。" & Chr(13) & Chr(10)
@@ -552,10 +552,10 @@ Partial Public Class DeliveryNoteForm
             txt_UpdateDate.Text = Format(updateTime, "yyyy/MM/dd HH:mm:ss")
             txt_UpdatePC.Text = CStr(IIf(IsDBNull(updatePcName), "", updatePcName))
 
-            ' _deliveryDate becomes the baseline for the next version check. _expiryText holds the
+            ' _updatedDate becomes the baseline for the next version check. _updatedPcName holds the
             ' update PC name that the activation handler shows in the status bar.
-            _deliveryDate = updateTime
-            _expiryText = txt_UpdatePC.Text
+            _updatedDate = updateTime
+            _updatedPcName = txt_UpdatePC.Text
             MainForm.Instance.ToolStripStatusLabel_R2.Text = "更新日:" & txt_UpdateDate.Text & " "
             If txt_UpdatePC.Text.Trim <> "" Then MainForm.Instance.ToolStripStatusLabel_R2.Text = MainForm.Instance.ToolStripStatusLabel_R2.Text & "(" & txt_UpdatePC.Text.Trim & ") "
         Else
@@ -604,7 +604,7 @@ Partial Public Class DeliveryNoteForm
         Dim details As New DataTable
         Utilities.DataHelpers.TryFillDataTable(header, _connectionString, "SELECT * FROM TT_伝票H WHERE 伝票種=? AND 伝票番号=?", New Object() {kind, number})
         Utilities.DataHelpers.TryFillDataTable(details, _connectionString, "SELECT * FROM TT_伝票M WHERE 伝票種=? AND 伝票番号=? ORDER BY 明細番号", New Object() {kind, number})
-        PopulateInvoice(SyoriKubun, header, details)
+        PopulateFromSlip(SyoriKubun, header, details)
         IsConfirmed = True
     End Sub
 
@@ -636,12 +636,12 @@ Partial Public Class DeliveryNoteForm
     ''' status bar for this slip. Tool_Search is enabled only when grid column 2 was current.
     ''' </summary>
     Private Sub OnSlipActivated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated '表示
-        _defaultInstance = Me
+        _current = Me
         If Me.ActiveControl IsNot Nothing Then
-            If _customerCode = "Details_List1" Then
+            If _activeControlName = "Details_List1" Then
                 Details_List1.Focus()
-                Details_List1.SetCurrentCell(_amountOutCode, _focusedRow)
-                If _amountOutCode = 2 Then
+                Details_List1.SetCurrentCell(_focusedColumn, _focusedRow)
+                If _focusedColumn = 2 Then
                     MainForm.Instance.Tool_Search.Enabled = True
                 Else
                     MainForm.Instance.Tool_Search.Enabled = False
@@ -681,7 +681,7 @@ Partial Public Class DeliveryNoteForm
             MainForm.Instance.EditMenu_Delete.Enabled = True
         End If
 
-        MainForm.Instance.ToolStripStatusLabel_L1.Text = _headerText
+        MainForm.Instance.ToolStripStatusLabel_L1.Text = _statusText
 
         '作成日時、更新日時を更新する
         If IsDate(txt_AddNewDate.Text) Then
@@ -693,9 +693,9 @@ Partial Public Class DeliveryNoteForm
         End If
         If IsDate(txt_UpdateDate.Text) Then
             MainForm.Instance.ToolStripStatusLabel_R2.Text = "更新日:" & Format(Date.Parse(txt_UpdateDate.Text), "yyyy/MM/dd HH:mm:ss") & " "
-            ' The PC name shown comes from _expiryText, which is kept equal to txt_UpdatePC after
+            ' The PC name shown comes from _updatedPcName, which is kept equal to txt_UpdatePC after
             ' a save.
-            If txt_UpdatePC.Text.Trim <> "" Then MainForm.Instance.ToolStripStatusLabel_R2.Text = MainForm.Instance.ToolStripStatusLabel_R2.Text & "(" & _expiryText & ") "
+            If txt_UpdatePC.Text.Trim <> "" Then MainForm.Instance.ToolStripStatusLabel_R2.Text = MainForm.Instance.ToolStripStatusLabel_R2.Text & "(" & _updatedPcName & ") "
         Else
             MainForm.Instance.ToolStripStatusLabel_R2.Text = ""
         End If
@@ -712,13 +712,13 @@ Partial Public Class DeliveryNoteForm
 
             '============================記録
             If Me.ActiveControl.Name = "Details_List1" Then
-                ' _customerCode only marks that the grid had focus; it holds "Details_List1" or
+                ' _activeControlName only marks that the grid had focus; it holds "Details_List1" or
                 ' "".
-                _customerCode = "Details_List1"
-                _amountOutCode = Details_List1.CurrentColumn
+                _activeControlName = "Details_List1"
+                _focusedColumn = Details_List1.CurrentColumn
                 _focusedRow = Details_List1.CurrentRow
             Else
-                _customerCode = ""
+                _activeControlName = ""
             End If
         End If
 
@@ -744,7 +744,7 @@ Partial Public Class DeliveryNoteForm
         MainForm.Instance.EditMenu_Grid.Enabled = False
         MainForm.Instance.Tool_Company.Enabled = True
 
-        MainForm.Instance.ToolStripStatusLabel_L1.Text = _headerText
+        MainForm.Instance.ToolStripStatusLabel_L1.Text = _statusText
         MainForm.Instance.ToolStripStatusLabel_R1.Text = ""     '作成日時
         MainForm.Instance.ToolStripStatusLabel_R2.Text = ""     '更新日時
     End Sub
@@ -754,8 +754,8 @@ Partial Public Class DeliveryNoteForm
     ''' enabled while a cell has focus, and 検索 only in the item code column.
     ''' </summary>
     Private Sub Details_List1_ColumnRowChanged(ByVal Column As Integer, ByVal Row As Integer) Handles Details_List1.ColumnRowChanged
-        _headerText = Details_List1.StatusText
-        MainForm.Instance.ToolStripStatusLabel_L1.Text = _headerText
+        _statusText = Details_List1.StatusText
+        MainForm.Instance.ToolStripStatusLabel_L1.Text = _statusText
         MainForm.Instance.Tool_Grid.Enabled = Details_List1.ToolLineProcEnabled
         MainForm.Instance.EditMenu_Grid.Enabled = Details_List1.ToolLineProcEnabled
         MainForm.Instance.Tool_Search.Enabled = (Column = 2)
@@ -786,14 +786,14 @@ Partial Public Class DeliveryNoteForm
     ''' <summary>
     ''' 検索 on the customer code: the customer list opens as a picker.
     ''' </summary>
-    Public Sub txt_TokuisakiCode_GotFocus()
+    Public Sub LookUpCustomer()
         SelectCustomer(txt_TokuisakiCode, txt_TokuisakiName, cmb_Keisyo)
     End Sub
 
     ''' <summary>
     ''' 検索 on the delivery destination code: the customer list opens as a picker.
     ''' </summary>
-    Public Sub txt_NouhinsakiCode_GotFocus()
+    Public Sub LookUpDestination()
         SelectCustomer(txt_NouhinsakiCode, txt_NouhinsakiName, cmb_Keisyo2)
     End Sub
 
@@ -822,7 +822,7 @@ Partial Public Class DeliveryNoteForm
     ''' <summary>
     ''' 検索 in the item code column: the item with that code in TM_商品 fills the rest of the line.
     ''' </summary>
-    Public Sub Details_List1_WheelDown()
+    Public Sub LookUpItem()
         Dim item As New DataTable
         Dim row As Integer = Details_List1.CurrentRow
         If Utilities.DataHelpers.TryFillDataTable(item, _connectionString, "SELECT * FROM TM_商品 WHERE 商品コード=?", New Object() {Val(Details_List1.DetailText(2, row))}) Then
@@ -837,7 +837,7 @@ Partial Public Class DeliveryNoteForm
     ''' <summary>
     ''' 削除 in the editor: the slip list opens on this slip, where 削除 deletes it.
     ''' </summary>
-    Public Sub btn_OpenDetails(ByVal kind As Integer, ByVal number As Integer)
+    Public Sub ShowInSlipList(ByVal kind As Integer, ByVal number As Integer)
         MainForm.Instance.ShowSlipDetails(Me, EventArgs.Empty)
         DenpyoDetailsForm.Current.SlipTypeComboBox.SelectedIndex = kind
         DenpyoDetailsForm.Current.SlipNoFromTextBox.Text = number
