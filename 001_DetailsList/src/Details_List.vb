@@ -1031,21 +1031,19 @@ Public Class Details_List
                     ' "あい".
                     If sjisEnc.GetByteCount(Item.Text) > 4 Then
                         MessageBox.Show("「項目」で入力可能な文字数は、全角で2文字(半角4文字)以内です。", "「項目」入力エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
-                        ' Whole characters are dropped from the end, so a double-byte character
-                        ' that would be split at the boundary goes entirely.
-                        Do While sjisEnc.GetByteCount(Item.Text) > 4 : Item.Text = Item.Text.Remove(Item.Text.Length - 1) : Loop
+                        Item.Text = TruncateToByteCount(Item.Text, 4)
                     End If
                 Case Item.Name Like "txt_ItemName_List*"
                     ColumnNo = 3
                     If sjisEnc.GetByteCount(Item.Text) > 40 Then
                         MessageBox.Show("「品名」で入力可能な文字数は、全角で20文字(半角40文字)以内です。", "「品名」入力エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
-                        Do While sjisEnc.GetByteCount(Item.Text) > 40 : Item.Text = Item.Text.Remove(Item.Text.Length - 1) : Loop
+                        Item.Text = TruncateToByteCount(Item.Text, 40)
                     End If
                 Case Item.Name Like "txt_Tani_List*"
                     ColumnNo = 5
                     If sjisEnc.GetByteCount(Item.Text) > 4 Then
                         MessageBox.Show("「単位」で入力可能な文字数は、全角で2文字(半角4文字)以内です。", "「単位」入力エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
-                        Do While sjisEnc.GetByteCount(Item.Text) > 4 : Item.Text = Item.Text.Remove(Item.Text.Length - 1) : Loop
+                        Item.Text = TruncateToByteCount(Item.Text, 4)
                     End If
                 Case Item.Name Like "cmb_Zeikubun_List*"
                     ColumnNo = 8
@@ -1054,11 +1052,20 @@ Public Class Details_List
                     ColumnNo = 9
                     If sjisEnc.GetByteCount(Item.Text) > 13 Then
                         MessageBox.Show("「JANコード」で入力可能な文字数は、半角13文字以内です。", "「JANコード」入力エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
-                        Do While sjisEnc.GetByteCount(Item.Text) > 13 : Item.Text = Item.Text.Remove(Item.Text.Length - 1) : Loop
+                        Item.Text = TruncateToByteCount(Item.Text, 13)
                     End If
             End Select
         End If
     End Sub
+    ''' <summary>
+    ''' The text cut to at most byteCount Shift-JIS bytes. Whole characters are dropped from the
+    ''' end, so a double-byte character that would be split at the boundary goes entirely.
+    ''' </summary>
+    Private Shared Function TruncateToByteCount(ByVal text As String, ByVal byteCount As Integer) As String
+        Dim sjisEnc As System.Text.Encoding = System.Text.Encoding.GetEncoding("Shift-Jis")
+        Do While sjisEnc.GetByteCount(text) > byteCount : text = text.Remove(text.Length - 1) : Loop
+        Return text
+    End Function
     ''' <summary>
     ''' Handles ItemCode, Suryo, Tanka and Kingaku. Setting e.Cancel keeps focus in the cell. The
     ''' Exit Sub after each error also skips GetTotalKingaku and the recolouring below, so the
@@ -1086,7 +1093,7 @@ Public Class Details_List
                     ' full-width one is 2, so 6 bytes allows six half-width characters.
                     If sjisEnc.GetByteCount(Item.Text) > 6 Then
                         MessageBox.Show("「商品コード」で入力可能な文字数は、半角6文字以内です。", "「商品コード」入力エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
-                        Do While sjisEnc.GetByteCount(Item.Text) > 6 : Item.Text = Item.Text.Remove(Item.Text.Length - 1) : Loop
+                        Item.Text = TruncateToByteCount(Item.Text, 6)
                     End If
                     ' An empty code raises no ItemCodeChanged and skips the row recolouring below.
                     If Item.Text = "" Then Exit Sub
